@@ -1,0 +1,137 @@
+Namespace Config.Session
+    ''' <summary>
+    ''' Write-only session keyed by ScriptRunnerPuttyProxySessionPath plus the constructor string.
+    ''' GetParameterInt is not overridden, so it always returns 0 from Base.
+    ''' </summary>
+    Public Class ScriptRunnerPuTTYProxy
+        Inherits Base
+
+        Protected dictStringList As New Dictionary(Of String, String)
+        Protected dictIntegerList As New Dictionary(Of String, Integer)
+        Protected randomString As String
+
+        Public Sub New(randString As String)
+            randomString = randString
+        End Sub
+
+        ''' <summary>
+        ''' Checks if the session's registry tree exists.
+        ''' </summary>
+        ''' <returns>True if the tree does NOT exist.</returns>
+        Public Overrides Function needsInitialization() As Boolean
+            If Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.ScriptRunnerPuttyProxySessionPath & randomString) Is Nothing Then
+                Return True
+            End If
+            Return False
+        End Function
+
+        ''' <summary>
+        ''' Always Nothing, whether or not the value exists.
+        ''' </summary>
+        Public Overrides Function GetParameter(param As String) As String
+            Return Nothing ' Read access is prohibited
+        End Function
+
+        ''' <summary>
+        ''' Queued until Write. A name already queued makes Add throw, and the method returns False.
+        ''' </summary>
+        Public Overrides Function SetParameter(param As String, value As String) As Boolean
+            Try
+                dictStringList.Add(param, value)
+                Return True
+            Catch ex As Exception
+                Core.Runtime.MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, abx.adn.kQ() & ex.Message, True)
+                Return False
+            End Try
+        End Function
+
+        Public Overrides Function SetParameter(param As String, value As Integer) As Boolean
+            Try
+                dictIntegerList.Add(param, value)
+                Return True
+            Catch ex As Exception
+                Core.Runtime.MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, abx.adn.kq() & ex.Message, True)
+                Return False
+            End Try
+        End Function
+
+        ''' <summary>
+        ''' The existence check turns a missing key into a logged False instead of a DeleteSubKey
+        ''' exception. Queued values are cleared only on success.
+        ''' </summary>
+        Public Overrides Function Reset() As Boolean
+            If Not needsInitialization() Then
+
+                Try
+                    Microsoft.Win32.Registry.CurrentUser.DeleteSubKey(Core.Info.General.ScriptRunnerPuttyProxySessionPath & randomString)
+
+                    dictIntegerList.Clear()
+                    dictStringList.Clear()
+
+                    Return True
+                Catch ex As Exception
+                    Core.Runtime.MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, abx.adn.kR() & ex.Message, True)
+                    Return False
+                End Try
+
+            Else
+                Core.Runtime.MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, abx.adn.kr(), True)
+                Return False
+            End If
+        End Function
+
+        ''' <summary>
+        ''' Returns False without logging when nothing is queued. The key is created if needed, and
+        ''' strings are written before integers.
+        ''' </summary>
+        Public Overrides Function Write() As Boolean
+            If (dictStringList.Count > 0) Or (dictIntegerList.Count > 0) Then
+                Try
+                    Dim oKey As Microsoft.Win32.RegistryKey = openKey()
+
+                    For Each param As KeyValuePair(Of String, String) In dictStringList
+                        oKey.SetValue(param.Key, param.Value)
+                    Next
+
+                    For Each param As KeyValuePair(Of String, Integer) In dictIntegerList
+                        oKey.SetValue(param.Key, param.Value)
+                    Next
+
+                    oKey.Close()
+
+                    ' Cleared only after every value is written, so a failed write keeps the
+                    ' queue.
+                    dictIntegerList.Clear()
+                    dictStringList.Clear()
+
+                    Return True
+                Catch ex As Exception
+                    Core.Runtime.MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, abx.adn.kS() & ex.Message, True)
+                    Return False
+                End Try
+            Else
+                ' Richtig so aber nicht über Messagecollector loggen...
+                Return False
+            End If
+        End Function
+
+        ''' <summary>
+        ''' Silent on a missing key, and leaves queued values in place.
+        ''' </summary>
+        Public Overrides Sub RemoveFromRegistry()
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKey(Core.Info.General.ScriptRunnerPuttyProxySessionPath & randomString, False)
+        End Sub
+
+        Public Overrides Function GetRandomString() As String
+            Return randomString
+        End Function
+
+        Private Function openKey() As Microsoft.Win32.RegistryKey
+            If needsInitialization() Then
+                Return Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Core.Info.General.ScriptRunnerPuttyProxySessionPath & randomString)
+            End If
+
+            Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.ScriptRunnerPuttyProxySessionPath & randomString, True)
+        End Function
+    End Class
+End Namespace

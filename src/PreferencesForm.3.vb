@@ -1,0 +1,266 @@
+Imports System.Drawing.Text
+
+Partial Public Class PreferencesForm
+    Inherits BaseForm
+
+    ''' <summary>
+    ''' Brings the copy-files controls in line with their check boxes. All three copy-files handlers
+    ''' call this. Returns True when the trusted-CA text box and button are shown.
+    ''' </summary>
+    Private Function DCheckCopyFilesSetTrustedCAsFromPuTTY() As Boolean
+        DCopyFilesIgnoreFromPuTTYTextBox.Text =
+            Tools.Misc.getFullWinSCPParams(DCopyFilesTrustedCAsFromPuTTYTextBox.Text)
+        ' A checked ignore box locks the trusted-CA check box, so it cannot be changed while PuTTY
+        ' values are ignored.
+        If DCopyFilesIgnoreFromPuTTYCheckBox.Checked = True Then
+            DCopyFilesTrustedCAsFromPuTTYCheckBox.Enabled = False
+        Else
+            DCopyFilesTrustedCAsFromPuTTYCheckBox.Enabled = True
+        End If
+        If DCopyFilesUseDefaultTrustedHostCAsPuTTYCheckBox.Checked = True Then
+            DCopyFilesTrustedCAsFromPuTTYTextBox.Show()
+            DCopyFilesTrustedCAsFromPuTTYButton.Show()
+            Return True
+        Else
+            DCopyFilesTrustedCAsFromPuTTYTextBox.Hide()
+            DCopyFilesTrustedCAsFromPuTTYButton.Hide()
+            Return False
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Returns True when the key file text box is visible.
+    ''' </summary>
+    Private Function DCheckUseDefaultPuTTYAuthenticationKeyFileCheckBoxEnabled() As Boolean
+        If DUseDefaultPuTTYAuthenticationKeyFileCheckBox.Checked = True Then
+            DUseDefaultPuTTYAuthenticationKeyFileTextBox.Show()
+            Return True
+        Else
+            DUseDefaultPuTTYAuthenticationKeyFileTextBox.Hide()
+            Return False
+        End If
+    End Function
+    Private Function DCheckUseSpecificSSHAuthenticationKeyFile() As Boolean
+        If DUseSpecificSSHAuthenticationKeyFileCheckBox.Checked = False Then
+            DUseSpecificSSHAuthenticationKeyFileClientCertificateTextBox.Enabled = False
+        Else
+            DUseSpecificSSHAuthenticationKeyFileClientCertificateTextBox.Enabled = True
+        End If
+    End Function
+    ''' <summary>
+    ''' The title text box and the search link are always enabled or disabled together.
+    ''' </summary>
+    Private Function DCheckSetTerminalWindowTitle() As Boolean
+        If DSetTerminalWindowTitleCheckBox.Checked = False Then
+            DSetTerminalWindowTitleTextBox.Enabled = False
+            DSetTerminalWindowTitleSearchLink.Enabled = False
+        Else
+            DSetTerminalWindowTitleTextBox.Enabled = True
+            DSetTerminalWindowTitleSearchLink.Enabled = True
+        End If
+    End Function
+    Private Sub DCheckUseTerminalCustomFont()
+        If DUseTerminalCustomFontCheckBox.Checked = True Then
+            DTerminalFontsComboBox.Enabled = True
+        Else
+            DTerminalFontsComboBox.Enabled = False
+        End If
+    End Sub
+    ''' <summary>
+    ''' Check-box mode and text-box mode enable opposite style options. When neither radio button is
+    ''' checked, the style controls keep their current state.
+    ''' </summary>
+    Private Function DCheckCustomSelectionCredentialHaveCheckBoxes() As Boolean
+        If DCustomSelectionCredentialHaveCheckBoxesRadioButton.Checked = True Then
+            DCustomSelectionCredentialUseAuthenticationStyle.Enabled = False
+            DCustomSelectionCredentialUseLoginStyle.Enabled = True
+            DCustomSelectionCredentialUseEncryptionStyle.Enabled = True
+        ElseIf DCustomSelectionCredentialHaveTextBoxesRadioButton.Checked = True Then
+            DCustomSelectionCredentialUseAuthenticationStyle.Enabled = True
+            DCustomSelectionCredentialUseLoginStyle.Enabled = False
+            DCustomSelectionCredentialUseEncryptionStyle.Enabled = False
+        End If
+        If DCustomSelectionCredentialIncludeLabelsCombosCheckBox.Checked = True Then
+            DCustomSelectionCredentialIncludeLabelsCombosTextBox.Enabled = True
+        Else
+            DCustomSelectionCredentialIncludeLabelsCombosTextBox.Enabled = False
+        End If
+        Return Nothing
+    End Function
+    ''' <summary>
+    ''' Each call flips the masking, whatever its caller. The label text switches between the hide
+    ''' and show strings in step with it.
+    ''' </summary>
+    Private Function DCheckShowCredentialPassword() As Boolean
+        If DShowCredentialPasswordTest.UseSystemPasswordChar Then
+            DShowCredentialPasswordTest.UseSystemPasswordChar = False
+            DShowCredentialPasswordLabel.Text = ApplicationNameTags.Preferences.CredentialHidePasswordString
+        Else
+            DShowCredentialPasswordTest.UseSystemPasswordChar = True
+            DShowCredentialPasswordLabel.Text = ApplicationNameTags.Preferences.CredentialShowPasswordString
+        End If
+    End Function
+
+    Private Function DCheckSetCredentialPassword() As Boolean
+        DSetDefaultBlankCredentialPasswordTextBox.Enabled = True
+        ' Empty or whitespace-only input shows the blank-password text instead of the typed value.
+        If String.IsNullOrWhiteSpace(DSetDefaultBlankCredentialPasswordTextBox.Text) Then
+            DSetDefaultBlankCredentialPasswordLabel.Text =
+                        ApplicationNameTags.Preferences.BlankPasswordSetText
+        Else
+            DSetDefaultBlankCredentialPasswordLabel.Text =
+                        DSetDefaultBlankCredentialPasswordTextBox.Text
+        End If
+    End Function
+
+    Private Sub DShowCredentialPasswordCheckBoxChanged(sender As Object, e As EventArgs)
+        DCheckShowCredentialPassword()
+    End Sub
+
+    Private Sub DUseDefaultPuTTYAuthenticationKeyFileButtonClick(sender As Object, e As EventArgs)
+        DCopyFilesTrustedCAsFromPuTTYTextBox.Text =
+            ApplicationNameTags.Preferences.SpecifyDefaultKeyFilePuTTY
+    End Sub
+
+    Private Sub DBrowseCustomSchemeImportFileLocationButtonClick(sender As Object, e As EventArgs)
+        Using TheDialog As New PreferencesColorSchemesForm
+            TheDialog.ShowDialog()
+            ' Runs whatever the dialog returns, so the theme list is rebuilt even after Cancel.
+            UpdateTerminalColorCombo()
+        End Using
+    End Sub
+#Region "Set Terminal Color"
+    ''' <summary>
+    ''' Cleared first so repeated calls do not duplicate entries. ColorSchemeNamesList must hold at
+    ''' least five entries or the indexing below throws.
+    ''' </summary>
+    Private Sub UpdateTerminalColorCombo()
+        DTerminalThemeComboBox.Items.Clear()
+        DTerminalThemeComboBox.Items.Add(ApplicationNameTags.Preferences.ColorExistingCustomName)
+        DTerminalThemeComboBox.Items.Add(ApplicationNameTags.Preferences.ColorImportedCustomSchemeName)
+        DTerminalThemeComboBox.Items.Add(Core.Runtime.ColorSchemeNamesList(0).Name)
+        DTerminalThemeComboBox.Items.Add(Core.Runtime.ColorSchemeNamesList(1).Name)
+        DTerminalThemeComboBox.Items.Add(Core.Runtime.ColorSchemeNamesList(2).Name)
+        DTerminalThemeComboBox.Items.Add(Core.Runtime.ColorSchemeNamesList(3).Name)
+        DTerminalThemeComboBox.Items.Add(Core.Runtime.ColorSchemeNamesList(4).Name)
+    End Sub
+#End Region
+
+#Region "Set Terminal Custom Font"
+    Private Sub DTerminalCustomFontCustomChosenRadioButtonChanged(sender As Object, e As EventArgs)
+        ' The scan runs only while the list holds just the placeholder text. Fonts are then
+        ' enumerated once, and later toggles reuse the filled list.
+        If Core.Runtime.MonospacedSystemFontsList.Count = 1 And Core.Runtime.MonospacedSystemFontsList(0) = Core.Info.General.preferencesTerminalEmptyFontsListDefaultText Then
+            ' The placeholder is removed first so it does not end up among the detected fonts.
+            Core.Runtime.MonospacedSystemFontsList.Clear()
+            Try
+                Dim InstalledFonts As New InstalledFontCollection()
+                For Each Family As FontFamily In InstalledFonts.Families
+                    Dim IsMonospaced As Boolean = True
+                    Dim TestFont As New Font(Family, 12.0F)
+                    Using TheGraphics As Graphics = Me.CreateGraphics()
+                        ' A family counts as monospaced only when the narrow and wide samples
+                        ' measure exactly the same width at 12 points. There is no tolerance.
+                        Dim NarrowWidth As Single = TheGraphics.MeasureString(ApplicationNameTags.Preferences.FontMeasureNarrowSample, TestFont).Width
+                        If Math.Abs(TheGraphics.MeasureString(ApplicationNameTags.Preferences.FontMeasureWideSample, TestFont).Width - NarrowWidth) = 0.0F Then
+                            IsMonospaced = True
+                        Else
+                            IsMonospaced = False
+                        End If
+                    End Using
+                    If IsMonospaced Then
+                        Core.Runtime.MonospacedSystemFontsList.Add(Family.Name)
+                    End If
+                Next
+                ' The other entry is added after the scan, so it always sits last in the list.
+                Core.Runtime.MonospacedSystemFontsList.Add(ApplicationNameTags.Preferences.TerminalFontOtherEntry)
+                ' Clearing DataSource first forces a rebind. Assigning the same list instance
+                ' again would not refresh the items.
+                DTerminalFontsComboBox.DataSource = Nothing
+                DTerminalFontsComboBox.DataSource = Core.Runtime.MonospacedSystemFontsList
+                ' 0 keeps the default font check box and still preselects any saved custom name. 1
+                ' selects the saved name, or the default font name when none is saved. 9 selects
+                ' the other entry. Any other value leaves the selection untouched.
+                Select Case My.Settings.TerminalFont
+                    Case 0
+                        DUseTerminalDefaultFontCheckBox.Select()
+                        If Not String.IsNullOrWhiteSpace(My.Settings.TerminalFontCustom) Then
+                            DTerminalFontsComboBox.SelectedItem = My.Settings.TerminalFontCustom
+                        End If
+                    Case 1
+                        DUseTerminalCustomFontCheckBox.Select()
+                        If Not String.IsNullOrWhiteSpace(My.Settings.TerminalFontCustom) Then
+                            DTerminalFontsComboBox.SelectedItem = My.Settings.TerminalFontCustom
+                        Else
+                            DTerminalFontsComboBox.SelectedItem = ApplicationNameTags.Preferences.TerminalDefaultFontName
+                        End If
+                    Case 9
+                        DUseTerminalCustomFontCheckBox.Select()
+                        DTerminalFontsComboBox.SelectedItem = ApplicationNameTags.Preferences.TerminalFontOtherEntry
+                End Select
+            Catch ex As Exception
+            End Try
+        End If
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' Splits on every invalid path character and rejoins with the replacement R, so each such
+    ''' character becomes R. For example, "  a|b" gives "aRb". Leading whitespace is trimmed,
+    ''' trailing is kept. FileName must not be Nothing.
+    ''' </summary>
+    Private Function RemoveInvalidPathChars(FileName As String) As String
+        Return String.Join(ApplicationNameTags.Preferences.InvalidPathCharReplacement, FileName.TrimStart().Split(IO.Path.GetInvalidPathChars()))
+    End Function
+
+    ''' <summary>
+    ''' Only OK changes anything. The check box is ticked so the chosen path takes effect, and
+    ''' Cancel leaves both controls as they were.
+    ''' </summary>
+    Private Sub BrowseForFile(TheDialog As OpenFileDialog, TargetTextBox As TextBox, TargetCheckBox As CheckBox)
+        If TheDialog.ShowDialog() = DialogResult.OK Then
+            TargetTextBox.Text = TheDialog.FileName
+            TargetCheckBox.Checked = True
+        End If
+    End Sub
+
+#Region "Files"
+
+#Region "Copy"
+    Private Sub DCopyFilesTrustedCAsFromPuTTYCheckBoxClick(sender As Object, e As EventArgs)
+        My.Settings.CopyFilesUseTrustedHostCAsFromPuTTY =
+            DCopyFilesTrustedCAsFromPuTTYCheckBox.Checked
+        DCheckCopyFilesSetTrustedCAsFromPuTTY()
+    End Sub
+#End Region
+#Region "Terminal"
+
+#Region "Set Terminal Window Title"
+    Private Sub DSetTerminalWindowTitleCheckBoxChanged(sender As Object, e As EventArgs)
+        My.Settings.GeneralSetCustomPuTTYWindowTitle =
+            DSetTerminalWindowTitleCheckBox.Checked
+        DCheckSetTerminalWindowTitle()
+    End Sub
+    Private Sub DSetTerminalWindowTitleSearchLinkClick(sender As Object, e As EventArgs)
+        DSetTerminalWindowTitleTextBox.Text =
+            ApplicationNameTags.Preferences.TerminalWindowTitleExplainDefault
+    End Sub
+#End Region
+
+#End Region
+
+#End Region
+    Private Sub DCopyFilesIgnoreFromPuTTYCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        My.Settings.CopyFilesIgnoreUseTrustedHostCAsFromPuTTY =
+            DCopyFilesIgnoreFromPuTTYCheckBox.Checked
+        DCheckCopyFilesSetTrustedCAsFromPuTTY()
+    End Sub
+
+    ''' <summary>
+    ''' No setting is stored here. Only the control state is refreshed.
+    ''' </summary>
+    Private Sub DCopyFilesUseDefaultTrustedHostCAsPuTTYCheckBoxChanged(sender As Object, e As EventArgs)
+        DCheckCopyFilesSetTrustedCAsFromPuTTY()
+    End Sub
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class PreferencesForm
+    Inherits BaseForm
+
+    Friend WithEvents btnTerminalFont As System.Windows.Forms.Button
+    Friend WithEvents dlgOpenGlobalStartupCommandsFile As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents cbInstallDefaultCommands As System.Windows.Forms.CheckBox
+    Friend WithEvents cbUseInternalScriptEditor As System.Windows.Forms.CheckBox
+    Friend WithEvents gbExternalEditor As System.Windows.Forms.GroupBox
+    Friend WithEvents rbExternalEditorNotepad As System.Windows.Forms.RadioButton
+    Friend WithEvents rbExternalEditorOther As System.Windows.Forms.RadioButton
+    Friend WithEvents cbConfirmOnClose As System.Windows.Forms.CheckBox
+    Friend WithEvents gbOnStartup As System.Windows.Forms.GroupBox
+    Friend WithEvents rbStartupNewConnection As System.Windows.Forms.RadioButton
+    Friend WithEvents rbStartupPrevious As System.Windows.Forms.RadioButton
+    Friend WithEvents rbPreviousAlert As System.Windows.Forms.RadioButton
+    Friend WithEvents rbPreviousReconnect As System.Windows.Forms.RadioButton
+    Friend WithEvents cbRestoreWindowLayout As System.Windows.Forms.CheckBox
+    Friend WithEvents gbPrevious As System.Windows.Forms.GroupBox
+    Friend WithEvents dgGlobalDCAStrings As System.Windows.Forms.DataGridView
+    Friend WithEvents rbExternalEditorVS As System.Windows.Forms.RadioButton
+    Friend WithEvents cmbLanguage As System.Windows.Forms.ComboBox
+    Friend WithEvents btnBrowseGlobalStartupCommandsFile As System.Windows.Forms.Button
+    Friend WithEvents cmbTheme As System.Windows.Forms.ComboBox
+    Friend WithEvents cbRestoreWindowPositionAndSize As System.Windows.Forms.CheckBox
+    Friend WithEvents gbWindow As System.Windows.Forms.GroupBox
+    Friend WithEvents tabAdvanced As System.Windows.Forms.TabPage
+    Friend WithEvents cbSaveGlobalDCAStrings As System.Windows.Forms.CheckBox
+    Friend WithEvents dgCustomDCAChars As System.Windows.Forms.DataGridView
+    Friend WithEvents colDCAChar As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colDCANumChars As DataGridViewPasswordTextBoxColumn
+    Friend WithEvents colDCACharCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colDCACharPos As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cbUseCustomDCAChars As System.Windows.Forms.CheckBox
+    Friend WithEvents tbTrustedSHA1Fp As System.Windows.Forms.TextBox
+    Friend WithEvents cbTrustedSHA1Fp As System.Windows.Forms.CheckBox
+    Friend WithEvents tbTrustedSignerPublicKey As System.Windows.Forms.TextBox
+    Friend WithEvents cbTrustedSignerPublicKey As System.Windows.Forms.CheckBox
+    Friend WithEvents tbTrustedFilename As System.Windows.Forms.TextBox
+    Friend WithEvents cbTrustedFilename As System.Windows.Forms.CheckBox
+    Friend WithEvents tbTrustedSubject As System.Windows.Forms.TextBox
+    Friend WithEvents cbTrustedSubject As System.Windows.Forms.CheckBox
+    Friend WithEvents tbTrustedIssuer As System.Windows.Forms.TextBox
+    Friend WithEvents cbTrustedIssuer As System.Windows.Forms.CheckBox
+    Friend WithEvents btnDeleteTrustedInstaller As System.Windows.Forms.Button
+    Friend WithEvents btnAddTrustedInstaller As System.Windows.Forms.Button
+    Friend WithEvents btnBrowsePublicSigningKey As System.Windows.Forms.Button
+    Friend WithEvents btnBrowsePublicCodeSigningKey As System.Windows.Forms.Button
+    Friend WithEvents btnBrowseInstallLogFile As System.Windows.Forms.Button
+    Friend WithEvents dlgOpenPublicSigningKey As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents dlgOpenPublicCodeSigningKey As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents dlgOpenInstallLogFile As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents dlgOpenProgressDirectory As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents dlgOpenBackupDirectory As System.Windows.Forms.OpenFileDialog
+End Class

@@ -1,0 +1,4 @@
+Partial Class PreferencesForm
+    Inherits BaseForm
+
+End Class
