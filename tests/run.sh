@@ -1,0 +1,17 @@
+#!/usr/bin/env bash
+# Builds the program and its tests, then runs every test under Mono and Xvfb.
+# Prints xunit's summary and, last, the plain line "N passed, N failed"; exits non-zero on a failed build or test.
+set -uo pipefail
+cd "$(dirname "$0")/.."
+dotnet build tests/WinSSHTerm.Tests.vbproj -nologo -v:q || exit 1
+runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+result=$(mktemp)
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x900x24" mono "$runner" tests/bin/Debug/net48/WinSSHTerm.Tests.dll -noshadow -xml "$result"
+code=$?
+total=$(grep -o 'total="[0-9]*"' "$result" | head -1 | grep -o '[0-9]*')
+failed=$(grep -o 'failed="[0-9]*"' "$result" | head -1 | grep -o '[0-9]*')
+errors=$(grep -o 'errors="[0-9]*"' "$result" | head -1 | grep -o '[0-9]*')
+skipped=$(grep -o 'skipped="[0-9]*"' "$result" | head -1 | grep -o '[0-9]*')
+failed=$(( ${failed:-0} + ${errors:-0} ))
+echo "$(( ${total:-0} - failed - ${skipped:-0} )) passed, $failed failed"
+[ "$code" -eq 0 ] && [ "$failed" -eq 0 ] && [ "${total:-0}" -gt 0 ]
