@@ -54,12 +54,12 @@ Public Class ConvertKeyForm
         ofdCustomWinSCPPath.RestoreDirectory = True
 
         'Load Config
-        tbxInputKey.Text = D.Settings.ConvertKeyInputKeyPath.Trim()
-        tbxOutputKey.Text = D.Settings.ConvertKeyOutputKeyPath.Trim()
-        tbxKeyComment.Text = D.Settings.ConvertKeyKeyComment.Trim()
-        cbxChangePassphrase.Checked = D.Settings.ConvertKeyChangePassphrase
-        cbxEnableCustomWinSCPPath.Checked = D.Settings.ConvertKeyCustomPathWinSCPBinaryEnabled
-        tbxCustomWinSCPPath.Text = D.Settings.ConvertKeyCustomPathWinSCPBinary
+        tbxInputKey.Text = My.Settings.ConvertKeyInputKeyPath.Trim()
+        tbxOutputKey.Text = My.Settings.ConvertKeyOutputKeyPath.Trim()
+        tbxKeyComment.Text = My.Settings.ConvertKeyKeyComment.Trim()
+        cbxChangePassphrase.Checked = My.Settings.ConvertKeyChangePassphrase
+        cbxEnableCustomWinSCPPath.Checked = My.Settings.ConvertKeyCustomPathWinSCPBinaryEnabled
+        tbxCustomWinSCPPath.Text = My.Settings.ConvertKeyCustomPathWinSCPBinary
         UpdateCustomWinSCPPathControls()
 
         timer = New System.Timers.Timer(TimerIntervalMs)
@@ -76,20 +76,20 @@ Public Class ConvertKeyForm
     End Sub
 
     Private Sub SaveConfig()
-        D.Settings.ConvertKeyInputKeyPath = tbxInputKey.Text.Trim()
+        My.Settings.ConvertKeyInputKeyPath = tbxInputKey.Text.Trim()
 
-        D.Settings.ConvertKeyOutputKeyPath = tbxOutputKey.Text.Trim()
+        My.Settings.ConvertKeyOutputKeyPath = tbxOutputKey.Text.Trim()
 
-        D.Settings.ConvertKeyKeyComment = tbxKeyComment.Text.Trim()
+        My.Settings.ConvertKeyKeyComment = tbxKeyComment.Text.Trim()
 
-        D.Settings.ConvertKeyChangePassphrase = cbxChangePassphrase.Checked
+        My.Settings.ConvertKeyChangePassphrase = cbxChangePassphrase.Checked
 
-        D.Settings.ConvertKeyCustomPathWinSCPBinary = tbxCustomWinSCPPath.Text.Trim()
-        D.Settings.ConvertKeyCustomPathWinSCPBinaryEnabled = cbxEnableCustomWinSCPPath.Checked
+        My.Settings.ConvertKeyCustomPathWinSCPBinary = tbxCustomWinSCPPath.Text.Trim()
+        My.Settings.ConvertKeyCustomPathWinSCPBinaryEnabled = cbxEnableCustomWinSCPPath.Checked
         ' A blank custom path turns the option off, so conversion falls back to the WinSCP folder
         ' lookup.
-        If String.IsNullOrWhiteSpace(D.Settings.ConvertKeyCustomPathWinSCPBinary) Then
-            D.Settings.ConvertKeyCustomPathWinSCPBinaryEnabled = False
+        If String.IsNullOrWhiteSpace(My.Settings.ConvertKeyCustomPathWinSCPBinary) Then
+            My.Settings.ConvertKeyCustomPathWinSCPBinaryEnabled = False
         End If
     End Sub
 
@@ -103,20 +103,20 @@ Public Class ConvertKeyForm
         SaveConfig()
         Dim binaryPuTTYgenPath As String = ""
         Dim isOk As Boolean = False
-        If D.Settings.ConvertKeyCustomPathWinSCPBinaryEnabled Then
-            binaryPuTTYgenPath = D.Settings.ConvertKeyCustomPathWinSCPBinary.Trim()
+        If My.Settings.ConvertKeyCustomPathWinSCPBinaryEnabled Then
+            binaryPuTTYgenPath = My.Settings.ConvertKeyCustomPathWinSCPBinary.Trim()
             If IO.File.Exists(binaryPuTTYgenPath) Then
                 isOk = True
             End If
         Else
-            If D.Settings.CopyFilesCustomWinscpLocationEnabled = False Then
+            If My.Settings.CopyFilesCustomWinscpLocationEnabled = False Then
                 ' PuTTYgen is expected next to the WinSCP executable.
                 binaryPuTTYgenPath = IO.Path.GetDirectoryName(Info.General.WinSCPToolsPath) & "\puttygen.exe"
                 If IO.File.Exists(binaryPuTTYgenPath) Then
                     isOk = True
                 End If
             Else
-                binaryPuTTYgenPath = IO.Path.GetDirectoryName(D.Settings.CopyFilesCustomWinscpLocation) & "\puttygen.exe"
+                binaryPuTTYgenPath = IO.Path.GetDirectoryName(My.Settings.CopyFilesCustomWinscpLocation) & "\puttygen.exe"
                 If IO.File.Exists(binaryPuTTYgenPath) Then
                     isOk = True
                 End If

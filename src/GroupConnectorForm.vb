@@ -2,8 +2,8 @@ Imports System.ComponentModel
 Imports WinSSHTerm.Core
 
 Public Class GroupConnectorForm
-    Private conInfoPairs As List(Of ConInfoPair)
-    Private gCIL, gsCIL, aCIL, asCIL As BindingList(Of ConInfoPair)
+    Private conInfoPairs As List(Of ClusterModeForm.ConInfoPair)
+    Private gCIL, gsCIL, aCIL, asCIL As BindingList(Of ClusterModeForm.ConInfoPair)
 
     Protected Overrides ReadOnly Property CreateParams As CreateParams
         Get
@@ -23,11 +23,11 @@ Public Class GroupConnectorForm
     End Sub
 
     Private Sub GroupConnectorForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        conInfoPairs = New List(Of ConInfoPair)
+        conInfoPairs = New List(Of ClusterModeForm.ConInfoPair)
         For Each tn As TreeNode In Runtime.Windows.treeForm.tvConnections.Nodes
             If Tree.Node.GetNodeType(tn) = Tree.NodeType.connectionInfo Then
                 Dim ci As ConnectionInfo = TryCast(tn.Tag, ConnectionInfo)
-                Dim cip As New ConInfoPair
+                Dim cip As New ClusterModeForm.ConInfoPair
                 ' Ids are 1-based and follow traversal order across both top-level and nested
                 ' connections. For example, the third pair found gets id 3.
                 cip.id = Me.conInfoPairs.Count + 1
@@ -39,15 +39,15 @@ Public Class GroupConnectorForm
                 ' group. Every Add is paired with a RemoveAt, so each connection sees only its own
                 ' ancestors and never the path of a sibling group.
                 Dim nl As New List(Of String)
-                nl.Add(tn.Tag.EntireTree)
+                nl.Add(tn.Tag.Name)
                 Me.addGroupDownNodes(tn, nl)
                 nl.RemoveAt(nl.Count - 1)
             End If
         Next
 
         Me.lbxGroups.DataSource = Runtime.ConGroupsList
-        Me.lbxGroups.ValueMember = "name"
-        Me.lbxGroups.DisplayMember = "dN"
+        Me.lbxGroups.ValueMember = "GroupName"
+        Me.lbxGroups.DisplayMember = "GroupName"
         Me.lbxGroups.SelectionMode = SelectionMode.One
         Me.lbxGroups.HorizontalScrollbar = True
         ' Clearing the selection means no group counts as chosen until the user picks one. Load,
@@ -60,28 +60,28 @@ Public Class GroupConnectorForm
         Me.lbxConnections.SelectionMode = SelectionMode.MultiExtended
         Me.lbxConnections.HorizontalScrollbar = True
 
-        Me.gCIL = New BindingList(Of ConInfoPair)
+        Me.gCIL = New BindingList(Of ClusterModeForm.ConInfoPair)
         Me.lbxGeneral.DataSource = Me.gCIL
         Me.lbxGeneral.ValueMember = "name"
         Me.lbxGeneral.DisplayMember = "CIPName"
         Me.lbxGeneral.SelectionMode = SelectionMode.One
         Me.lbxGeneral.HorizontalScrollbar = True
 
-        Me.gsCIL = New BindingList(Of ConInfoPair)
+        Me.gsCIL = New BindingList(Of ClusterModeForm.ConInfoPair)
         Me.lbxAdmiral.DataSource = Me.gsCIL
         Me.lbxAdmiral.ValueMember = "name"
         Me.lbxAdmiral.DisplayMember = "CIPName"
         Me.lbxAdmiral.SelectionMode = SelectionMode.One
         Me.lbxAdmiral.HorizontalScrollbar = True
 
-        Me.aCIL = New BindingList(Of ConInfoPair)
+        Me.aCIL = New BindingList(Of ClusterModeForm.ConInfoPair)
         Me.lbxAdmiralSon.DataSource = Me.aCIL
         Me.lbxAdmiralSon.ValueMember = "name"
         Me.lbxAdmiralSon.DisplayMember = "CIPName"
         Me.lbxAdmiralSon.SelectionMode = SelectionMode.One
         Me.lbxAdmiralSon.HorizontalScrollbar = True
 
-        Me.asCIL = New BindingList(Of ConInfoPair)
+        Me.asCIL = New BindingList(Of ClusterModeForm.ConInfoPair)
         Me.lbxGeneralSon.DataSource = Me.asCIL
         Me.lbxGeneralSon.ValueMember = "name"
         Me.lbxGeneralSon.DisplayMember = "CIPName"
@@ -172,20 +172,20 @@ Public Class GroupConnectorForm
                 g.gsCIL.Clear()
                 g.aCIL.Clear()
                 g.asCIL.Clear()
-                For Each cv2 As ConInfoPair In Me.gCIL
+                For Each cv2 As ClusterModeForm.ConInfoPair In Me.gCIL
                     g.gCIL.Add(cv2)
                 Next
                 ' Save and load use the same cross-wiring between the form's lists and the group's
                 ' lists: asCIL goes to g.gsCIL, gsCIL to g.aCIL and aCIL to g.asCIL. loadGroup
                 ' reverses exactly this mapping, so changing one side without the other scrambles
                 ' the slots of saved groups.
-                For Each cv2 As ConInfoPair In Me.asCIL
+                For Each cv2 As ClusterModeForm.ConInfoPair In Me.asCIL
                     g.gsCIL.Add(cv2)
                 Next
-                For Each cv2 As ConInfoPair In Me.gsCIL
+                For Each cv2 As ClusterModeForm.ConInfoPair In Me.gsCIL
                     g.aCIL.Add(cv2)
                 Next
-                For Each cv2 As ConInfoPair In Me.aCIL
+                For Each cv2 As ClusterModeForm.ConInfoPair In Me.aCIL
                     g.asCIL.Add(cv2)
                 Next
                 Exit For
@@ -205,12 +205,12 @@ Public Class GroupConnectorForm
         Using f As New GroupConnectorNewGroupForm
             If f.ShowDialog() = DialogResult.OK Then
                 Dim g As New ConGroup
-                g.dN = f.getGroupName()
+                g.GroupName = f.getGroupName()
                 Dim exists As Boolean = False
                 For Each cg As ConGroup In Runtime.ConGroupsList
                     ' The new name is trimmed but the stored names are compared as they are,
                     ' case-sensitively. On a duplicate, nothing is added and no message is shown.
-                    If g.dN.Trim().Equals(cg.dN) Then exists = True : Exit For
+                    If g.GroupName.Trim().Equals(cg.GroupName) Then exists = True : Exit For
                 Next
                 If exists = False Then
                     Runtime.ConGroupsList.Add(g)
@@ -269,18 +269,18 @@ Public Class GroupConnectorForm
         For i As Integer = 0 To Me.lbxGroups.Items.Count - 1
             If Me.lbxGroups.GetSelected(i) Then
                 Dim g As ConGroup = TryCast(Me.lbxGroups.Items(i), ConGroup)
-                For Each cv As ConInfoPair In g.gCIL
+                For Each cv As ClusterModeForm.ConInfoPair In g.gCIL
                     Me.gCIL.Add(cv)
                 Next
                 ' Mirror of the mapping in btnSave_Click: g.gsCIL fills asCIL, g.aCIL fills gsCIL
                 ' and g.asCIL fills aCIL.
-                For Each cv As ConInfoPair In g.gsCIL
+                For Each cv As ClusterModeForm.ConInfoPair In g.gsCIL
                     Me.asCIL.Add(cv)
                 Next
-                For Each cv As ConInfoPair In g.aCIL
+                For Each cv As ClusterModeForm.ConInfoPair In g.aCIL
                     Me.gsCIL.Add(cv)
                 Next
-                For Each cv As ConInfoPair In g.asCIL
+                For Each cv As ClusterModeForm.ConInfoPair In g.asCIL
                     Me.aCIL.Add(cv)
                 Next
                 Exit For
@@ -292,17 +292,17 @@ Public Class GroupConnectorForm
     ''' Adds every selected connection in list order. Duplicates are not filtered, so adding the
     ''' same connection twice gives two entries.
     ''' </summary>
-    Private Sub moveListToList(ByRef list As BindingList(Of ConInfoPair))
+    Private Sub moveListToList(ByRef list As BindingList(Of ClusterModeForm.ConInfoPair))
         If Me.lbxConnections.Items.Count = 0 Then Exit Sub
         For i As Integer = 0 To Me.lbxConnections.Items.Count - 1
             If Me.lbxConnections.GetSelected(i) Then
-                Dim c As ConInfoPair = TryCast(Me.lbxConnections.Items(i), ConInfoPair)
+                Dim c As ClusterModeForm.ConInfoPair = TryCast(Me.lbxConnections.Items(i), ClusterModeForm.ConInfoPair)
                 list.Add(c)
             End If
         Next
     End Sub
 
-    Private Sub removeConInfoPair(ByRef list As ListBox, ByRef cl As BindingList(Of ConInfoPair))
+    Private Sub removeConInfoPair(ByRef list As ListBox, ByRef cl As BindingList(Of ClusterModeForm.ConInfoPair))
         ' With nothing selected, nothing is removed and the first item becomes selected. An empty
         ' list ends with SelectedIndex at -1.
         Dim oldFirstVisibleIndex As Integer = 0
@@ -320,7 +320,7 @@ Public Class GroupConnectorForm
         End If
     End Sub
 
-    Private Sub moveConInfoPair(ByRef list As ListBox, ByRef cl As BindingList(Of ConInfoPair), Optional up As Boolean = True)
+    Private Sub moveConInfoPair(ByRef list As ListBox, ByRef cl As BindingList(Of ClusterModeForm.ConInfoPair), Optional up As Boolean = True)
         If list.Items.Count = 0 Then Exit Sub
         ' With nothing selected, index 0 is treated as the selected item.
         Dim oldIndex As Integer = 0
@@ -340,7 +340,7 @@ Public Class GroupConnectorForm
         End If
         ' Swaps with the neighbour. At either end, newIndex equals oldIndex, so the swap changes
         ' nothing.
-        Dim tmp As ConInfoPair = cl.Item(oldIndex)
+        Dim tmp As ClusterModeForm.ConInfoPair = cl.Item(oldIndex)
         cl.Item(oldIndex) = cl.Item(newIndex)
         cl.Item(newIndex) = tmp
         list.SelectedIndex = newIndex
@@ -351,7 +351,7 @@ Public Class GroupConnectorForm
             If Tree.Node.GetNodeType(tnc) = Tree.NodeType.connectionInfo Then
                 If Not tnc.Tag Is Nothing Then
                     Dim ci As ConnectionInfo = TryCast(tnc.Tag, ConnectionInfo)
-                    Dim cip As New ConInfoPair
+                    Dim cip As New ClusterModeForm.ConInfoPair
                     cip.id = Me.conInfoPairs.Count + 1
                     cip.saveList(groupList, False)
                     cip.addConnectionName(ci.Name, False)
@@ -360,7 +360,7 @@ Public Class GroupConnectorForm
             ElseIf Tree.Node.GetNodeType(tnc) = Tree.NodeType.Group Then
                 ' Push this subgroup before recursing and pop it afterwards, keeping the path
                 ' stack balanced for the next sibling.
-                groupList.Add(tnc.Tag.EntireTree)
+                groupList.Add(tnc.Tag.Name)
                 Me.addGroupDownNodes(tnc, groupList)
                 groupList.RemoveAt(groupList.Count - 1)
             End If

@@ -11,6 +11,8 @@ Public Class HistoryForm : Inherits BaseForm
     Private Const MOUSE_OVER_THEADER As Integer = 16
 
     Private Const SIZE_HEIGTH_NODE_AREA As Integer = 145
+    ' Separators of the entry text: age - path/name; FOLDER_SIGN stands for the folder levels left out.
+    Private Const DASH As String = " - ", SLASH As String = "/", FOLDER_SIGN As String = "/.../"
 
 
     Private calledNodeList As Dictionary(Of Integer, String)
@@ -138,11 +140,11 @@ Public Class HistoryForm : Inherits BaseForm
                 ' node.
                 If currentIFC.Info.Parent IsNot Nothing Then
                     If currentIFC.Info.Parent.Parent IsNot Nothing Then
-                        If currentIFC.Info.Parent.Parent.FolderParent IsNot Nothing Then
-                            If currentIFC.Info.Parent.Parent.FolderParent.FolderParent IsNot Nothing Then
-                                itemtext = lastUsedText & DASH & currentIFC.Info.Parent.Parent.FolderParent.FolderParent.GetPathName & FOLDER_SIGN & currentIFC.Info.Parent.Name & SLASH & name
+                        If currentIFC.Info.Parent.Parent.Parent IsNot Nothing Then
+                            If currentIFC.Info.Parent.Parent.Parent.Parent IsNot Nothing Then
+                                itemtext = lastUsedText & DASH & currentIFC.Info.Parent.Parent.Parent.Parent.GetPathName & FOLDER_SIGN & currentIFC.Info.Parent.Name & SLASH & name
                             Else
-                                itemtext = lastUsedText & DASH & currentIFC.Info.Parent.Parent.FolderParent.GetPathName & FOLDER_SIGN & currentIFC.Info.Parent.Name & SLASH & name
+                                itemtext = lastUsedText & DASH & currentIFC.Info.Parent.Parent.Parent.GetPathName & FOLDER_SIGN & currentIFC.Info.Parent.Name & SLASH & name
                             End If
                         Else
                             itemtext = lastUsedText & DASH & currentIFC.Info.Parent.Parent.GetPathName & SLASH & currentIFC.Info.Parent.Name & SLASH & name
@@ -156,13 +158,13 @@ Public Class HistoryForm : Inherits BaseForm
 
 
                 ' The suffix is chosen from the window text. VNC gets no suffix.
-                If currentIFC.Protocol.ConnectionWindow.Text.ToString = SshPuttyConnectionWindow.NameSshPuTTyWindow Then
+                If currentIFC.Protocol.ConnectionWindow.Text.ToString = Language.strconnectionWindowNameTerminal Then
                     itemtext = itemtext & Language.ViaPuTTY
-                ElseIf currentIFC.Protocol.ConnectionWindow.Text.ToString = SftpFilemanagerConnectionWindow.NameSftpFilemanagerWindow Then
+                ElseIf currentIFC.Protocol.ConnectionWindow.Text.ToString = Language.strconnectionWindowNameSFTP Then
                     itemtext = itemtext & Language.ViaISC
-                ElseIf currentIFC.Protocol.ConnectionWindow.Text.ToString = RdpConnectionWindow.NameRdpWindow Then
+                ElseIf currentIFC.Protocol.ConnectionWindow.Text.ToString = Language.strconnectionWindowNameRDP Then
                     itemtext = itemtext & Language.ViaRDP
-                ElseIf currentIFC.Protocol.ConnectionWindow.Text.ToString = VncConnectionWindow.NameVncWindow Then
+                ElseIf currentIFC.Protocol.ConnectionWindow.Text.ToString = Language.strconnectionWindowNameEditor Then
                 End If
 
                 If Not currentIFC.ConnectedState Then

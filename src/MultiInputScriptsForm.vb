@@ -49,7 +49,7 @@ Public Class MultiInputScriptsForm
     Private Sub MultiInputScriptsForm_FormClosing() Handles Me.FormClosing
         'Save last Script
         My.Settings.MultiInputScriptsCurrentScript = Tools.Misc.ToBase64(tbxScript.Text)
-        cnc.getInstance.setMultiInputLocation()
+        My.Forms._MainForm.setMultiInputLocation()
         ' Clearing the search fires TextChanged, which rebinds the full list and re-enables the
         ' buttons.
         tbxSearch.Text = ""
@@ -189,12 +189,12 @@ Public Class MultiInputScriptsForm
             'Send lines
             For Each line As String In lines
                 If My.Settings.EnableVariablesGlobally Then
-                    cnc.getInstance.multiSendStringWithVariableReplace(line, True)
+                    My.Forms._MainForm.multiSendStringWithVariableReplace(line, True)
                 Else
                     ' Without variable replacement, each character is sent on its own to all
                     ' sessions.
                     For Each key As Char In line
-                        cnc.getInstance.multiSendChar(key, True, Nothing)
+                        My.Forms._MainForm.multiSendChar(key, True, Nothing)
                     Next
                 End If
             Next

@@ -1,5 +1,6 @@
 Imports WinSSHTerm.Core
 Imports WinSSHTerm.Core.Runtime.Windows
+Imports System.Windows.Forms.Control
 
 Public Class MyToolStripTextBox
     Inherits ToolStripTextBox

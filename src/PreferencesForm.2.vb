@@ -10,22 +10,22 @@ Partial Public Class PreferencesForm
     ''' <summary>
     ''' Closing here returns Cancel. This handler itself saves no settings.
     ''' </summary>
-    Private Sub CloseButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CloseButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
         Me.DialogResult = DialogResult.Cancel
         Me.Close()
     End Sub
 
 
-    Private Sub ApplicationSettingsButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ApplicationSettingsButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnApply.Click
         ApplicationSettings()
     End Sub
 
 
     Private Sub ColorSchemeSettingsButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        ColorSchemeSettings()
+        DBrowseCustomSchemeImportFileLocationButtonClick(sender, e)
     End Sub
 
-    Private Sub SyncConnCollButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SyncConnCollButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnTerminalResetSettings.Click
         Dim message As String = ConnCollSync.GetSaveFilesConnList()
         ' The sync only runs when the user confirms with OK. Cancel leaves the settings untouched.
         If PSTaskDialog.cTaskDialog.MessageBox(Me, My.Resources.Form_Main_Dlg_Sync_ConnCollection_SyncInSettingsTitle, My.Resources.Form_Main_Dlg_Sync_ConnCollection_SyncInSettingsMsg, My.Resources.Form_Main_Dlg_Sync_ConnCollection_syncInSettingsInfoMsg + message + My.Resources.Form_Main_Dlg_Sync_ConnCollection_syncInSettingsInfoMsg2 + WinSSHTerm.Core.Info.General.staticPuttySessionName + My.Resources.Form_Main_Dlg_Sync_ConnCollection_syncInSettingsInfoMsg3 + WinSSHTerm.Core.Info.General.staticPuttySessionName + My.Resources.Form_Main_Dlg_Sync_ConnCollection_syncInSettingsInfoMsg4, "", "", "", PSTaskDialog.eTaskDialogButtons.OKCancel, PSTaskDialog.eSysIcons.Warning, PSTaskDialog.eSysIcons.Information) = DialogResult.OK Then
@@ -50,8 +50,8 @@ Partial Public Class PreferencesForm
 
 
 #Region "Tools Button Clicks"
-    Private Sub PuttyLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        If PuttyToolsFileBrowser.ShowDialog() = DialogResult.OK Then
+    Private Sub PuttyLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnTerminalPuttyInstall.Click
+        If ofdTerminalPutty.ShowDialog() = DialogResult.OK Then
             Try
                 ' Replacing an existing tool needs confirmation, and it is refused while a process
                 ' with the same file name runs in the current session, because a running
@@ -70,7 +70,7 @@ Partial Public Class PreferencesForm
                 ' The cursor is reset on both the success path and the error path, so a failed
                 ' copy never leaves the wait cursor showing.
                 Me.Cursor = Cursors.WaitCursor
-                File.Copy(PuttyToolsFileBrowser.FileName, General.PuttyToolsPath)
+                File.Copy(ofdTerminalPutty.FileName, General.PuttyToolsPath)
                 Me.Cursor = Cursors.Default
             Catch ex As Exception
                 MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, My.Resources.Form_Preferences_LocateToolCopyErrorMsg & ex.Message, True)
@@ -82,8 +82,8 @@ Partial Public Class PreferencesForm
     End Sub
 
 
-    Private Sub PlinkLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        If PuttyPlinkToolsFileBrowser.ShowDialog() = DialogResult.OK Then
+    Private Sub PlinkLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnJumpServerPlinkInstall.Click
+        If ofdJumpServerPlink.ShowDialog() = DialogResult.OK Then
             Try
                 ' The process name is the file name without its extension, so any process with
                 ' that name in the current session blocks the replacement.
@@ -96,7 +96,7 @@ Partial Public Class PreferencesForm
                     If File.Exists(General.PuttyPlinkToolsPath) Then File.Delete(General.PuttyPlinkToolsPath)
                 End If
                 Me.Cursor = Cursors.WaitCursor
-                File.Copy(PuttyPlinkToolsFileBrowser.FileName, General.PuttyPlinkToolsPath)
+                File.Copy(ofdJumpServerPlink.FileName, General.PuttyPlinkToolsPath)
                 Me.Cursor = Cursors.Default
             Catch ex As Exception
                 MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, My.Resources.Form_Preferences_LocateToolCopyErrorMsg & ex.Message, True)
@@ -107,8 +107,8 @@ Partial Public Class PreferencesForm
     End Sub
 
 
-    Private Sub PageantLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        If PageantToolsFileBrowser.ShowDialog() = DialogResult.OK Then
+    Private Sub PageantLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPageantInstall.Click
+        If ofdPageant.ShowDialog() = DialogResult.OK Then
             Try
                 If File.Exists(General.PageantToolsPath) Then
                     If PSTaskDialog.cTaskDialog.MessageBox(Me, My.Application.Info.Title, My.Resources.Form_Preferences_LocateToolMsg, "", "", "", "", PSTaskDialog.eTaskDialogButtons.YesNo, PSTaskDialog.eSysIcons.Question, PSTaskDialog.eSysIcons.Information) = DialogResult.No Then Exit Sub
@@ -119,7 +119,7 @@ Partial Public Class PreferencesForm
                     File.Delete(General.PageantToolsPath)
                 End If
                 Me.Cursor = Cursors.WaitCursor
-                File.Copy(PageantToolsFileBrowser.FileName, General.PageantToolsPath)
+                File.Copy(ofdPageant.FileName, General.PageantToolsPath)
                 Me.Cursor = Cursors.Default
             Catch ex As Exception
                 MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, My.Resources.Form_Preferences_LocateToolCopyErrorMsg & ex.Message, True)
@@ -130,8 +130,8 @@ Partial Public Class PreferencesForm
     End Sub
 
 
-    Private Sub PuttygenLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        If PuttygenToolsFileBrowser.ShowDialog() = DialogResult.OK Then
+    Private Sub PuttygenLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPuttygenInstall.Click
+        If ofdPuttygenCustomLocation.ShowDialog() = DialogResult.OK Then
             Try
                 If File.Exists(General.PuttygenToolsPath) Then
                     If PSTaskDialog.cTaskDialog.MessageBox(Me, My.Application.Info.Title, My.Resources.Form_Preferences_LocateToolMsg, "", "", "", "", PSTaskDialog.eTaskDialogButtons.YesNo, PSTaskDialog.eSysIcons.Question, PSTaskDialog.eSysIcons.Information) = DialogResult.No Then Exit Sub
@@ -142,7 +142,7 @@ Partial Public Class PreferencesForm
                     File.Delete(General.PuttygenToolsPath)
                 End If
                 Me.Cursor = Cursors.WaitCursor
-                File.Copy(PuttygenToolsFileBrowser.FileName, General.PuttygenToolsPath)
+                File.Copy(ofdPuttygenCustomLocation.FileName, General.PuttygenToolsPath)
                 Me.Cursor = Cursors.Default
             Catch ex As Exception
                 MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, My.Resources.Form_Preferences_LocateToolCopyErrorMsg & ex.Message, True)
@@ -153,8 +153,8 @@ Partial Public Class PreferencesForm
     End Sub
 
 
-    Private Sub WinSCPLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        If WinSCPToolsFileBrowser.ShowDialog() = DialogResult.OK Then
+    Private Sub WinSCPLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnCopyFilesWinSCPInstall.Click
+        If ofdCopyFilesWinSCP.ShowDialog() = DialogResult.OK Then
             Try
                 ' The check looks for the executable, but the cleanup works on the whole
                 ' extraction folder.
@@ -177,7 +177,7 @@ Partial Public Class PreferencesForm
                 Me.Cursor = Cursors.WaitCursor
                 Dim path2Extract = General.ToolsPath & My.Resources._7z_PuTTY
                 Directory.CreateDirectory(path2Extract)
-                Dim za = ZipStorer.Open(WinSCPToolsFileBrowser.FileName, IO.FileAccess.Read)
+                Dim za = ZipStorer.Open(ofdCopyFilesWinSCP.FileName, IO.FileAccess.Read)
                 Dim dirZip As List(Of ZipStorer.ZipFileEntry) = za.ReadCentralDir()
                 Dim strExtractPath As String = My.Resources.strEmpty
                 For Each entry As ZipStorer.ZipFileEntry In dirZip
@@ -198,8 +198,8 @@ Partial Public Class PreferencesForm
     End Sub
 
 
-    Private Sub XServerLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        If XServerToolsFileBrowser.ShowDialog() = DialogResult.OK Then
+    Private Sub XServerLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnXServerInstall.Click
+        If ofdXServerVcxsrv.ShowDialog() = DialogResult.OK Then
             Try
                 If File.Exists(General.XServerToolsPath) Then
                     If PSTaskDialog.cTaskDialog.MessageBox(Me, My.Application.Info.Title, My.Resources.Form_Preferences_LocateToolMsg, "", "", "", "", PSTaskDialog.eTaskDialogButtons.YesNo, PSTaskDialog.eSysIcons.Question, PSTaskDialog.eSysIcons.Information) = DialogResult.No Then Exit Sub
@@ -216,7 +216,7 @@ Partial Public Class PreferencesForm
                 Me.Cursor = Cursors.WaitCursor
                 Dim path2Extract = General.ToolsPath
                 Directory.CreateDirectory(path2Extract)
-                Dim za = ZipStorer.Open(XServerToolsFileBrowser.FileName, IO.FileAccess.Read)
+                Dim za = ZipStorer.Open(ofdXServerVcxsrv.FileName, IO.FileAccess.Read)
                 Dim dirZip As List(Of ZipStorer.ZipFileEntry) = za.ReadCentralDir()
                 Dim strExtractPath As String = My.Resources.strEmpty
                 For Each entry As ZipStorer.ZipFileEntry In dirZip
@@ -245,15 +245,15 @@ Partial Public Class PreferencesForm
     ''' The display location and custom settings are saved first and only then is the server
     ''' started. The result of IsXServerRunning is ignored; it is called only to update the buttons.
     ''' </summary>
-    Private Sub XServerStartButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        My.Settings.TerminalXDisplayLocation = XDisplayLocationTextBox.Text
-        XServerCustomSettings()
+    Private Sub XServerStartButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnXServerStart.Click
+        My.Settings.TerminalXDisplayLocation = tbTerminalXDisplayLocation.Text
+        saveFormXServer()
         My.cnc.GetInstance().startXServer(True)
         IsXServerRunning()
     End Sub
 
 
-    Private Sub XServerStopButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub XServerStopButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnXServerStop.Click
         ' After stopping, the buttons are updated from the real process list rather than assumed.
         My.cnc.GetInstance().stopXServer()
         IsXServerRunning()
@@ -262,21 +262,21 @@ Partial Public Class PreferencesForm
 #End Region
 
 #Region "Pageant"
-    Private Sub PageantStartButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PageantStartButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPageantStart.Click
         ' The text box path is saved only when the custom path option is selected. Otherwise the
         ' stored custom location is kept.
-        If PageantToolsPathRadioButton.Checked Then My.Settings.PageantCustomLocation = PageantToolsTextBox.Text.Trim()
+        If cbxPageantCustomLocationEnabled.Checked Then My.Settings.PageantCustomLocation = tbxPageantCustomLocation.Text.Trim()
         ' This copies the key grid into the settings before the key agent starts, so keys edited
         ' without Apply are included.
         PageantListOfKeysFixLoss()
-        My.Settings.PageantCustomParams = PageantToolsOptionsTextBox.Text
-        My.Settings.PageantCustomParamsEnabled = PageantEnableCustomOptionsCheckBox.Checked
+        My.Settings.PageantCustomParams = txtboxPageantCustomParams.Text
+        My.Settings.PageantCustomParamsEnabled = cboPageantAppendCustomParamsEnabled.Checked
         My.cnc.GetInstance().startPageant(True)
         IsPageantRunning()
     End Sub
 
 
-    Private Sub PageantStopButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PageantStopButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPageantStop.Click
         My.cnc.GetInstance().stopPageant()
         IsPageantRunning()
     End Sub
@@ -284,9 +284,9 @@ Partial Public Class PreferencesForm
 #End Region
 
 #Region "Puttygen"
-    Private Sub PuttygenStartButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PuttygenStartButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPuttygenStart.Click
         ' As with the key agent, the custom location is only saved when its option is selected.
-        If PuttygenToolsPathRadioButton.Checked Then My.Settings.PuttygenCustomLocation = PuttygenToolsTextBox.Text.Trim()
+        If cbxPuttygenCustomLocationEnabled.Checked Then My.Settings.PuttygenCustomLocation = tbxPuttygenCustomLocation.Text.Trim()
         My.cnc.GetInstance().startPuttygen()
     End Sub
 
@@ -295,37 +295,37 @@ Partial Public Class PreferencesForm
 #Region "Download Button Click"
 
 
-    Private Sub PuttyDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PuttyDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnTerminalPuttyDownload.Click
         Misc.showDownloadLink(General.URLPuTTY)
     End Sub
 
 
-    Private Sub WoltermDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub WoltermDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnTerminalPuttyWstDownload.Click
         Misc.showDownloadLink(General.URLPuTTYWST)
     End Sub
 
 
-    Private Sub WinSCPDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub WinSCPDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnCopyFilesWinSCPDownload.Click
         Misc.showDownloadLink(General.URLWinSCP)
     End Sub
 
 
-    Private Sub XServerDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub XServerDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnXServerDownload.Click
         Misc.showDownloadLink(General.URLXServer)
     End Sub
 
 
-    Private Sub PageantDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PageantDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPageantDownload.Click
         Misc.showDownloadLink(General.URLPageant)
     End Sub
 
 
-    Private Sub PuttygenDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PuttygenDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPuttygenDownload.Click
         Misc.showDownloadLink(General.URLPuttygen)
     End Sub
 
 
-    Private Sub PlinkDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PlinkDownloadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnJumpServerPlinkDownload.Click
         Misc.showDownloadLink(General.URLPlink)
     End Sub
 
@@ -348,12 +348,12 @@ Partial Public Class PreferencesForm
     End Sub
 
 
-    Private Sub CopyFilesEnableCustomOptionsCheckBoxCheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CopyFilesEnableCustomOptionsCheckBoxCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboCopyFilesAppendCustomParams.CheckedChanged
         ' Unlike the other option check boxes, this one writes its settings immediately on every
         ' change.
-        My.Settings.CopyFilesCustomParamsEnabled = CopyFilesEnableCustomOptionsCheckBox.Checked
-        My.Settings.CopyFilesCustomParams = CopyFilesCustomParamsTextBox.Text
-        CopyFilesCustomParamsChanged()
+        My.Settings.CopyFilesCustomParamsEnabled = cboCopyFilesAppendCustomParams.Checked
+        My.Settings.CopyFilesCustomParams = txtboxCopyFilesCustomParams.Text
+        DCheckCopyFilesSetTrustedCAsFromPuTTY()
     End Sub
 
 
@@ -367,7 +367,7 @@ Partial Public Class PreferencesForm
     End Sub
 
 
-    Private Sub PageantEnableCustomOptionsCheckBoxCheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PageantEnableCustomOptionsCheckBoxCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboPageantAppendCustomParamsEnabled.CheckedChanged
         UpdateToolsCustomOptions()
     End Sub
 
@@ -378,9 +378,9 @@ Partial Public Class PreferencesForm
 
 
     Private Sub CopyFilesLocateButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        If CopyFilesToolsFileBrowser.ShowDialog() = DialogResult.OK Then
+        If ofdCopyFilesCustomLocation.ShowDialog() = DialogResult.OK Then
             Try
-                CopyFilesPathTextBox.Text = CopyFilesToolsFileBrowser.FileName
+                tbxCopyFilesWinscpCustomLocation.Text = ofdCopyFilesCustomLocation.FileName
             Catch ex As Exception
                 MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, My.Resources.Form_Preferences_LocateToolCopyErrorMsg & ex.Message, True)
             End Try
@@ -447,18 +447,18 @@ Partial Public Class PreferencesForm
     End Sub
 
 
-    Private Sub PrivKeyListAddKeyDialogClick(ByVal sender As Object, ByVal e As EventArgs)
-        If PrivKeyFileBrowser.ShowDialog() = DialogResult.OK Then
+    Private Sub PrivKeyListAddKeyDialogClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPageantAddKey.Click
+        If ofdPageantPrivKey.ShowDialog() = DialogResult.OK Then
             Try
                 Dim newRow As New DataGridViewRow()
                 Dim newCell As New DataGridViewTextBoxCell()
                 ' Misc decides whether the stored path is relative or absolute. The grid keeps
                 ' exactly what it returns.
-                newCell.Value = Misc.getRelativeOrAbsolutePath(PrivKeyFileBrowser.FileName)
+                newCell.Value = Misc.getRelativeOrAbsolutePath(ofdPageantPrivKey.FileName)
                 newRow.Cells.Add(newCell)
                 ' The same file can be added more than once. Duplicates are only removed when the
                 ' keys are saved in PageantListOfKeysFixLoss.
-                PrivKeyList.Rows.Add(newRow)
+                dgvPageantPrivKeys.Rows.Add(newRow)
             Catch ex As Exception
                 MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, My.Resources.Form_Preferences_AddCredentialErrorMsg & ex.Message, True)
             End Try
@@ -467,7 +467,7 @@ Partial Public Class PreferencesForm
 
 #Region "QuoteMe"
     Private Sub PuttyLocationQuoteMeClick(ByVal sender As Object, ByVal e As EventArgs)
-        PuttyToolsTextBox.Text = QuoteMe(PuttyToolsTextBox.Text)
+        tbxTerminalPuttyCustomLocation.Text = QuoteMe(tbxTerminalPuttyCustomLocation.Text)
     End Sub
 
     Private Sub WoltermLocationQuoteMeClick(ByVal sender As Object, ByVal e As EventArgs)
@@ -475,45 +475,45 @@ Partial Public Class PreferencesForm
     End Sub
 
     Private Sub WinSCPLocationQuoteMeClick(ByVal sender As Object, ByVal e As EventArgs)
-        WinSCPToolsTextBox.Text = QuoteMe(WinSCPToolsTextBox.Text)
+        tbxCopyFilesWinscpCustomLocation.Text = QuoteMe(tbxCopyFilesWinscpCustomLocation.Text)
     End Sub
 
     Private Sub PageantLocationQuoteMeClick(ByVal sender As Object, ByVal e As EventArgs)
-        PageantToolsTextBox.Text = QuoteMe(PageantToolsTextBox.Text)
+        tbxPageantCustomLocation.Text = QuoteMe(tbxPageantCustomLocation.Text)
     End Sub
 
     Private Sub PuttygenLocationQuoteMeClick(ByVal sender As Object, ByVal e As EventArgs)
-        PuttygenToolsTextBox.Text = QuoteMe(PuttygenToolsTextBox.Text)
+        tbxPuttygenCustomLocation.Text = QuoteMe(tbxPuttygenCustomLocation.Text)
     End Sub
 
     Private Sub PlinkLocationQuoteMeClick(ByVal sender As Object, ByVal e As EventArgs)
-        PlinkToolsTextBox.Text = QuoteMe(PlinkToolsTextBox.Text)
+        tbxJumpServerPlinkCustomLocation.Text = QuoteMe(tbxJumpServerPlinkCustomLocation.Text)
     End Sub
 #End Region
 
 #Region "Custom Location"
-    Private Sub PuttyCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        BrowseCustomLocation(PuttyCustomLocationFileBrowser, PuttyToolsTextBox, PuttyToolsPathRadioButton)
+    Private Sub PuttyCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnTerminalPuttyCustomLocation.Click
+        BrowseForFile(ofdTerminalPuttyCustomLocation, tbxTerminalPuttyCustomLocation, cbxTerminalPuttyCustomLocationEnabled)
     End Sub
 
     Private Sub WoltermCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        BrowseCustomLocation(WoltermCustomLocationFileBrowser, WoltermToolsTextBox, WoltermToolsPathRadioButton)
+        BrowseForFile(WoltermCustomLocationFileBrowser, WoltermToolsTextBox, WoltermToolsPathRadioButton)
     End Sub
 
-    Private Sub WinSCPCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        BrowseCustomLocation(WinSCPCustomLocationFileBrowser, WinSCPToolsTextBox, WinSCPToolsPathRadioButton)
+    Private Sub WinSCPCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnCopyFilesCustomLocation.Click
+        BrowseForFile(ofdCopyFilesCustomLocation, tbxCopyFilesWinscpCustomLocation, cbxCopyFilesCustomLocationEnabled)
     End Sub
 
-    Private Sub PageantCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        BrowseCustomLocation(PageantCustomLocationFileBrowser, PageantToolsTextBox, PageantToolsPathRadioButton)
+    Private Sub PageantCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPageantCustomLocation.Click
+        BrowseForFile(ofdPageantCustomLocation, tbxPageantCustomLocation, cbxPageantCustomLocationEnabled)
     End Sub
 
-    Private Sub PuttygenCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        BrowseCustomLocation(PuttygenToolsFileBrowser, PuttygenToolsTextBox, PuttygenToolsPathRadioButton)
+    Private Sub PuttygenCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnPuttygenCustomLocation.Click
+        BrowseForFile(ofdPuttygenCustomLocation, tbxPuttygenCustomLocation, cbxPuttygenCustomLocationEnabled)
     End Sub
 
-    Private Sub PlinkCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        BrowseCustomLocation(PlinkCustomLocationFileBrowser, PlinkToolsTextBox, PlinkToolsPathRadioButton)
+    Private Sub PlinkCustomLocationButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnJumpServerPlinkCustomLocation.Click
+        BrowseForFile(ofdJumpServerPlinkCustomLocation, tbxJumpServerPlinkCustomLocation, cbxJumpServerPlinkCustomLocationEnabled)
     End Sub
 #End Region
 
@@ -521,18 +521,18 @@ Partial Public Class PreferencesForm
     ''' This resets only the arguments and the location choice. Other X server fields keep their
     ''' values.
     ''' </summary>
-    Private Sub DefaultXServerSettingsClick(ByVal sender As Object, ByVal e As EventArgs)
-        XServerOptionsTextBox.Text = General.XServerDefaultArguments
-        XServerLocationPuttyRadioButton.Checked = True
+    Private Sub DefaultXServerSettingsClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnXServerSetDefaultArguments.Click
+        tbxXServerArguments.Text = General.XServerDefaultArguments
+        cbxXServerUseXDisplayLocationFromTerminal.Checked = True
     End Sub
 
-    Private Sub PreferencesSharedConsDlOptsFormClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PreferencesSharedConsDlOptsFormClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnConnectionsDownloadOptions.Click
         Using sharedConsForm As New PreferencesSharedConsDlOptsForm()
             sharedConsForm.ShowDialog()
         End Using
     End Sub
 
-    Private Sub ConfigureCASToolTipFormClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ConfigureCASToolTipFormClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnTerminalConfigureHostCas.Click
         Using configureHostCasForm As New PreferencesConfigureHostCasForm()
             configureHostCasForm.ShowDialog()
         End Using
@@ -547,7 +547,7 @@ Partial Public Class PreferencesForm
         'This is for when you don't click on apply, so that a currently edited cell does not get lost
         Dim keys As New Dictionary(Of String, String)
         Dim iCount As Integer = 0
-        For Each row As DataGridViewRow In PrivKeyList.Rows
+        For Each row As DataGridViewRow In dgvPageantPrivKeys.Rows
             ' The emptiness test trims, but the stored key does not. For example, " a.ppk" and
             ' "a.ppk" are both kept as separate keys.
             If Not String.IsNullOrEmpty(CStr(row.Cells(0).Value)) AndAlso Not String.IsNullOrEmpty(row.Cells(0).Value.ToString().Trim()) AndAlso Not keys.ContainsKey(CStr(row.Cells(0).Value)) Then
@@ -586,10 +586,10 @@ Partial Public Class PreferencesForm
     ''' </summary>
     Private Function PuttyLocateTextBoxTextChanged() As Boolean
         If File.Exists(General.PuttyToolsPath) Then
-            PuttyLocateTextBox.Text = My.Resources.Found
+            lblTerminalPuttyExecState.Text = My.Resources.Found
             Return True
         Else
-            PuttyLocateTextBox.Text = My.Resources.NotFound
+            lblTerminalPuttyExecState.Text = My.Resources.NotFound
             Return False
         End If
     End Function
@@ -597,19 +597,19 @@ Partial Public Class PreferencesForm
 
     Private Sub PuttyPlinkTextBoxTextChanged()
         If File.Exists(General.PuttyPlinkToolsPath) Then
-            PlinkLocateTextBox.Text = My.Resources.Found
+            lblJumpServerPuttyExecState.Text = My.Resources.Found
             Return
         End If
-        PlinkLocateTextBox.Text = My.Resources.NotFound
+        lblJumpServerPuttyExecState.Text = My.Resources.NotFound
     End Sub
 
 
     Private Function WinSCPTextBoxTextChanged() As Boolean
         If File.Exists(General.WinSCPToolsPath) Then
-            WinSCPLocateTextBox.Text = My.Resources.Found
+            lblCopyFilesWinSCPState.Text = My.Resources.Found
             Return True
         Else
-            WinSCPLocateTextBox.Text = My.Resources.NotFound
+            lblCopyFilesWinSCPState.Text = My.Resources.NotFound
             Return False
         End If
     End Function
@@ -639,10 +639,10 @@ Partial Public Class PreferencesForm
 
     Private Function XServerTextBoxTextChanged() As Boolean
         If File.Exists(General.XServerToolsPath) Then
-            XServerLocateTextBox.Text = My.Resources.Found
+            lblXServerExecState.Text = My.Resources.Found
             Return True
         Else
-            XServerLocateTextBox.Text = My.Resources.NotFound
+            lblXServerExecState.Text = My.Resources.NotFound
             Return False
         End If
     End Function
@@ -650,10 +650,10 @@ Partial Public Class PreferencesForm
 
     Private Function PageantTextBoxTextChanged() As Boolean
         If File.Exists(General.PageantToolsPath) Then
-            PageantLocateTextBox.Text = My.Resources.Found
+            lblPageantExecState.Text = My.Resources.Found
             Return True
         Else
-            PageantLocateTextBox.Text = My.Resources.NotFound
+            lblPageantExecState.Text = My.Resources.NotFound
             Return False
         End If
     End Function
@@ -661,10 +661,10 @@ Partial Public Class PreferencesForm
 
     Private Function PuttygenTextBoxTextChanged() As Boolean
         If File.Exists(General.PuttygenToolsPath) Then
-            PuttygenLocateTextBox.Text = My.Resources.Found
+            lblPuttygenExecState.Text = My.Resources.Found
             Return True
         Else
-            PuttygenLocateTextBox.Text = My.Resources.NotFound
+            lblPuttygenExecState.Text = My.Resources.NotFound
             Return False
         End If
     End Function
@@ -676,13 +676,13 @@ Partial Public Class PreferencesForm
     ''' </summary>
     Private Function IsXServerRunning() As Boolean
         If Misc.getProcsOfCurrentSessionByName(Path.GetFileNameWithoutExtension(General.XServerToolsPath)).Count = 0 Then
-            XServerStartButton.Enabled = True
-            XServerStopButton.Enabled = False
+            btnXServerStart.Enabled = True
+            btnXServerStop.Enabled = False
             Return False
         End If
 
-        XServerStartButton.Enabled = False
-        XServerStopButton.Enabled = True
+        btnXServerStart.Enabled = False
+        btnXServerStop.Enabled = True
         Return True
     End Function
 
@@ -693,13 +693,13 @@ Partial Public Class PreferencesForm
     ''' </summary>
     Private Function IsPageantRunning() As Boolean
         If Misc.getProcsOfCurrentSessionByName(Path.GetFileNameWithoutExtension(General.PageantToolsPath)).Count = 0 Then
-            PageantStartButton.Enabled = True
-            PageantStopButton.Enabled = False
+            btnPageantStart.Enabled = True
+            btnPageantStop.Enabled = False
             Return False
         End If
 
-        PageantStartButton.Enabled = False
-        PageantStopButton.Enabled = True
+        btnPageantStart.Enabled = False
+        btnPageantStop.Enabled = True
         Return True
     End Function
 

@@ -8,22 +8,22 @@ Partial Public Class PreferencesForm
     ''' call this. Returns True when the trusted-CA text box and button are shown.
     ''' </summary>
     Private Function DCheckCopyFilesSetTrustedCAsFromPuTTY() As Boolean
-        DCopyFilesIgnoreFromPuTTYTextBox.Text =
-            Tools.Misc.getFullWinSCPParams(DCopyFilesTrustedCAsFromPuTTYTextBox.Text)
+        txtboxCopyFilesAllParams.Text =
+            Tools.Misc.getFullWinSCPParams(txtboxCopyFilesCustomParams.Text)
         ' A checked ignore box locks the trusted-CA check box, so it cannot be changed while PuTTY
         ' values are ignored.
-        If DCopyFilesIgnoreFromPuTTYCheckBox.Checked = True Then
-            DCopyFilesTrustedCAsFromPuTTYCheckBox.Enabled = False
+        If cboCopyFilesIgnoreUseTrustedHostCAsFromPuTTY.Checked = True Then
+            cboCopyFilesUseTrustedHostCAsFromPuTTY.Enabled = False
         Else
-            DCopyFilesTrustedCAsFromPuTTYCheckBox.Enabled = True
+            cboCopyFilesUseTrustedHostCAsFromPuTTY.Enabled = True
         End If
-        If DCopyFilesUseDefaultTrustedHostCAsPuTTYCheckBox.Checked = True Then
-            DCopyFilesTrustedCAsFromPuTTYTextBox.Show()
-            DCopyFilesTrustedCAsFromPuTTYButton.Show()
+        If cboCopyFilesAppendCustomParams.Checked = True Then
+            txtboxCopyFilesCustomParams.Show()
+            btnCopyFilesSetDefaultParameters.Show()
             Return True
         Else
-            DCopyFilesTrustedCAsFromPuTTYTextBox.Hide()
-            DCopyFilesTrustedCAsFromPuTTYButton.Hide()
+            txtboxCopyFilesCustomParams.Hide()
+            btnCopyFilesSetDefaultParameters.Hide()
             Return False
         End If
     End Function
@@ -51,19 +51,19 @@ Partial Public Class PreferencesForm
     ''' The title text box and the search link are always enabled or disabled together.
     ''' </summary>
     Private Function DCheckSetTerminalWindowTitle() As Boolean
-        If DSetTerminalWindowTitleCheckBox.Checked = False Then
-            DSetTerminalWindowTitleTextBox.Enabled = False
-            DSetTerminalWindowTitleSearchLink.Enabled = False
+        If cbxGeneralSetCustomPuttyWinTitle.Checked = False Then
+            tbxGeneralCustomPuTTYWinTitle.Enabled = False
+            btnGeneralSetDefaultCustomPuTTYWindowTitle.Enabled = False
         Else
-            DSetTerminalWindowTitleTextBox.Enabled = True
-            DSetTerminalWindowTitleSearchLink.Enabled = True
+            tbxGeneralCustomPuTTYWinTitle.Enabled = True
+            btnGeneralSetDefaultCustomPuTTYWindowTitle.Enabled = True
         End If
     End Function
-    Private Sub DCheckUseTerminalCustomFont()
-        If DUseTerminalCustomFontCheckBox.Checked = True Then
-            DTerminalFontsComboBox.Enabled = True
+    Private Sub DCheckUseTerminalCustomFont() Handles rbTerminalFontCustom.CheckedChanged
+        If rbTerminalFontCustom.Checked = True Then
+            lbTerminalFontCustom.Enabled = True
         Else
-            DTerminalFontsComboBox.Enabled = False
+            lbTerminalFontCustom.Enabled = False
         End If
     End Sub
     ''' <summary>
@@ -92,12 +92,12 @@ Partial Public Class PreferencesForm
     ''' and show strings in step with it.
     ''' </summary>
     Private Function DCheckShowCredentialPassword() As Boolean
-        If DShowCredentialPasswordTest.UseSystemPasswordChar Then
-            DShowCredentialPasswordTest.UseSystemPasswordChar = False
-            DShowCredentialPasswordLabel.Text = ApplicationNameTags.Preferences.CredentialHidePasswordString
+        If txtboxConnectionsMP.UseSystemPasswordChar Then
+            txtboxConnectionsMP.UseSystemPasswordChar = False
+            btnConnectionsShowMP.Text = ApplicationNameTags.Preferences.CredentialHidePasswordString
         Else
-            DShowCredentialPasswordTest.UseSystemPasswordChar = True
-            DShowCredentialPasswordLabel.Text = ApplicationNameTags.Preferences.CredentialShowPasswordString
+            txtboxConnectionsMP.UseSystemPasswordChar = True
+            btnConnectionsShowMP.Text = ApplicationNameTags.Preferences.CredentialShowPasswordString
         End If
     End Function
 
@@ -113,16 +113,16 @@ Partial Public Class PreferencesForm
         End If
     End Function
 
-    Private Sub DShowCredentialPasswordCheckBoxChanged(sender As Object, e As EventArgs)
+    Private Sub DShowCredentialPasswordCheckBoxChanged(sender As Object, e As EventArgs) Handles btnConnectionsShowMP.Click
         DCheckShowCredentialPassword()
     End Sub
 
-    Private Sub DUseDefaultPuTTYAuthenticationKeyFileButtonClick(sender As Object, e As EventArgs)
-        DCopyFilesTrustedCAsFromPuTTYTextBox.Text =
+    Private Sub DUseDefaultPuTTYAuthenticationKeyFileButtonClick(sender As Object, e As EventArgs) Handles btnCopyFilesSetDefaultParameters.Click
+        txtboxCopyFilesCustomParams.Text =
             ApplicationNameTags.Preferences.SpecifyDefaultKeyFilePuTTY
     End Sub
 
-    Private Sub DBrowseCustomSchemeImportFileLocationButtonClick(sender As Object, e As EventArgs)
+    Private Sub DBrowseCustomSchemeImportFileLocationButtonClick(sender As Object, e As EventArgs) Handles btnTerminalColorScheme.Click
         Using TheDialog As New PreferencesColorSchemesForm
             TheDialog.ShowDialog()
             ' Runs whatever the dialog returns, so the theme list is rebuilt even after Cancel.
@@ -135,19 +135,19 @@ Partial Public Class PreferencesForm
     ''' least five entries or the indexing below throws.
     ''' </summary>
     Private Sub UpdateTerminalColorCombo()
-        DTerminalThemeComboBox.Items.Clear()
-        DTerminalThemeComboBox.Items.Add(ApplicationNameTags.Preferences.ColorExistingCustomName)
-        DTerminalThemeComboBox.Items.Add(ApplicationNameTags.Preferences.ColorImportedCustomSchemeName)
-        DTerminalThemeComboBox.Items.Add(Core.Runtime.ColorSchemeNamesList(0).Name)
-        DTerminalThemeComboBox.Items.Add(Core.Runtime.ColorSchemeNamesList(1).Name)
-        DTerminalThemeComboBox.Items.Add(Core.Runtime.ColorSchemeNamesList(2).Name)
-        DTerminalThemeComboBox.Items.Add(Core.Runtime.ColorSchemeNamesList(3).Name)
-        DTerminalThemeComboBox.Items.Add(Core.Runtime.ColorSchemeNamesList(4).Name)
+        lbxTerminalColorSchemes.Items.Clear()
+        lbxTerminalColorSchemes.Items.Add(ApplicationNameTags.Preferences.ColorExistingCustomName)
+        lbxTerminalColorSchemes.Items.Add(ApplicationNameTags.Preferences.ColorImportedCustomSchemeName)
+        lbxTerminalColorSchemes.Items.Add(Core.Runtime.ColorSchemeNamesList(0).Name)
+        lbxTerminalColorSchemes.Items.Add(Core.Runtime.ColorSchemeNamesList(1).Name)
+        lbxTerminalColorSchemes.Items.Add(Core.Runtime.ColorSchemeNamesList(2).Name)
+        lbxTerminalColorSchemes.Items.Add(Core.Runtime.ColorSchemeNamesList(3).Name)
+        lbxTerminalColorSchemes.Items.Add(Core.Runtime.ColorSchemeNamesList(4).Name)
     End Sub
 #End Region
 
 #Region "Set Terminal Custom Font"
-    Private Sub DTerminalCustomFontCustomChosenRadioButtonChanged(sender As Object, e As EventArgs)
+    Private Sub DTerminalCustomFontCustomChosenRadioButtonChanged(sender As Object, e As EventArgs) Handles rbTerminalFontCustom.CheckedChanged
         ' The scan runs only while the list holds just the placeholder text. Fonts are then
         ' enumerated once, and later toggles reuse the filled list.
         If Core.Runtime.MonospacedSystemFontsList.Count = 1 And Core.Runtime.MonospacedSystemFontsList(0) = Core.Info.General.preferencesTerminalEmptyFontsListDefaultText Then
@@ -176,27 +176,27 @@ Partial Public Class PreferencesForm
                 Core.Runtime.MonospacedSystemFontsList.Add(ApplicationNameTags.Preferences.TerminalFontOtherEntry)
                 ' Clearing DataSource first forces a rebind. Assigning the same list instance
                 ' again would not refresh the items.
-                DTerminalFontsComboBox.DataSource = Nothing
-                DTerminalFontsComboBox.DataSource = Core.Runtime.MonospacedSystemFontsList
+                lbTerminalFontCustom.DataSource = Nothing
+                lbTerminalFontCustom.DataSource = Core.Runtime.MonospacedSystemFontsList
                 ' 0 keeps the default font check box and still preselects any saved custom name. 1
                 ' selects the saved name, or the default font name when none is saved. 9 selects
                 ' the other entry. Any other value leaves the selection untouched.
                 Select Case My.Settings.TerminalFont
                     Case 0
-                        DUseTerminalDefaultFontCheckBox.Select()
+                        rbTerminalFontConsolas.Select()
                         If Not String.IsNullOrWhiteSpace(My.Settings.TerminalFontCustom) Then
-                            DTerminalFontsComboBox.SelectedItem = My.Settings.TerminalFontCustom
+                            lbTerminalFontCustom.SelectedItem = My.Settings.TerminalFontCustom
                         End If
                     Case 1
-                        DUseTerminalCustomFontCheckBox.Select()
+                        rbTerminalFontCustom.Select()
                         If Not String.IsNullOrWhiteSpace(My.Settings.TerminalFontCustom) Then
-                            DTerminalFontsComboBox.SelectedItem = My.Settings.TerminalFontCustom
+                            lbTerminalFontCustom.SelectedItem = My.Settings.TerminalFontCustom
                         Else
-                            DTerminalFontsComboBox.SelectedItem = ApplicationNameTags.Preferences.TerminalDefaultFontName
+                            lbTerminalFontCustom.SelectedItem = ApplicationNameTags.Preferences.TerminalDefaultFontName
                         End If
                     Case 9
-                        DUseTerminalCustomFontCheckBox.Select()
-                        DTerminalFontsComboBox.SelectedItem = ApplicationNameTags.Preferences.TerminalFontOtherEntry
+                        rbTerminalFontCustom.Select()
+                        lbTerminalFontCustom.SelectedItem = ApplicationNameTags.Preferences.TerminalFontOtherEntry
                 End Select
             Catch ex As Exception
             End Try
@@ -227,22 +227,22 @@ Partial Public Class PreferencesForm
 #Region "Files"
 
 #Region "Copy"
-    Private Sub DCopyFilesTrustedCAsFromPuTTYCheckBoxClick(sender As Object, e As EventArgs)
+    Private Sub DCopyFilesTrustedCAsFromPuTTYCheckBoxClick(sender As Object, e As EventArgs) Handles cboCopyFilesUseTrustedHostCAsFromPuTTY.Click
         My.Settings.CopyFilesUseTrustedHostCAsFromPuTTY =
-            DCopyFilesTrustedCAsFromPuTTYCheckBox.Checked
+            cboCopyFilesUseTrustedHostCAsFromPuTTY.Checked
         DCheckCopyFilesSetTrustedCAsFromPuTTY()
     End Sub
 #End Region
 #Region "Terminal"
 
 #Region "Set Terminal Window Title"
-    Private Sub DSetTerminalWindowTitleCheckBoxChanged(sender As Object, e As EventArgs)
+    Private Sub DSetTerminalWindowTitleCheckBoxChanged(sender As Object, e As EventArgs) Handles cbxGeneralSetCustomPuttyWinTitle.CheckedChanged
         My.Settings.GeneralSetCustomPuTTYWindowTitle =
-            DSetTerminalWindowTitleCheckBox.Checked
+            cbxGeneralSetCustomPuttyWinTitle.Checked
         DCheckSetTerminalWindowTitle()
     End Sub
-    Private Sub DSetTerminalWindowTitleSearchLinkClick(sender As Object, e As EventArgs)
-        DSetTerminalWindowTitleTextBox.Text =
+    Private Sub DSetTerminalWindowTitleSearchLinkClick(sender As Object, e As EventArgs) Handles btnGeneralSetDefaultCustomPuTTYWindowTitle.Click
+        tbxGeneralCustomPuTTYWinTitle.Text =
             ApplicationNameTags.Preferences.TerminalWindowTitleExplainDefault
     End Sub
 #End Region
@@ -250,9 +250,9 @@ Partial Public Class PreferencesForm
 #End Region
 
 #End Region
-    Private Sub DCopyFilesIgnoreFromPuTTYCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DCopyFilesIgnoreFromPuTTYCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCopyFilesIgnoreUseTrustedHostCAsFromPuTTY.CheckedChanged
         My.Settings.CopyFilesIgnoreUseTrustedHostCAsFromPuTTY =
-            DCopyFilesIgnoreFromPuTTYCheckBox.Checked
+            cboCopyFilesIgnoreUseTrustedHostCAsFromPuTTY.Checked
         DCheckCopyFilesSetTrustedCAsFromPuTTY()
     End Sub
 

@@ -17,7 +17,7 @@ Partial Class PreferencesForm
             btnGeneralCheckForUpdatesNow.Visible = False
             lblGeneralUpdateInfo.Visible = False
             btnCopyFilesWinscpDownload.Visible = False
-            btnXServerVcxsrvDownload.Visible = False
+            btnXServerDownload.Visible = False
         End If
         Me.DoubleBuffered = True
         StartPosition = FormStartPosition.CenterParent
@@ -30,21 +30,21 @@ Partial Class PreferencesForm
         ofdGeneralExecutable.FileName = ""
         ofdGeneralExecutable.Filter = ""
         ofdGeneralExecutable.RestoreDirectory = True
-        ofdTerminalCustomPutty.Filter = ""
-        ofdTerminalCustomPutty.CheckFileExists = True
-        ofdTerminalCustomPutty.FileName = ""
-        ofdTerminalCustomPutty.Multiselect = False
-        ofdTerminalCustomPutty.RestoreDirectory = True
-        ofdCopyFilesCustomWinscp.Filter = ""
-        ofdCopyFilesCustomWinscp.CheckFileExists = True
-        ofdCopyFilesCustomWinscp.FileName = ""
-        ofdCopyFilesCustomWinscp.Multiselect = False
-        ofdCopyFilesCustomWinscp.RestoreDirectory = True
-        ofdXServerCustomVcxsrv.Filter = ""
-        ofdXServerCustomVcxsrv.CheckFileExists = True
-        ofdXServerCustomVcxsrv.FileName = ""
-        ofdXServerCustomVcxsrv.Multiselect = False
-        ofdXServerCustomVcxsrv.RestoreDirectory = True
+        ofdTerminalPuttyCustomLocation.Filter = ""
+        ofdTerminalPuttyCustomLocation.CheckFileExists = True
+        ofdTerminalPuttyCustomLocation.FileName = ""
+        ofdTerminalPuttyCustomLocation.Multiselect = False
+        ofdTerminalPuttyCustomLocation.RestoreDirectory = True
+        ofdCopyFilesCustomLocation.Filter = ""
+        ofdCopyFilesCustomLocation.CheckFileExists = True
+        ofdCopyFilesCustomLocation.FileName = ""
+        ofdCopyFilesCustomLocation.Multiselect = False
+        ofdCopyFilesCustomLocation.RestoreDirectory = True
+        ofdXServerCustomLocation.Filter = ""
+        ofdXServerCustomLocation.CheckFileExists = True
+        ofdXServerCustomLocation.FileName = ""
+        ofdXServerCustomLocation.Multiselect = False
+        ofdXServerCustomLocation.RestoreDirectory = True
         ofdLaunchToolsScript.Filter = ""
         ofdLaunchToolsScript.CheckFileExists = True
         ofdLaunchToolsScript.FileName = ""
@@ -64,27 +64,28 @@ Partial Class PreferencesForm
         If Core.Runtime.MonospacedSystemFontsList.Count < 1 Then
             Core.Runtime.MonospacedSystemFontsList.Add(Core.Info.General.preferencesTerminalEmptyFontsListDefaultText)
         End If
-        cbTerminalFontCustom.DataSource = Core.Runtime.MonospacedSystemFontsList
-        UpdateTerminalFontControls()
-        tbxTerminalPuttyPath.ReadOnly = True
+        lbTerminalFontCustom.DataSource = Core.Runtime.MonospacedSystemFontsList
+        DCheckUseTerminalCustomFont()
+        UpdateTerminalColorCombo()
+        txtboxTerminalPuttyExec.ReadOnly = True
         ShowTerminalPuttyPath()
         ofdTerminalPuttyConfig.Multiselect = False
         ofdTerminalPuttyConfig.CheckFileExists = True
         ofdTerminalPuttyConfig.FileName = ""
         ofdTerminalPuttyConfig.Filter = ""
         ofdTerminalPuttyConfig.RestoreDirectory = True
-        UpdateTerminalPuttyVersionInfo()
-        UpdateTerminalPuttyControls()
-        tbxCopyFilesWinscpPath.ReadOnly = True
+        PuttyLocateTextBoxTextChanged()
+        UpdateTerminalCustomPuttyLocationControls()
+        txtboxCopyFilesWinSCPExec.ReadOnly = True
         ShowCopyFilesWinscpPath()
         ofdCopyFilesWinscpConfig.Multiselect = False
         ofdCopyFilesWinscpConfig.CheckFileExists = True
         ofdCopyFilesWinscpConfig.FileName = ""
         ofdCopyFilesWinscpConfig.Filter = ""
         ofdCopyFilesWinscpConfig.RestoreDirectory = True
-        UpdateCopyFilesWinscpVersionInfo()
+        WinSCPTextBoxTextChanged()
         UpdateCopyFilesWinscpControls()
-        tbxXServerVcxsrvPath.ReadOnly = True
+        txtboxXServerExec.ReadOnly = True
         ShowXServerVcxsrvPath()
         ofdXServerConfig.Multiselect = False
         ofdXServerConfig.CheckFileExists = True
@@ -109,10 +110,10 @@ Partial Class PreferencesForm
         cbGeneralConRemotePathFromClipboard.Items.Add("")
         cbGeneralConRemotePathFromClipboard.DropDownStyle = ComboBoxStyle.DropDownList
         UpdateGeneralConRemotePathControls()
-        cbGeneralTabMiddleMouseButton.Items.Add("")
-        cbGeneralTabMiddleMouseButton.Items.Add("")
-        cbGeneralTabMiddleMouseButton.Items.Add("")
-        cbGeneralTabMiddleMouseButton.DropDownStyle = ComboBoxStyle.DropDownList
+        cbGeneralTabMiddleMouse.Items.Add("")
+        cbGeneralTabMiddleMouse.Items.Add("")
+        cbGeneralTabMiddleMouse.Items.Add("")
+        cbGeneralTabMiddleMouse.DropDownStyle = ComboBoxStyle.DropDownList
         cbGeneralCloseDetachedTerminalWindows.Items.Add("")
         cbGeneralCloseDetachedTerminalWindows.Items.Add("")
         cbGeneralCloseDetachedTerminalWindows.DropDownStyle = ComboBoxStyle.DropDownList
@@ -123,9 +124,9 @@ Partial Class PreferencesForm
         ofdConnectionsSharedFile.CheckFileExists = True
         ofdConnectionsSharedFile.FileName = ""
         ofdConnectionsSharedFile.Filter = ""
-        tbxConnectionsSharedFileMP.UseSystemPasswordChar = True
-        dgvConnectionsSharedFileTemplVars.DefaultCellStyle.SelectionBackColor = Color.White
-        dgvConnectionsSharedFileTemplVars.DefaultCellStyle.SelectionForeColor = Color.Black
+        txtboxConnectionsMP.UseSystemPasswordChar = True
+        dgvConnectionsTemplVars.DefaultCellStyle.SelectionBackColor = Color.White
+        dgvConnectionsTemplVars.DefaultCellStyle.SelectionForeColor = Color.Black
         UpdateConnectionsSharedFileTemplVarsControls()
         ofdConnectionsImportFile.Multiselect = False
         ofdConnectionsImportFile.CheckFileExists = True
@@ -142,75 +143,75 @@ Partial Class PreferencesForm
         LoadConnectionsSettings()
         LoadGeneralSettings()
         LoadLaunchToolsSettings()
-        LoadMiscSettings()
+        fillFormcnViewer()
         LoadSysHotkeysSettings()
         LoadUpdateSettings()
     End Sub
 
     Private Sub LoadTerminalSettings()
         Try
-            tbxTerminalFontSize.Text = CStr(My.Settings.TerminalFontSize)
+            tbTerminalFontsize.Text = CStr(My.Settings.TerminalFontSize)
         Catch ex As Exception
-            tbxTerminalFontSize.Text = ""
+            tbTerminalFontsize.Text = ""
         End Try
         Select Case My.Settings.TerminalCopyPaste
             Case 1
-                rbTerminalCopyPasteRightClick.Select()
+                rbTerminalCopyPasteRightMouseButton.Select()
             Case 0
-                rbTerminalCopyPasteDefault.Select()
+                rbTerminalCopyPasteContextMenu.Select()
             Case 2
-                rbTerminalCopyPasteCtrlShift.Select()
+                rbTerminalCopyPasteMiddleMouseButton.Select()
         End Select
         Select Case My.Settings.TerminalCursorType
             Case 0
-                rbTerminalCursorBlock.Select()
+                rbTerminalCurTypeBlockButton.Select()
             Case 1
-                rbTerminalCursorUnderline.Select()
+                rbTerminalCurTypeUnderlineButton.Select()
         End Select
         Select Case My.Settings.TerminalCursorBehaviour
             Case 0
-                rbTerminalCursorBehaviourDefault.Select()
+                rbTerminalCurBehavNoBlinkButton.Select()
             Case 1
-                rbTerminalCursorBehaviourBlink.Select()
+                rbTerminalCurBehavBlinkingButton.Select()
         End Select
         Select Case My.Settings.TerminalColorScheme
             Case 0
-                cbTerminalColorScheme.SelectedIndex = 0
+                lbxTerminalColorSchemes.SelectedIndex = 0
             Case 1
-                cbTerminalColorScheme.SelectedIndex = 1
+                lbxTerminalColorSchemes.SelectedIndex = 1
             Case 2
-                cbTerminalColorScheme.SelectedIndex = 2
+                lbxTerminalColorSchemes.SelectedIndex = 2
             Case 3
-                cbTerminalColorScheme.SelectedIndex = 3
+                lbxTerminalColorSchemes.SelectedIndex = 3
             Case 4
-                cbTerminalColorScheme.SelectedIndex = 4
+                lbxTerminalColorSchemes.SelectedIndex = 4
             Case 5
-                cbTerminalColorScheme.SelectedIndex = 5
+                lbxTerminalColorSchemes.SelectedIndex = 5
             Case 6
-                cbTerminalColorScheme.SelectedIndex = 6
+                lbxTerminalColorSchemes.SelectedIndex = 6
         End Select
         Select Case My.Settings.TerminalFont
             Case 0
-                rbTerminalFontDefault.Select()
+                rbTerminalFontConsolas.Select()
                 If Not String.IsNullOrWhiteSpace(My.Settings.TerminalFontCustom) Then
-                    cbTerminalFontCustom.SelectedItem = My.Settings.TerminalFontCustom
+                    lbTerminalFontCustom.SelectedItem = My.Settings.TerminalFontCustom
                 End If
             Case 1
                 rbTerminalFontCustom.Select()
                 If Not String.IsNullOrWhiteSpace(My.Settings.TerminalFontCustom) Then
-                    cbTerminalFontCustom.SelectedItem = My.Settings.TerminalFontCustom
+                    lbTerminalFontCustom.SelectedItem = My.Settings.TerminalFontCustom
                 Else
-                    cbTerminalFontCustom.SelectedItem = ""
+                    lbTerminalFontCustom.SelectedItem = ""
                 End If
             Case 9
                 rbTerminalFontCustom.Select()
-                cbTerminalFontCustom.SelectedItem = ""
+                lbTerminalFontCustom.SelectedItem = ""
         End Select
         Select Case My.Settings.TerminalCloseOnExit
             Case 0
-                rbTerminalCloseOnExitNo.Select()
+                rbTerminalCloseWindowNever.Select()
             Case 1
-                rbTerminalCloseOnExitYes.Select()
+                rbTerminalCloseWindowOnCleanExit.Select()
         End Select
         Select Case My.Settings.TerminalNoRemoteWinTitle
             Case 0
@@ -220,88 +221,88 @@ Partial Class PreferencesForm
         End Select
         Select Case My.Settings.TerminalTerminalType
             Case 0
-                rbTerminalTypeXterm.Select()
+                rbTerminalTerminalTypeXterm.Select()
             Case 1
-                rbTerminalTypeXterm256Color.Select()
+                rbTerminalTerminalTypeXterm256.Select()
             Case 2
-                rbTerminalTypeVt100.Select()
+                rbTerminalTerminalTypeLinux.Select()
             Case 3
-                rbTerminalTypeVt220.Select()
+                rbTerminalTerminalTypePutty.Select()
             Case 4
-                rbTerminalTypeLinux.Select()
+                rbTerminalTerminalTypePutty256color.Select()
         End Select
         Select Case My.Settings.TerminalSendTCPKeepalives
             Case 0
-                rbTerminalSendTCPKeepalivesNo.Select()
+                rbTerminalSendTCPKeepaliveFalse.Select()
             Case 1
-                rbTerminalSendTCPKeepalivesYes.Select()
+                rbTerminalSendTCPKeepaliveTrue.Select()
             Case 9
-                rbTerminalSendTCPKeepalivesDefault.Select()
+                rbTerminalTCPKeepalivesIgnore.Select()
         End Select
         Select Case My.Settings.TerminalScrollbarBehaviour
             Case 0
-                rbTerminalScrollbarShow.Select()
+                rbTerminalScrollbarKeepPos.Select()
             Case 1
-                rbTerminalScrollbarHide.Select()
+                rbTerminalScrollbarAlwaysDown.Select()
             Case 9
-                rbTerminalScrollbarDefault.Select()
+                rbTerminalScrollbarIgnore.Select()
         End Select
         Select Case My.Settings.TerminalJumpServerMode
             Case 0
-                rbTerminalJumpServerModeProxy.Select()
+                rbTerminalJumpServerModeUseSSHProxy.Select()
             Case 1
-                rbTerminalJumpServerModeTunnel.Select()
+                rbTerminalJumpServerModeUsePlink.Select()
         End Select
         Select Case My.Settings.TerminalEnvironmentColorMode
             Case 0
-                rbTerminalEnvironmentColorOff.Select()
+                rbTerminalEnvColorMode1.Select()
             Case 1
-                rbTerminalEnvironmentColorTab.Select()
+                rbTerminalEnvColorMode2.Select()
             Case 2
-                rbTerminalEnvironmentColorFull.Select()
+                rbTerminalEnvColorMode3.Select()
         End Select
-        cbxTerminalCustomPuttyLocation.Checked = My.Settings.TerminalCustomPuttyLocationEnabled
-        tbxTerminalCustomPuttyLocation.Text = My.Settings.TerminalCustomPuttyLocation
-        tbxTerminalXDisplayLocation.Text = My.Settings.TerminalXDisplayLocation
+        cbxTerminalPuttyCustomLocationEnabled.Checked = My.Settings.TerminalCustomPuttyLocationEnabled
+        tbxTerminalPuttyCustomLocation.Text = My.Settings.TerminalCustomPuttyLocation
+        tbTerminalXDisplayLocation.Text = My.Settings.TerminalXDisplayLocation
         UpdateTerminalCustomPuttyLocationControls()
     End Sub
 
     Private Sub LoadCopyFilesSettings()
-        cbxCopyFilesRemotePathFromClipboard.Checked = My.Settings.CopyFilesRemotePathFromClipboard
-        cbxCheckForWinSCP.Checked = My.Settings.CheckForWinSCP
-        tbxCopyFilesCustomParams.Text = My.Settings.CopyFilesCustomParams
-        cbxCopyFilesCustomParamsEnabled.Checked = My.Settings.CopyFilesCustomParamsEnabled
-        cbxCopyFilesUseCustomPathAsRemotePath.Checked = My.Settings.CopyFilesUseCustomPathAsRemotePath
-        cbxCopyFilesUsePasswordAsPassphraseForPrivateKey.Checked = My.Settings.CopyFilesUsePasswordAsPassphraseForPrivateKey
-        cbxCopyFilesJumpServerUseNativeTunnelFeature.Checked = My.Settings.CopyFilesJumpSeverUseNativeTunnelFeature
-        cbxCopyFilesCustomWinscpLocation.Checked = My.Settings.CopyFilesCustomWinscpLocationEnabled
-        tbxCopyFilesCustomWinscpLocation.Text = My.Settings.CopyFilesCustomWinscpLocation
+        cboCopyFilesRemotePathFromClipboard.Checked = My.Settings.CopyFilesRemotePathFromClipboard
+        cbxCopyFilesCheckIfPresent.Checked = My.Settings.CheckForWinSCP
+        txtboxCopyFilesCustomParams.Text = My.Settings.CopyFilesCustomParams
+        cboCopyFilesAppendCustomParams.Checked = My.Settings.CopyFilesCustomParamsEnabled
+        cboCopyFilesUseCustomPathAsRemotePath.Checked = My.Settings.CopyFilesUseCustomPathAsRemotePath
+        cboCopyFilesUsePasswordAsPassphrase.Checked = My.Settings.CopyFilesUsePasswordAsPassphraseForPrivateKey
+        cboCopyFilesJumpSeverUseNativeTunnelFeature.Checked = My.Settings.CopyFilesJumpSeverUseNativeTunnelFeature
+        cbxCopyFilesCustomLocationEnabled.Checked = My.Settings.CopyFilesCustomWinscpLocationEnabled
+        tbxCopyFilesWinscpCustomLocation.Text = My.Settings.CopyFilesCustomWinscpLocation
         cboCopyFilesUseTrustedHostCAsFromPuTTY.Checked = My.Settings.CopyFilesUseTrustedHostCAsFromPuTTY
         cboCopyFilesIgnoreUseTrustedHostCAsFromPuTTY.Checked = My.Settings.CopyFilesIgnoreUseTrustedHostCAsFromPuTTY
     End Sub
 
     Private Sub LoadXServerSettings()
         cbxXServerAutomaticStart.Checked = My.Settings.XServerAutomaticStart
-        cbxCheckForXServer.Checked = My.Settings.CheckForXServer
-        cbxXServerCustomVcxsrvLocation.Checked = My.Settings.XServerCustomVcxsrvLocationEnabled
-        tbxXServerCustomVcxsrvLocation.Text = My.Settings.XServerCustomVcxsrvLocation
+        cbxXServerCheckIfPresent.Checked = My.Settings.CheckForXServer
+        cbxXServerVcxsrvCustomLocationEnabled.Checked = My.Settings.XServerCustomVcxsrvLocationEnabled
+        tbxXServerVcxsrvCustomLocation.Text = My.Settings.XServerCustomVcxsrvLocation
         tbxXServerArguments.Text = Tools.Misc.FromBase64(My.Settings.XServerArguments)
-        cbxXServerUseDisplayLocationFromTerminal.Checked = My.Settings.XServerUseDisplayLocationFromTerminal
+        cbxXServerUseXDisplayLocationFromTerminal.Checked = My.Settings.XServerUseDisplayLocationFromTerminal
     End Sub
 
     Private Sub LoadConnectionsSettings()
-        cbxConnectionsSharedFileEnabled.Checked = My.Settings.ConnectionsSharedFileEnabled
+        cbxConnectionsLoadSharedConnections.Checked = My.Settings.ConnectionsSharedFileEnabled
         cbxConnectionsShowInMenuBar.Checked = My.Settings.ConnectionsShowInMenuBar
         Dim templVars, hiddenTemplVars As Dictionary(Of String, String)
         Select Case My.Settings.ConnectionsSharedFileLoadType
             Case 0
-                rbConnectionsSharedFileLoadFromPath.Select()
+                rbConnectionsLoadFromFileSystem.Select()
             Case 1
-                rbConnectionsSharedFileLoadFromURL.Select()
+                rbConnectionsLoadFromURL.Select()
         End Select
-        tbxConnectionsSharedFilePath.Text = My.Settings.ConnectionsSharedFilePath
-        tbxConnectionsSharedFileURL.Text = My.Settings.ConnectionsSharedFileURL
-        tbxConnectionsSharedFileMP.Text = Tools.AesCrypt.DecryptCached(My.Settings.ConnectionsSharedFileMP)
+        txtboxConnectionsLoadFromFileSystem.Text = My.Settings.ConnectionsSharedFilePath
+        txtboxConnectionsLoadFromURL.Text = My.Settings.ConnectionsSharedFileURL
+        txtboxConnectionsMP.Text = Tools.AesCrypt.DecryptCached(My.Settings.ConnectionsSharedFileMP)
         templVars = Tools.Misc.getDictionaryFromBase64String(Tools.AesCrypt.DecryptCached(My.Settings.ConnectionsSharedFileTemplVars))
         hiddenTemplVars = Tools.Misc.getDictionaryFromBase64String(Tools.AesCrypt.DecryptCached(My.Settings.ConnectionsSharedFileHiddenTemplVars))
         Dim entry As KeyValuePair(Of String, String)
@@ -315,7 +316,7 @@ Partial Class PreferencesForm
             valueCell = New DataGridViewPasswordTextBoxCell()
             valueCell.Value = entry.Value
             row.Cells.Add(valueCell)
-            dgvConnectionsSharedFileTemplVars.Rows.Add(row)
+            dgvConnectionsTemplVars.Rows.Add(row)
         Next
         For Each hiddenEntry As KeyValuePair(Of String, String) In hiddenTemplVars
             Dim hiddenRow As New DataGridViewRow()
@@ -325,33 +326,33 @@ Partial Class PreferencesForm
             Dim hiddenValueCell As New DataGridViewPasswordTextBoxCell()
             hiddenValueCell.Value = hiddenEntry.Value
             hiddenRow.Cells.Add(hiddenValueCell)
-            dgvConnectionsSharedFileHiddenTemplVars.Rows.Add(hiddenRow)
+            dgvConnectionsHiddenTemplVars.Rows.Add(hiddenRow)
         Next
-        CType(dgvConnectionsSharedFileHiddenTemplVars.Columns(1), DataGridViewPasswordTextBoxColumn).UseSystemPasswordChar = True
+        CType(dgvConnectionsHiddenTemplVars.Columns(1), DataGridViewPasswordTextBoxColumn).UseSystemPasswordChar = True
         UpdateConnectionsSharedFileControls()
     End Sub
 
     Private Sub LoadGeneralSettings()
-        cbxConfirmCloseConnection.Checked = My.Settings.ConfirmCloseConnection
-        cbxCheckForConfigChangesOnExit.Checked = My.Settings.CheckForConfigChangesOnExit
+        cbxCloseWarnMultiple.Checked = My.Settings.ConfirmCloseConnection
+        cbxGeneralCheckConfigOnExit.Checked = My.Settings.CheckForConfigChangesOnExit
         cbxGeneralUseDarkTabLayout.Checked = My.Settings.GeneralUseDarkTabLayout
-        cbxGeneralTileWindowsCounterclockwise.Checked = My.Settings.GeneralTileWindowsCounterclockwise
+        cbxGeneralTileWindowsConuterClockwise.Checked = My.Settings.GeneralTileWindowsCounterclockwise
         cbxGeneralHideTaskbarInFullscreenMode.Checked = My.Settings.GeneralHideTaskbarInFullscreenMode
         cbxGeneralConnectionConfigWindowOnRightSide.Checked = My.Settings.GeneralConnectionConfigWindowOnRightSide
-        cbxGeneralTreeNodeMiddleMouseButtonTriggerCopyFiles.Checked = My.Settings.GeneralTreeNodeMiddleMouseButtonTriggerCopyFiles
+        cbxGeneralConnectionTreeNodeMiddleMouseTriggerCopyFiles.Checked = My.Settings.GeneralTreeNodeMiddleMouseButtonTriggerCopyFiles
         cbxGeneralEnableGracefulReconnectTab.Checked = My.Settings.GeneralEnableGracefulReconnectTab
         cbxGeneralActivateMultiInputOnStartup.Checked = My.Settings.GeneralActivateMultiInputOnStartup
-        cbxEnableVariablesGlobally.Checked = My.Settings.EnableVariablesGlobally
+        cbxGeneralAllowVariablesGlobally.Checked = My.Settings.EnableVariablesGlobally
         cbxGeneralReplaceChocolateyShims.Checked = My.Settings.GeneralReplaceChocolateyShims
         cbxGeneralFollowTabsInConnectionsWindow.Checked = My.Settings.GeneralFollowTabsInConnectionsWindow
-        cbxEnableReattachingTerminalWindows.Checked = My.Settings.EnableReattachingTerminalWindows
-        cbxGeneralValidateConfigurationBeforeConnecting.Checked = My.Settings.GeneralValidateConfigurationBeforeConnecting
+        cbxGeneralEnableReattachingTerminalWindows.Checked = My.Settings.EnableReattachingTerminalWindows
+        cbxGeneralEnableValidateConfiguration.Checked = My.Settings.GeneralValidateConfigurationBeforeConnecting
         cbxGeneralShowSecurityWarnings.Checked = My.Settings.GeneralShowSecurityWarnings
         cbxGeneralDisableFixForAltTab.Checked = My.Settings.GeneralDisableFixForAltTab
         cbxGeneralDisableFixForWinKey.Checked = My.Settings.GeneralDisableFixForWinKey
         cbxGeneralSetCustomPuttyWinTitle.Checked = My.Settings.GeneralSetCustomPuTTYWindowTitle
         tbxGeneralCustomPuTTYWinTitle.Text = My.Settings.GeneralCustomPuTTYWindowTitle
-        UpdateGeneralCustomPuttyWinTitleControls()
+        DCheckSetTerminalWindowTitle()
         Select Case My.Settings.GeneralConRemotePathFromClipboard
             Case 0
                 cbGeneralConRemotePathFromClipboard.SelectedIndex = 0
@@ -366,16 +367,16 @@ Partial Class PreferencesForm
         Select Case My.Settings.GeneralTabMiddleMouseButton
             Case 0
                 cbxGeneralTabMiddleMouseButton.Checked = False
-                cbGeneralTabMiddleMouseButton.SelectedIndex = 0
+                cbGeneralTabMiddleMouse.SelectedIndex = 0
             Case 1
                 cbxGeneralTabMiddleMouseButton.Checked = True
-                cbGeneralTabMiddleMouseButton.SelectedIndex = 0
+                cbGeneralTabMiddleMouse.SelectedIndex = 0
             Case 2
                 cbxGeneralTabMiddleMouseButton.Checked = True
-                cbGeneralTabMiddleMouseButton.SelectedIndex = 1
+                cbGeneralTabMiddleMouse.SelectedIndex = 1
             Case 3
                 cbxGeneralTabMiddleMouseButton.Checked = True
-                cbGeneralTabMiddleMouseButton.SelectedIndex = 2
+                cbGeneralTabMiddleMouse.SelectedIndex = 2
         End Select
         UpdateGeneralTabMiddleMouseButtonControls()
         Select Case My.Settings.GeneralCloseDetachedTerminalWindows

@@ -10,20 +10,20 @@ Partial Public Class PreferencesForm
     Inherits BaseForm
 
     Private Sub fillFormPageant()
-        Me.CheckBoxPageantCheck.Checked = My.Settings.CheckForPageant
-        Me.CheckBoxPageantCustomLocation.Checked = My.Settings.PageantCustomLocationEnabled
-        Me.TextBoxPageantCustomLocation.Text = My.Settings.PageantCustomLocation
-        Me.TextBoxPageantCustomParams.Text = My.Settings.PageantCustomParams
-        Me.ckbPageantCustomParamsEnabled.Checked = My.Settings.PageantCustomParamsEnabled
+        Me.cbxPageantCheckIfPresent.Checked = My.Settings.CheckForPageant
+        Me.cbxPageantCustomLocationEnabled.Checked = My.Settings.PageantCustomLocationEnabled
+        Me.tbxPageantCustomLocation.Text = My.Settings.PageantCustomLocation
+        Me.txtboxPageantCustomParams.Text = My.Settings.PageantCustomParams
+        Me.cboPageantAppendCustomParamsEnabled.Checked = My.Settings.PageantCustomParamsEnabled
         ' Modes 0 to 2 select one button each; any other stored value leaves all three as they
         ' are.
         Select Case My.Settings.PageantAutomaticStartMode
             Case 0
-                Me.rbPageantAutomaticStartFlagEncKey.Select()
+                Me.rbPageantStartOnly.Select()
             Case 1
-                Me.rbPageantAutomaticStartFlagCustom.Select()
+                Me.rbPageantStartStop.Select()
             Case 2
-                Me.rbPageantAutomaticStartFlagNone.Select()
+                Me.rbPageantNoStart.Select()
         End Select
         ' Only the dictionary keys are shown, one text cell per row; the values are not displayed.
         Dim dic As Dictionary(Of String, String) = Misc.getDictionaryFromBase64String(My.Settings.PageantPrivKeys)
@@ -32,28 +32,28 @@ Partial Public Class PreferencesForm
             Dim cellPath As New DataGridViewTextBoxCell
             cellPath.Value = pair.Key
             rw.Cells.Add(cellPath)
-            Me.PageantDataViewKeys.Rows.Add(rw)
+            Me.dgvPageantPrivKeys.Rows.Add(rw)
         Next
     End Sub
 
     Private Sub fillFormPuttygen()
-        Me.CheckBoxPuttygenCustomLocation.Checked = My.Settings.PuttygenCustomLocationEnabled
-        Me.TextBoxPuttygenCustomLocation.Text = My.Settings.PuttygenCustomLocation
+        Me.cbxPuttygenCustomLocationEnabled.Checked = My.Settings.PuttygenCustomLocationEnabled
+        Me.tbxPuttygenCustomLocation.Text = My.Settings.PuttygenCustomLocation
     End Sub
 
     Private Sub FillFormPlink()
-        Me.CheckBoxJumpServeCustomPlinkLocation.Checked = My.Settings.JumpServerCustomPlinkLocationEnabled
-        Me.TextBoxJumpServerCustomPlinkLocation.Text = My.Settings.JumpServerCustomPlinkLocation
+        Me.cbxJumpServerPlinkCustomLocationEnabled.Checked = My.Settings.JumpServerCustomPlinkLocationEnabled
+        Me.tbxJumpServerPlinkCustomLocation.Text = My.Settings.JumpServerCustomPlinkLocation
     End Sub
 
     Private Sub fillFormcnViewer()
-        Me.CheckBoxViewerHideWindowOnFirstConnect.Checked = My.Settings.ClusterModeHideWindowAfterOpen
-        Me.ckbViewerDontCloseSshTabsAutomatically.Checked = My.Settings.ClusterModeDontCloseTabsAutomatically
-        Me.ckbConnectionsRememberSearchTrigger.Checked = My.Settings.SearchRememberLastTriggeredConnection
-        Me.ckbScriptRunnerEnablePtyAllocation.Checked = My.Settings.ScriptRunnerEnablePtyAllocation
-        Me.ckbLaunchToolPassSmallScriptsAsParam.Checked = My.Settings.LaunchToolPassSmallScriptsAsParam
-        Me.CheckBoxDontResetReturnVars.Checked = My.Settings.LaunchToolsDontResetReturnVars
-        Me.CheckBoxPowershellCore.Checked = My.Settings.LaunchToolsUsePwshIfAvailable
+        Me.cbxClusterModeHideAfterOpen.Checked = My.Settings.ClusterModeHideWindowAfterOpen
+        Me.cbxClusterModeDontCloseTabsAutomatically.Checked = My.Settings.ClusterModeDontCloseTabsAutomatically
+        Me.cbxSearchRememberLastTriggeredConnection.Checked = My.Settings.SearchRememberLastTriggeredConnection
+        Me.cbxScriptRunnerEnablePTYAllocation.Checked = My.Settings.ScriptRunnerEnablePtyAllocation
+        Me.cbxLaunchToolsPassSmallScriptsAsParam.Checked = My.Settings.LaunchToolPassSmallScriptsAsParam
+        Me.cbxLaunchToolsDontResetReturnVars.Checked = My.Settings.LaunchToolsDontResetReturnVars
+        Me.cbxLaunchToolsUsePwshIfAvailable.Checked = My.Settings.LaunchToolsUsePwshIfAvailable
     End Sub
 
     ''' <summary>
@@ -77,8 +77,8 @@ Partial Public Class PreferencesForm
     ''' Runs on close, and all saving happens only when DialogResult is OK. ButtonOK_Click sets that
     ''' before Close, so closing the dialog any other way stores nothing.
     ''' </summary>
-    Private Sub PreferencesForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.Load, Me.FormClosing
-        If Me.DialogResult = Windows.Forms.DialogResult.OK Then
+    Private Sub PreferencesForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If Me.DialogResult = System.Windows.Forms.DialogResult.OK Then
             MessageCollector.AddMessage(Tools.MsgClass.InformationMsg, My.Resources.MsgCfgSaved, True)
 
             ' Read before saveForm, because saveFormTerminal overwrites TerminalColorScheme. The
@@ -95,7 +95,7 @@ Partial Public Class PreferencesForm
             Core.Runtime.checkBinaries()
 
             Dim userHasFavorites As Boolean = False
-            For Each row As DataGridViewRow In Me.DataGridViewFavorites.Rows()
+            For Each row As DataGridViewRow In Me.dgvConnectionsHiddenTemplVars.Rows()
                 ' A favorites row counts only if its first cell has text after trimming, so the
                 ' empty new-row placeholder and whitespace-only names are ignored.
                 If Not String.IsNullOrEmpty(row.Cells(0).Value) AndAlso Not String.IsNullOrEmpty(row.Cells.Item(0).Value.ToString.Trim) Then
@@ -118,14 +118,14 @@ Partial Public Class PreferencesForm
             ' index 0 while SimpleV2 is stored, or 1 while Classic is stored, means the user
             ' changed the layout. saveForm never writes these two settings; they change only
             ' through this prompt.
-            If Me.ckbPreferencesConWindowOnRightSide.Checked <> My.Settings.GeneralConnectionConfigWindowOnRightSide Or (Me.cbPreferencesConWindowLayout.SelectedIndex = 0 And My.Settings.GeneralConnectionConfigWindowLayout = My.Resources.LayoutNameSimpleV2) Or (Me.cbPreferencesConWindowLayout.SelectedIndex = 1 And My.Settings.GeneralConnectionConfigWindowLayout = My.Resources.LayoutNameClassic) Then
+            If Me.cbxGeneralConnectionConfigWindowOnRightSide.Checked <> My.Settings.GeneralConnectionConfigWindowOnRightSide Or (Me.cbGeneralConnectionConfigWindowLayout.SelectedIndex = 0 And My.Settings.GeneralConnectionConfigWindowLayout = My.Resources.LayoutNameSimpleV2) Or (Me.cbGeneralConnectionConfigWindowLayout.SelectedIndex = 1 And My.Settings.GeneralConnectionConfigWindowLayout = My.Resources.LayoutNameClassic) Then
                 ' Yes stores the new side and layout and resets the window layout. No puts the
                 ' controls back to the stored values, so nothing changes.
                 If MsgBox(My.Resources.NoteResetLayoutToDefault, MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     'reset layout to default for new layout
-                    My.Settings.GeneralConnectionConfigWindowOnRightSide = Me.ckbPreferencesConWindowOnRightSide.Checked
+                    My.Settings.GeneralConnectionConfigWindowOnRightSide = Me.cbxGeneralConnectionConfigWindowOnRightSide.Checked
 
-                    If Me.cbPreferencesConWindowLayout.SelectedIndex = 0 Then
+                    If Me.cbGeneralConnectionConfigWindowLayout.SelectedIndex = 0 Then
                         My.Settings.GeneralConnectionConfigWindowLayout = My.Resources.LayoutNameClassic
                     Else
                         My.Settings.GeneralConnectionConfigWindowLayout = My.Resources.LayoutNameSimpleV2
@@ -133,12 +133,12 @@ Partial Public Class PreferencesForm
 
                     Core.Runtime.Startup.SetDefaultLayout()
                 Else
-                    Me.ckbPreferencesConWindowOnRightSide.Checked = My.Settings.GeneralConnectionConfigWindowOnRightSide
+                    Me.cbxGeneralConnectionConfigWindowOnRightSide.Checked = My.Settings.GeneralConnectionConfigWindowOnRightSide
 
                     If My.Settings.GeneralConnectionConfigWindowLayout = My.Resources.LayoutNameClassic Then
-                        Me.cbPreferencesConWindowLayout.SelectedIndex = 0
+                        Me.cbGeneralConnectionConfigWindowLayout.SelectedIndex = 0
                     Else
-                        Me.cbPreferencesConWindowLayout.SelectedIndex = 1
+                        Me.cbGeneralConnectionConfigWindowLayout.SelectedIndex = 1
                     End If
                 End If
             End If
@@ -161,9 +161,9 @@ Partial Public Class PreferencesForm
             End If
 
             If My.Settings.ConnectionsShowInMenuBar Then
-                My.Forms.MainForm.tsmiBookmarks.Visible = True
+                My.Forms.MainForm.XShellPopupMenuItem.Visible = True
             Else
-                My.Forms.MainForm.tsmiBookmarks.Visible = False
+                My.Forms.MainForm.XShellPopupMenuItem.Visible = False
             End If
 
             ' Called after all settings are written, so it works from the saved values.
@@ -176,27 +176,27 @@ Partial Public Class PreferencesForm
         Try
             ' A blank box keeps the old size. Text that CInt cannot convert throws and is
             ' swallowed, also keeping the old size. " 12 " is stored as 12, and "12.6" becomes 13.
-            If Not String.IsNullOrWhiteSpace(Me.TextBoxPreferencesDefaultFontSize.Text) Then
-                My.Settings.TerminalFontSize = CInt(Me.TextBoxPreferencesDefaultFontSize.Text.Trim())
+            If Not String.IsNullOrWhiteSpace(Me.tbTerminalFontsize.Text) Then
+                My.Settings.TerminalFontSize = CInt(Me.tbTerminalFontsize.Text.Trim())
             End If
         Catch ex As Exception
         End Try
 
         ' Style0 stores 1 and Style1 stores 0. These stored numbers are what the session config
         ' receives below, so keep the mapping when moving buttons.
-        If Me.RadioButtonCopyPasteStyle0.Checked Then My.Settings.TerminalCopyPaste = 1
-        If Me.RadioButtonCopyPasteStyle1.Checked Then My.Settings.TerminalCopyPaste = 0
-        If Me.RadioButtonCopyPasteStyle2.Checked Then My.Settings.TerminalCopyPaste = 2
+        If Me.rbTerminalCopyPasteRightMouseButton.Checked Then My.Settings.TerminalCopyPaste = 1
+        If Me.rbTerminalCopyPasteContextMenu.Checked Then My.Settings.TerminalCopyPaste = 0
+        If Me.rbTerminalCopyPasteMiddleMouseButton.Checked Then My.Settings.TerminalCopyPaste = 2
 
 
-        If Me.RadioButtonCursorType0.Checked Then My.Settings.TerminalCursorType = 0
-        If Me.RadioButtonCursorType1.Checked Then My.Settings.TerminalCursorType = 1
+        If Me.rbTerminalCurTypeBlockButton.Checked Then My.Settings.TerminalCursorType = 0
+        If Me.rbTerminalCurTypeUnderlineButton.Checked Then My.Settings.TerminalCursorType = 1
 
-        If Me.RadioButtonCursorBehaviour0.Checked Then My.Settings.TerminalCursorBehaviour = 0
-        If Me.RadioButtonCursorBehaviour1.Checked Then My.Settings.TerminalCursorBehaviour = 1
+        If Me.rbTerminalCurBehavNoBlinkButton.Checked Then My.Settings.TerminalCursorBehaviour = 0
+        If Me.rbTerminalCurBehavBlinkingButton.Checked Then My.Settings.TerminalCursorBehaviour = 1
 
         ' Indexes 0 to 6 are stored as is; any other index, including -1, leaves the old scheme.
-        Select Case Me.cmbPreferencesColorScheme.SelectedIndex
+        Select Case Me.lbxTerminalColorSchemes.SelectedIndex
             Case 0
                 My.Settings.TerminalColorScheme = 0
             Case 1
@@ -215,59 +215,59 @@ Partial Public Class PreferencesForm
 
         ' The default font still copies the combo choice into TerminalFontCustom, so that choice
         ' is kept for a later switch back to custom.
-        If Me.SmallRadioButtonFontDefault.Checked Then
+        If Me.rbTerminalFontConsolas.Checked Then
             My.Settings.TerminalFont = 0
-            My.Settings.TerminalFontCustom = Me.CmbPreferencesFontCustom.SelectedValue.ToString()
+            My.Settings.TerminalFontCustom = Me.lbTerminalFontCustom.SelectedValue.ToString()
         End If
 
         ' The one-line font string is stored as code 9. Any other font is code 1, but the
         ' placeholder text of an empty font list is never stored as the custom font name.
-        If Me.SmallRadioButtonFontCustom.Checked AndAlso Not Me.CmbPreferencesFontCustom.SelectedValue Is Nothing Then
-            If Me.CmbPreferencesFontCustom.SelectedValue.ToString() = My.Resources.TerminalOneLineFontString Then
+        If Me.rbTerminalFontCustom.Checked AndAlso Not Me.lbTerminalFontCustom.SelectedValue Is Nothing Then
+            If Me.lbTerminalFontCustom.SelectedValue.ToString() = My.Resources.TerminalOneLineFontString Then
                 My.Settings.TerminalFont = 9
             Else
                 My.Settings.TerminalFont = 1
-                If Me.CmbPreferencesFontCustom.SelectedValue.ToString() <> General.preferencesTerminalEmptyFontsListDefaultText Then
-                    My.Settings.TerminalFontCustom = Me.CmbPreferencesFontCustom.SelectedValue.ToString()
+                If Me.lbTerminalFontCustom.SelectedValue.ToString() <> General.preferencesTerminalEmptyFontsListDefaultText Then
+                    My.Settings.TerminalFontCustom = Me.lbTerminalFontCustom.SelectedValue.ToString()
                 End If
             End If
         End If
 
-        If Me.RadioButtonCloseOnExit0.Checked Then My.Settings.TerminalCloseOnExit = 0
-        If Me.RadioButtonCloseOnExit1.Checked Then My.Settings.TerminalCloseOnExit = 1
+        If Me.rbTerminalCloseWindowNever.Checked Then My.Settings.TerminalCloseOnExit = 0
+        If Me.rbTerminalCloseWindowOnCleanExit.Checked Then My.Settings.TerminalCloseOnExit = 1
 
         ' Inverted like copy/paste: RemoteWinTitle0 stores 1 and RemoteWinTitle1 stores 0.
-        If Me.RadioButtonRemoteWinTitle0.Checked Then My.Settings.TerminalNoRemoteWinTitle = 1
-        If Me.RadioButtonRemoteWinTitle1.Checked Then My.Settings.TerminalNoRemoteWinTitle = 0
+        If Me.rbTerminalNoRemoteWinTitle.Checked Then My.Settings.TerminalNoRemoteWinTitle = 1
+        If Me.rbTerminalRemoteWinTitle.Checked Then My.Settings.TerminalNoRemoteWinTitle = 0
 
-        If Me.RadioButton1.Checked Then My.Settings.TerminalTerminalType = 0
-        If Me.RadioButton2.Checked Then My.Settings.TerminalTerminalType = 1
-        If Me.RadioButton3.Checked Then My.Settings.TerminalTerminalType = 2
-        If Me.RadioButton7.Checked Then My.Settings.TerminalTerminalType = 3
-        If Me.rbCopyBufferNeverLimit.Checked Then My.Settings.TerminalTerminalType = 4
+        If Me.rbTerminalTerminalTypeXterm.Checked Then My.Settings.TerminalTerminalType = 0
+        If Me.rbTerminalTerminalTypeXterm256.Checked Then My.Settings.TerminalTerminalType = 1
+        If Me.rbTerminalTerminalTypeLinux.Checked Then My.Settings.TerminalTerminalType = 2
+        If Me.rbTerminalTerminalTypePutty.Checked Then My.Settings.TerminalTerminalType = 3
+        If Me.rbTerminalTerminalTypePutty256color.Checked Then My.Settings.TerminalTerminalType = 4
 
-        If Me.RadioButtonTCPKeepalivesNo.Checked Then My.Settings.TerminalSendTCPKeepalives = 0
-        If Me.RadioButtonTCPKeepalivesYes.Checked Then My.Settings.TerminalSendTCPKeepalives = 1
+        If Me.rbTerminalSendTCPKeepaliveFalse.Checked Then My.Settings.TerminalSendTCPKeepalives = 0
+        If Me.rbTerminalSendTCPKeepaliveTrue.Checked Then My.Settings.TerminalSendTCPKeepalives = 1
         ' Custom is stored as 9. The session config block below handles only 0 and 1, so with 9
         ' the keepalive parameters already in the session config stay untouched.
-        If Me.RadioButtonTCPKeepalivesCustom.Checked Then My.Settings.TerminalSendTCPKeepalives = 9
+        If Me.rbTerminalTCPKeepalivesIgnore.Checked Then My.Settings.TerminalSendTCPKeepalives = 9
 
-        If Me.RadioButtonScrollbarBehaviourDefault.Checked Then My.Settings.TerminalScrollbarBehaviour = 0
-        If Me.RadioButtonScrollbarBehaviourCustom.Checked Then My.Settings.TerminalScrollbarBehaviour = 1
+        If Me.rbTerminalScrollbarKeepPos.Checked Then My.Settings.TerminalScrollbarBehaviour = 0
+        If Me.rbTerminalScrollbarAlwaysDown.Checked Then My.Settings.TerminalScrollbarBehaviour = 1
         ' Value 9 is likewise skipped by the session config block below.
-        If Me.RadioButtonScrollbarBehaviourBuffer.Checked Then My.Settings.TerminalScrollbarBehaviour = 9
+        If Me.rbTerminalScrollbarIgnore.Checked Then My.Settings.TerminalScrollbarBehaviour = 9
 
-        My.Settings.TerminalCustomPuttyLocationEnabled = Me.CheckBoxPreferencesCustomPuttyLocation.Checked
-        My.Settings.TerminalCustomPuttyLocation = Me.TextBoxPreferencesCustomPuttyLocation.Text.Trim
+        My.Settings.TerminalCustomPuttyLocationEnabled = Me.cbxTerminalPuttyCustomLocationEnabled.Checked
+        My.Settings.TerminalCustomPuttyLocation = Me.tbxTerminalPuttyCustomLocation.Text.Trim
         ' An empty path after trimming turns the custom location off, even if its checkbox is
         ' ticked.
         If String.IsNullOrEmpty(My.Settings.TerminalCustomPuttyLocation) Then My.Settings.TerminalCustomPuttyLocationEnabled = False
 
-        My.Settings.TerminalXDisplayLocation = Me.TextBoxPreferencesXDisplayLocation.Text.Trim
+        My.Settings.TerminalXDisplayLocation = Me.tbTerminalXDisplayLocation.Text.Trim
 
-        If Me.rbSshTerminalEnvironmentColorGrey.Checked Then My.Settings.TerminalEnvironmentColorMode = 0
-        If Me.rbSshTerminalEnvironmentColorAllBlack.Checked Then My.Settings.TerminalEnvironmentColorMode = 1
-        If Me.rbSshTerminalEnvironmentColorDisplayTriState.Checked Then My.Settings.TerminalEnvironmentColorMode = 2
+        If Me.rbTerminalEnvColorMode1.Checked Then My.Settings.TerminalEnvironmentColorMode = 0
+        If Me.rbTerminalEnvColorMode2.Checked Then My.Settings.TerminalEnvironmentColorMode = 1
+        If Me.rbTerminalEnvColorMode3.Checked Then My.Settings.TerminalEnvironmentColorMode = 2
 
         SessionConfig.SetParameter(My.Resources.SessionCfgTerminalFontSize, My.Settings.TerminalFontSize)
         SessionConfig.SetParameter(My.Resources.SessionCfgTerminalCloseOnExit, My.Settings.TerminalCloseOnExit)
@@ -365,8 +365,8 @@ Partial Public Class PreferencesForm
         SessionConfig.SetParameter(My.Resources.SessionCfgTerminalXDisplayLocation, My.Settings.TerminalXDisplayLocation)
 
         ' This choice can be replaced by the version check in the closing handler.
-        If Me.rbPreferencesJumpServerAutoPlink.Checked Then My.Settings.TerminalJumpServerMode = 0
-        If Me.rbPreferencesJumpServerPinnedPlink.Checked Then My.Settings.TerminalJumpServerMode = 1
+        If Me.rbTerminalJumpServerModeUseSSHProxy.Checked Then My.Settings.TerminalJumpServerMode = 0
+        If Me.rbTerminalJumpServerModeUsePlink.Checked Then My.Settings.TerminalJumpServerMode = 1
 
         ' While SessionConfig reports it needs initialization, this call does not write the
         ' parameters set above.
@@ -376,42 +376,42 @@ Partial Public Class PreferencesForm
     End Sub
 
     Private Sub saveFormCopyFiles()
-        My.Settings.CopyFilesRemotePathFromClipboard = Me.cbCopyFilesRemotePathFromClipboard.Checked
+        My.Settings.CopyFilesRemotePathFromClipboard = Me.cboCopyFilesRemotePathFromClipboard.Checked
 
-        My.Settings.CheckForWinSCP = Me.CheckBoxCopyFilesCheck.Checked
-        My.Settings.CopyFilesCustomParams = Me.TextBoxCopyFilesCustomParams.Text
-        My.Settings.CopyFilesCustomParamsEnabled = Me.ckbCopyFilesCustomParamsEnabled.Checked
-        My.Settings.CopyFilesUseCustomPathAsRemotePath = Me.CheckBoxCopyFilesCustomPathAsRemotePath.Checked
-        My.Settings.CopyFilesUsePasswordAsPassphraseForPrivateKey = Me.CheckBoxCopyFilesUsePasswordAsPassphraseForPrivateKey.Checked
-        My.Settings.CopyFilesJumpSeverUseNativeTunnelFeature = Me.CheckBoxJumpServerUseNativeTunnelFeature.Checked
-        My.Settings.CopyFilesCustomWinscpLocationEnabled = Me.CheckBoxCopyFilesCustomWinscpLocation.Checked
-        My.Settings.CopyFilesCustomWinscpLocation = Me.TextBoxCopyFilesCustomWinscpLocation.Text.Trim
-        My.Settings.CopyFilesUseTrustedHostCAsFromPuTTY = Me.ckbCopyFilesUseTrustedHostCAsFromPuTTY.Checked
-        My.Settings.CopyFilesIgnoreUseTrustedHostCAsFromPuTTY = Me.ckbCopyFilesIgnoreUseTrustedHostCAsFromPuTTY.Checked
+        My.Settings.CheckForWinSCP = Me.cbxCopyFilesCheckIfPresent.Checked
+        My.Settings.CopyFilesCustomParams = Me.txtboxCopyFilesCustomParams.Text
+        My.Settings.CopyFilesCustomParamsEnabled = Me.cboCopyFilesAppendCustomParams.Checked
+        My.Settings.CopyFilesUseCustomPathAsRemotePath = Me.cboCopyFilesUseCustomPathAsRemotePath.Checked
+        My.Settings.CopyFilesUsePasswordAsPassphraseForPrivateKey = Me.cboCopyFilesUsePasswordAsPassphrase.Checked
+        My.Settings.CopyFilesJumpSeverUseNativeTunnelFeature = Me.cboCopyFilesJumpSeverUseNativeTunnelFeature.Checked
+        My.Settings.CopyFilesCustomWinscpLocationEnabled = Me.cbxCopyFilesCustomLocationEnabled.Checked
+        My.Settings.CopyFilesCustomWinscpLocation = Me.tbxCopyFilesWinscpCustomLocation.Text.Trim
+        My.Settings.CopyFilesUseTrustedHostCAsFromPuTTY = Me.cboCopyFilesUseTrustedHostCAsFromPuTTY.Checked
+        My.Settings.CopyFilesIgnoreUseTrustedHostCAsFromPuTTY = Me.cboCopyFilesIgnoreUseTrustedHostCAsFromPuTTY.Checked
         ' An empty path after trimming turns the custom WinSCP location off.
         If String.IsNullOrEmpty(My.Settings.CopyFilesCustomWinscpLocation) Then My.Settings.CopyFilesCustomWinscpLocationEnabled = False
     End Sub
 
     Private Sub saveFormXServer()
-        My.Settings.XServerAutomaticStart = Me.CheckBoxXServerStart.Checked
-        My.Settings.CheckForXServer = Me.CheckBoxXServerCheck.Checked
-        My.Settings.XServerCustomVcxsrvLocationEnabled = Me.CheckBoxXServerCustomVcxsrvLocation.Checked
-        My.Settings.XServerCustomVcxsrvLocation = Me.TextBoxXServerCustomVcxsrvLocation.Text.Trim
+        My.Settings.XServerAutomaticStart = Me.cbxXServerAutomaticStart.Checked
+        My.Settings.CheckForXServer = Me.cbxXServerCheckIfPresent.Checked
+        My.Settings.XServerCustomVcxsrvLocationEnabled = Me.cbxXServerVcxsrvCustomLocationEnabled.Checked
+        My.Settings.XServerCustomVcxsrvLocation = Me.tbxXServerVcxsrvCustomLocation.Text.Trim
         If String.IsNullOrEmpty(My.Settings.XServerCustomVcxsrvLocation) Then My.Settings.XServerCustomVcxsrvLocationEnabled = False
         ' The arguments are stored Base64 encoded, not as plain text.
-        My.Settings.XServerArguments = Misc.ToBase64(Me.TextBoxXServerArgs.Text)
-        My.Settings.XServerUseDisplayLocationFromTerminal = Me.ckbXServerDisplayLocationFromTerminal.Checked
+        My.Settings.XServerArguments = Misc.ToBase64(Me.tbxXServerArguments.Text)
+        My.Settings.XServerUseDisplayLocationFromTerminal = Me.cbxXServerUseXDisplayLocationFromTerminal.Checked
     End Sub
 
     Private Sub saveFormConnections()
-        My.Settings.ConnectionsSharedFileEnabled = Me.ckbConnectionsSharedFileEnabled.Checked
-        My.Settings.ConnectionsShowInMenuBar = Me.ckbConnectionsShowInMenuBar.Checked
-        If Me.rbConnectionsSharedFileLoadTypeFile.Checked Then My.Settings.ConnectionsSharedFileLoadType = 0
-        If Me.rbConnectionsSharedFileLoadTypeUrl.Checked Then My.Settings.ConnectionsSharedFileLoadType = 1
-        My.Settings.ConnectionsSharedFilePath = Me.tbConnectionsSharedFilePath.Text
-        My.Settings.ConnectionsSharedFileURL = Me.tbConnectionsSharedFileURL.Text
+        My.Settings.ConnectionsSharedFileEnabled = Me.cbxConnectionsLoadSharedConnections.Checked
+        My.Settings.ConnectionsShowInMenuBar = Me.cbxConnectionsShowInMenuBar.Checked
+        If Me.rbConnectionsLoadFromFileSystem.Checked Then My.Settings.ConnectionsSharedFileLoadType = 0
+        If Me.rbConnectionsLoadFromURL.Checked Then My.Settings.ConnectionsSharedFileLoadType = 1
+        My.Settings.ConnectionsSharedFilePath = Me.txtboxConnectionsLoadFromFileSystem.Text
+        My.Settings.ConnectionsSharedFileURL = Me.txtboxConnectionsLoadFromURL.Text
         ' Trimmed, then encrypted with AesCrypt.EncryptCached before storing.
-        My.Settings.ConnectionsSharedFileMP = AesCrypt.EncryptCached(Me.tbConnectionsSharedFileMP.Text.Trim)
+        My.Settings.ConnectionsSharedFileMP = AesCrypt.EncryptCached(Me.txtboxConnectionsMP.Text.Trim)
 
         Dim templVars As New Dictionary(Of String, String)
         Dim hiddenTemplVars As Dictionary(Of String, String)
@@ -419,7 +419,7 @@ Partial Public Class PreferencesForm
         ' Rows whose name is blank after trimming are skipped. An empty value becomes
         ' TemplateVariableDefaultValue. For duplicate names the first row wins; the key is stored
         ' untrimmed, so "a" and " a" stay separate entries.
-        For Each row In Me.DataGridViewTemplateVars.Rows
+        For Each row In Me.dgvConnectionsTemplVars.Rows
             If Not String.IsNullOrEmpty(CStr(row.Cells(0).Value)) AndAlso Not String.IsNullOrEmpty(row.Cells(0).Value.ToString.Trim) Then
                 If Not String.IsNullOrEmpty(CStr(row.Cells(1).Value)) Then
                     If Not templVars.ContainsKey(CStr(row.Cells(0).Value)) Then
@@ -432,9 +432,9 @@ Partial Public Class PreferencesForm
         Next
 
         hiddenTemplVars = New Dictionary(Of String, String)
-        ' Hidden variables come from DataGridViewFavorites, the same grid the favorites warning
+        ' Hidden variables come from dgvConnectionsHiddenTemplVars, the same grid the favorites warning
         ' checks. The rules are the same as for the visible variables.
-        For Each hiddenRow As DataGridViewRow In Me.DataGridViewFavorites.Rows
+        For Each hiddenRow As DataGridViewRow In Me.dgvConnectionsHiddenTemplVars.Rows
             If Not String.IsNullOrEmpty(CStr(hiddenRow.Cells(0).Value)) AndAlso Not String.IsNullOrEmpty(hiddenRow.Cells(0).Value.ToString.Trim) Then
                 If Not String.IsNullOrEmpty(CStr(hiddenRow.Cells(1).Value)) Then
                     If Not hiddenTemplVars.ContainsKey(CStr(hiddenRow.Cells(0).Value)) Then
@@ -452,57 +452,57 @@ Partial Public Class PreferencesForm
     End Sub
 
     Private Sub saveFormClusterViewer()
-        My.Settings.ClusterModeHideWindowAfterOpen = Me.CheckBoxViewerHideWindowOnFirstConnect.Checked
+        My.Settings.ClusterModeHideWindowAfterOpen = Me.cbxClusterModeHideAfterOpen.Checked
 
-        My.Settings.ClusterModeDontCloseTabsAutomatically = Me.ckbViewerDontCloseSshTabsAutomatically.Checked
+        My.Settings.ClusterModeDontCloseTabsAutomatically = Me.cbxClusterModeDontCloseTabsAutomatically.Checked
 
-        My.Settings.SearchRememberLastTriggeredConnection = Me.ckbConnectionsRememberSearchTrigger.Checked
+        My.Settings.SearchRememberLastTriggeredConnection = Me.cbxSearchRememberLastTriggeredConnection.Checked
 
-        My.Settings.ScriptRunnerEnablePtyAllocation = Me.ckbScriptRunnerEnablePtyAllocation.Checked
+        My.Settings.ScriptRunnerEnablePtyAllocation = Me.cbxScriptRunnerEnablePTYAllocation.Checked
 
-        My.Settings.LaunchToolPassSmallScriptsAsParam = Me.ckbLaunchToolPassSmallScriptsAsParam.Checked
+        My.Settings.LaunchToolPassSmallScriptsAsParam = Me.cbxLaunchToolsPassSmallScriptsAsParam.Checked
 
-        My.Settings.LaunchToolsDontResetReturnVars = Me.CheckBoxDontResetReturnVars.Checked
+        My.Settings.LaunchToolsDontResetReturnVars = Me.cbxLaunchToolsDontResetReturnVars.Checked
 
-        My.Settings.LaunchToolsUsePwshIfAvailable = Me.CheckBoxPowershellCore.Checked
+        My.Settings.LaunchToolsUsePwshIfAvailable = Me.cbxLaunchToolsUsePwshIfAvailable.Checked
     End Sub
 
     Private Sub saveFormGeneralSettings()
-        My.Settings.ConfirmCloseConnection = Me.CheckBoxConfirmCloseConn.Checked
+        My.Settings.ConfirmCloseConnection = Me.cbxCloseWarnMultiple.Checked
 
-        My.Settings.CheckForConfigChangesOnExit = Me.CheckBoxCheckSessconfOnExit.Checked
+        My.Settings.CheckForConfigChangesOnExit = Me.cbxGeneralCheckConfigOnExit.Checked
 
-        My.Settings.GeneralUseDarkTabLayout = Me.CheckBoxUseDarkTabLayout.Checked
+        My.Settings.GeneralUseDarkTabLayout = Me.cbxGeneralUseDarkTabLayout.Checked
 
-        My.Settings.GeneralTileWindowsCounterclockwise = Me.ckbTileWindowsCounterclockwise.Checked
+        My.Settings.GeneralTileWindowsCounterclockwise = Me.cbxGeneralTileWindowsConuterClockwise.Checked
 
-        My.Settings.GeneralHideTaskbarInFullscreenMode = Me.ckbGeneralHideTaskbarInFullscreenMode.Checked
+        My.Settings.GeneralHideTaskbarInFullscreenMode = Me.cbxGeneralHideTaskbarInFullscreenMode.Checked
 
-        My.Settings.GeneralTreeNodeMiddleMouseButtonTriggerCopyFiles = Me.ckbGeneralTreeNodeMiddleMouseButtonTriggerCopyFiles.Checked
+        My.Settings.GeneralTreeNodeMiddleMouseButtonTriggerCopyFiles = Me.cbxGeneralConnectionTreeNodeMiddleMouseTriggerCopyFiles.Checked
 
-        My.Settings.GeneralEnableGracefulReconnectTab = Me.ckbGeneralEnableGracefulReconnect.Checked
+        My.Settings.GeneralEnableGracefulReconnectTab = Me.cbxGeneralEnableGracefulReconnectTab.Checked
 
-        My.Settings.GeneralActivateMultiInputOnStartup = Me.ckbGeneralActivateMultiInputOnStartup.Checked
+        My.Settings.GeneralActivateMultiInputOnStartup = Me.cbxGeneralActivateMultiInputOnStartup.Checked
 
-        My.Settings.EnableVariablesGlobally = Me.ckbGeneralEnableVariablesGlobally.Checked
+        My.Settings.EnableVariablesGlobally = Me.cbxGeneralAllowVariablesGlobally.Checked
 
-        My.Settings.GeneralReplaceChocolateyShims = Me.ckbGeneralReplaceChocolateyShims.Checked
+        My.Settings.GeneralReplaceChocolateyShims = Me.cbxGeneralReplaceChocolateyShims.Checked
 
-        My.Settings.GeneralFollowTabsInConnectionsWindow = Me.ckbGeneralFollowTabsInConnectionsWindow.Checked
+        My.Settings.GeneralFollowTabsInConnectionsWindow = Me.cbxGeneralFollowTabsInConnectionsWindow.Checked
 
-        My.Settings.EnableReattachingTerminalWindows = Me.CheckBoxReattachGracefullyClosedTerminalWindows.Checked
+        My.Settings.EnableReattachingTerminalWindows = Me.cbxGeneralEnableReattachingTerminalWindows.Checked
 
-        My.Settings.GeneralValidateConfigurationBeforeConnecting = Me.CheckBoxGeneralValidateConfigurationBeforeConnecting.Checked
+        My.Settings.GeneralValidateConfigurationBeforeConnecting = Me.cbxGeneralEnableValidateConfiguration.Checked
 
-        My.Settings.GeneralShowSecurityWarnings = Me.ckbPreferencesGeneralShowSecurityWarnings.Checked
+        My.Settings.GeneralShowSecurityWarnings = Me.cbxGeneralShowSecurityWarnings.Checked
 
-        My.Settings.GeneralCustomPuTTYWindowTitle = Me.tbCustomPuTTWindowTitle.Text
+        My.Settings.GeneralCustomPuTTYWindowTitle = Me.tbxGeneralCustomPuTTYWinTitle.Text
 
-        My.Settings.GeneralSetCustomPuTTYWindowTitle = Me.ckbSetCustomPuTTYWindowTitle.Checked
+        My.Settings.GeneralSetCustomPuTTYWindowTitle = Me.cbxGeneralSetCustomPuttyWinTitle.Checked
 
-        My.Settings.GeneralDisableFixForAltTab = Me.ckbPreferencesGeneralDisableFixForAltTab.Checked
+        My.Settings.GeneralDisableFixForAltTab = Me.cbxGeneralDisableFixForAltTab.Checked
 
-        My.Settings.GeneralDisableFixForWinKey = Me.ckbPreferencesGeneralDisableFixForWinKey.Checked
+        My.Settings.GeneralDisableFixForWinKey = Me.cbxGeneralDisableFixForWinKey.Checked
 
         ' Unchecked stores 0. Index 0 stores 1 and index 1 stores 2; any other index keeps the old
         ' value.
@@ -519,14 +519,14 @@ Partial Public Class PreferencesForm
 
         ' Unchecked stores 0, and indexes 0 to 2 store 1 to 3. Any other index keeps the old
         ' value.
-        If Me.ckbUseMiddleMouseButtonForTabClose.Checked Then
-            If Me.cbUseMiddleMouseButtonForTabClose.SelectedIndex = 0 Then
+        If Me.cbxGeneralTabMiddleMouseButton.Checked Then
+            If Me.cbGeneralTabMiddleMouse.SelectedIndex = 0 Then
                 My.Settings.GeneralTabMiddleMouseButton = 1
             End If
-            If Me.cbUseMiddleMouseButtonForTabClose.SelectedIndex = 1 Then
+            If Me.cbGeneralTabMiddleMouse.SelectedIndex = 1 Then
                 My.Settings.GeneralTabMiddleMouseButton = 2
             End If
-            If Me.cbUseMiddleMouseButtonForTabClose.SelectedIndex = 2 Then
+            If Me.cbGeneralTabMiddleMouse.SelectedIndex = 2 Then
                 My.Settings.GeneralTabMiddleMouseButton = 3
             End If
         Else
@@ -539,39 +539,39 @@ Partial Public Class PreferencesForm
     End Sub
 
     Private Sub saveFormPageant()
-        My.Settings.CheckForPageant = Me.CheckBoxPageantCheck.Checked
-        My.Settings.PageantCustomLocationEnabled = Me.CheckBoxPageantCustomLocation.Checked
-        My.Settings.PageantCustomLocation = Me.TextBoxPageantCustomLocation.Text.Trim()
-        My.Settings.PageantCustomParams = Me.TextBoxPageantCustomParams.Text
-        My.Settings.PageantCustomParamsEnabled = Me.ckbPageantCustomParamsEnabled.Checked
+        My.Settings.CheckForPageant = Me.cbxPageantCheckIfPresent.Checked
+        My.Settings.PageantCustomLocationEnabled = Me.cbxPageantCustomLocationEnabled.Checked
+        My.Settings.PageantCustomLocation = Me.tbxPageantCustomLocation.Text.Trim()
+        My.Settings.PageantCustomParams = Me.txtboxPageantCustomParams.Text
+        My.Settings.PageantCustomParamsEnabled = Me.cboPageantAppendCustomParamsEnabled.Checked
         ' An empty path after trimming turns the custom Pageant location off.
         If String.IsNullOrEmpty(My.Settings.PageantCustomLocation) Then My.Settings.PageantCustomLocationEnabled = False
-        If Me.rbPageantAutomaticStartFlagEncKey.Checked Then My.Settings.PageantAutomaticStartMode = 0
-        If Me.rbPageantAutomaticStartFlagCustom.Checked Then My.Settings.PageantAutomaticStartMode = 1
-        If Me.rbPageantAutomaticStartFlagNone.Checked Then My.Settings.PageantAutomaticStartMode = 2
-        savePrivateKeysToSettings()
+        If Me.rbPageantStartOnly.Checked Then My.Settings.PageantAutomaticStartMode = 0
+        If Me.rbPageantStartStop.Checked Then My.Settings.PageantAutomaticStartMode = 1
+        If Me.rbPageantNoStart.Checked Then My.Settings.PageantAutomaticStartMode = 2
+        PageantListOfKeysFixLoss()
     End Sub
 
     Private Sub saveFormPuttygen()
-        My.Settings.PuttygenCustomLocationEnabled = Me.CheckBoxPuttygenCustomLocation.Checked
-        My.Settings.PuttygenCustomLocation = Me.TextBoxPuttygenCustomLocation.Text.Trim
+        My.Settings.PuttygenCustomLocationEnabled = Me.cbxPuttygenCustomLocationEnabled.Checked
+        My.Settings.PuttygenCustomLocation = Me.tbxPuttygenCustomLocation.Text.Trim
         ' An empty path after trimming turns the custom PuTTYgen location off.
         If String.IsNullOrEmpty(My.Settings.PuttygenCustomLocation) Then My.Settings.PuttygenCustomLocationEnabled = False
     End Sub
 
     Private Sub SaveFormJumpServer()
-        My.Settings.JumpServerCustomPlinkLocationEnabled = Me.CheckBoxJumpServeCustomPlinkLocation.Checked
-        My.Settings.JumpServerCustomPlinkLocation = Me.TextBoxJumpServerCustomPlinkLocation.Text.Trim
+        My.Settings.JumpServerCustomPlinkLocationEnabled = Me.cbxJumpServerPlinkCustomLocationEnabled.Checked
+        My.Settings.JumpServerCustomPlinkLocation = Me.tbxJumpServerPlinkCustomLocation.Text.Trim
         ' An empty path after trimming turns the custom plink location off.
         If String.IsNullOrEmpty(My.Settings.JumpServerCustomPlinkLocation) Then My.Settings.JumpServerCustomPlinkLocationEnabled = False
 
     End Sub
 
     'a click on the ok button leads to the form ist beeing closed
-    Private Sub ButtonOK_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonOK_Click(sender As Object, e As EventArgs) Handles btnOk.Click
         ' Must be set before Close, because the closing handler saves only when DialogResult is
         ' OK.
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Me.Close()
     End Sub

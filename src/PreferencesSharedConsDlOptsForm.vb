@@ -16,11 +16,11 @@ Public Class PreferencesSharedConsDlOptsForm
         If Core.Runtime.ProtTLSv12Supported Then lblTLSv12.Visible = True
         If Core.Runtime.ProtTLSv13Supported Then lblTLSv13.Visible = True
 
-        cbxValidateCerts.Checked = Settings.ConnectionsWebRequestValidateCerts
-        cbxShowErrorDetails.Checked = Settings.ConnectionsWebRequestShowErrorDetails
-        cbxEnableHttpBasicAuth.Checked = Settings.ConnectionsWebRequestEnableHttpBasicAuth
-        tbxHttpBasicAuthUser.Text = Settings.ConnectionWebRequestHttpBasicAuthUser
-        tbxHttpBasicAuthPassword.Text = Tools.AesCrypt.DecryptCached(Settings.ConnectionWebRequestHttpBasicAuthPassword)
+        cbxValidateCerts.Checked = My.Settings.ConnectionsWebRequestValidateCerts
+        cbxShowErrorDetails.Checked = My.Settings.ConnectionsWebRequestShowErrorDetails
+        cbxEnableHttpBasicAuth.Checked = My.Settings.ConnectionsWebRequestEnableHttpBasicAuth
+        tbxHttpBasicAuthUser.Text = My.Settings.ConnectionWebRequestHttpBasicAuthUser
+        tbxHttpBasicAuthPassword.Text = Tools.AesCrypt.DecryptCached(My.Settings.ConnectionWebRequestHttpBasicAuthPassword)
         ' Setting Checked to False raises no CheckedChanged, so the enabled state must be set here
         ' to match the loaded value.
         ValidateFormItemStates()
@@ -32,13 +32,13 @@ Public Class PreferencesSharedConsDlOptsForm
     ''' </summary>
     Private Sub PreferencesSharedConsDlOptsForm_FormClosing(sender As Object, e As FormClosingEventArgs) _
         Handles Me.FormClosing
-        Settings.ConnectionsWebRequestValidateCerts = cbxValidateCerts.Checked
-        Settings.ConnectionsWebRequestShowErrorDetails = cbxShowErrorDetails.Checked
-        Settings.ConnectionsWebRequestEnableHttpBasicAuth = cbxEnableHttpBasicAuth.Checked
-        Settings.ConnectionWebRequestHttpBasicAuthUser = tbxHttpBasicAuthUser.Text
+        My.Settings.ConnectionsWebRequestValidateCerts = cbxValidateCerts.Checked
+        My.Settings.ConnectionsWebRequestShowErrorDetails = cbxShowErrorDetails.Checked
+        My.Settings.ConnectionsWebRequestEnableHttpBasicAuth = cbxEnableHttpBasicAuth.Checked
+        My.Settings.ConnectionWebRequestHttpBasicAuthUser = tbxHttpBasicAuthUser.Text
         ' The password is trimmed before encryption, so leading or trailing spaces never survive a
         ' save; the user name is stored untrimmed.
-        Settings.ConnectionWebRequestHttpBasicAuthPassword = Tools.AesCrypt.EncryptCached(tbxHttpBasicAuthPassword.Text.Trim())
+        My.Settings.ConnectionWebRequestHttpBasicAuthPassword = Tools.AesCrypt.EncryptCached(tbxHttpBasicAuthPassword.Text.Trim())
     End Sub
 
     ''' <summary>

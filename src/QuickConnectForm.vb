@@ -160,7 +160,7 @@ Public Class QuickConnectForm
         e.Graphics.DrawRectangle(New Pen(col, dBorderWidth), rect)
     End Sub
 
-    Protected Overrides Sub WndProc(ByRef m As Message)
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         ' WM_NCHITTEST. LParam packs screen coordinates: the low 16 bits are x and the high 16
         ' bits are y. Any point above m_nBoundsHeight reports HTCAPTION (2), so dragging the
         ' borderless form moves it.
@@ -414,7 +414,7 @@ Public Class QuickConnectForm
                 If (_conI IsNot Nothing) AndAlso Not ValidateConnection(_conI) Then Exit Sub
             End If
             ' Set only after validation passed, and never cleared in this form.
-            My.Settings.openConnectionInSearchDialogIsInProgress = True
+            My.Forms._MainForm.openConnectionInSearchDialogIsInProgress = True
         End If
 
         If m_UseConDataFromSelectedTab Then

@@ -49,7 +49,7 @@ Partial Class QuickConnectJumpServerForm
         'lblPassword
         '
         Me.lblPassword.AutoSize = True
-        Me.lblPassword.Font = New System.Drawing.Font(abx.adn.Lp(), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPassword.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblPassword.Location = New System.Drawing.Point(8, 114)
         Me.lblPassword.Name = abx.adn.Ut()
         Me.lblPassword.Size = New System.Drawing.Size(67, 16)
@@ -59,7 +59,7 @@ Partial Class QuickConnectJumpServerForm
         'lblUser
         '
         Me.lblUser.AutoSize = True
-        Me.lblUser.Font = New System.Drawing.Font(abx.adn.Lp(), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblUser.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblUser.Location = New System.Drawing.Point(39, 82)
         Me.lblUser.Name = abx.adn.Ur()
         Me.lblUser.Size = New System.Drawing.Size(36, 16)
@@ -68,7 +68,7 @@ Partial Class QuickConnectJumpServerForm
         '
         'tbxUser
         '
-        Me.tbxUser.Font = New System.Drawing.Font(abx.adn.Lp(), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tbxUser.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tbxUser.Location = New System.Drawing.Point(82, 76)
         Me.tbxUser.Name = abx.adn.US()
         Me.tbxUser.Size = New System.Drawing.Size(347, 26)
@@ -77,7 +77,7 @@ Partial Class QuickConnectJumpServerForm
         'lblHost
         '
         Me.lblHost.AutoSize = True
-        Me.lblHost.Font = New System.Drawing.Font(abx.adn.Lp(), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblHost.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblHost.Location = New System.Drawing.Point(22, 50)
         Me.lblHost.Name = abx.adn.Uq()
         Me.lblHost.Size = New System.Drawing.Size(51, 16)
@@ -86,7 +86,7 @@ Partial Class QuickConnectJumpServerForm
         '
         'tbxHost
         '
-        Me.tbxHost.Font = New System.Drawing.Font(abx.adn.Lp(), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tbxHost.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tbxHost.Location = New System.Drawing.Point(82, 44)
         Me.tbxHost.Name = abx.adn.UQ()
         Me.tbxHost.Size = New System.Drawing.Size(347, 26)
@@ -94,7 +94,7 @@ Partial Class QuickConnectJumpServerForm
         '
         'tbxPassword
         '
-        Me.tbxPassword.Font = New System.Drawing.Font(abx.adn.Lp(), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tbxPassword.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tbxPassword.Location = New System.Drawing.Point(82, 108)
         Me.tbxPassword.Name = abx.adn.LA()
         Me.tbxPassword.Size = New System.Drawing.Size(347, 26)
@@ -103,7 +103,7 @@ Partial Class QuickConnectJumpServerForm
         'lblPort
         '
         Me.lblPort.AutoSize = True
-        Me.lblPort.Font = New System.Drawing.Font(abx.adn.Lp(), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPort.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblPort.Location = New System.Drawing.Point(44, 145)
         Me.lblPort.Name = abx.adn.UT()
         Me.lblPort.Size = New System.Drawing.Size(31, 16)
@@ -112,7 +112,7 @@ Partial Class QuickConnectJumpServerForm
         '
         'tbxPort
         '
-        Me.tbxPort.Font = New System.Drawing.Font(abx.adn.Lp(), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tbxPort.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tbxPort.Location = New System.Drawing.Point(82, 140)
         Me.tbxPort.Name = abx.adn.Us()
         Me.tbxPort.Size = New System.Drawing.Size(60, 26)
@@ -130,7 +130,7 @@ Partial Class QuickConnectJumpServerForm
         'lblPrivateKey
         '
         Me.lblPrivateKey.AutoSize = True
-        Me.lblPrivateKey.Font = New System.Drawing.Font(abx.adn.Lp(), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPrivateKey.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblPrivateKey.Location = New System.Drawing.Point(14, 176)
         Me.lblPrivateKey.Name = abx.adn.UU()
         Me.lblPrivateKey.Size = New System.Drawing.Size(59, 16)
@@ -139,7 +139,7 @@ Partial Class QuickConnectJumpServerForm
         '
         'tbxPrivateKey
         '
-        Me.tbxPrivateKey.Font = New System.Drawing.Font(abx.adn.Lp(), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tbxPrivateKey.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tbxPrivateKey.Location = New System.Drawing.Point(119, 172)
         Me.tbxPrivateKey.Name = abx.adn.UV()
         Me.tbxPrivateKey.Size = New System.Drawing.Size(310, 26)
@@ -170,7 +170,7 @@ Partial Class QuickConnectJumpServerForm
         'lblType
         '
         Me.lblType.AutoSize = True
-        Me.lblType.Font = New System.Drawing.Font(abx.adn.Lp(), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblType.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblType.Location = New System.Drawing.Point(34, 17)
         Me.lblType.Name = abx.adn.uk()
         Me.lblType.Size = New System.Drawing.Size(39, 16)
@@ -179,7 +179,7 @@ Partial Class QuickConnectJumpServerForm
         '
         'cbxType
         '
-        Me.cbxType.Font = New System.Drawing.Font(abx.adn.Lp(), 12.0!)
+        Me.cbxType.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 12.0!)
         Me.cbxType.FormattingEnabled = True
         Me.cbxType.Location = New System.Drawing.Point(82, 10)
         Me.cbxType.Name = abx.adn.uL()
@@ -198,7 +198,7 @@ Partial Class QuickConnectJumpServerForm
         'lblCertificate
         '
         Me.lblCertificate.AutoSize = True
-        Me.lblCertificate.Font = New System.Drawing.Font(abx.adn.Lp(), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCertificate.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCertificate.Location = New System.Drawing.Point(9, 207)
         Me.lblCertificate.Name = abx.adn.uD()
         Me.lblCertificate.Size = New System.Drawing.Size(66, 16)
@@ -207,7 +207,7 @@ Partial Class QuickConnectJumpServerForm
         '
         'tbxCertificate
         '
-        Me.tbxCertificate.Font = New System.Drawing.Font(abx.adn.Lp(), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tbxCertificate.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tbxCertificate.Location = New System.Drawing.Point(119, 204)
         Me.tbxCertificate.Name = abx.adn.ud()
         Me.tbxCertificate.Size = New System.Drawing.Size(310, 26)
@@ -215,7 +215,7 @@ Partial Class QuickConnectJumpServerForm
         '
         'tbxTelnetCmd
         '
-        Me.tbxTelnetCmd.Font = New System.Drawing.Font(abx.adn.Lp(), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tbxTelnetCmd.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tbxTelnetCmd.Location = New System.Drawing.Point(82, 236)
         Me.tbxTelnetCmd.Name = abx.adn.ul()
         Me.tbxTelnetCmd.Size = New System.Drawing.Size(347, 26)
@@ -224,7 +224,7 @@ Partial Class QuickConnectJumpServerForm
         'lblTelnetCmd
         '
         Me.lblTelnetCmd.AutoSize = True
-        Me.lblTelnetCmd.Font = New System.Drawing.Font(abx.adn.Lp(), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTelnetCmd.Font = New System.Drawing.Font(CStr(abx.adn.Lp()), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTelnetCmd.Location = New System.Drawing.Point(2, 242)
         Me.lblTelnetCmd.Name = abx.adn.uM()
         Me.lblTelnetCmd.Size = New System.Drawing.Size(73, 16)
@@ -259,7 +259,7 @@ Partial Class QuickConnectJumpServerForm
         Me.Controls.Add(Me.tbxUser)
         Me.Controls.Add(Me.lblHost)
         Me.Controls.Add(Me.tbxHost)
-        Me.Font = New System.Drawing.Font(abx.adn.cW(), 8.0!)
+        Me.Font = New System.Drawing.Font(CStr(abx.adn.cW()), 8.0!)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False

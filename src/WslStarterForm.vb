@@ -24,12 +24,12 @@ Public Class WslStarterForm : Inherits WinSSHTerm.BaseForm
         Me.ShowInTaskbar = False
         Me.tbxPassword.PasswordChar = "*"
         mWslInstallationRequested = False
-        If String.IsNullOrEmpty(MyFrmMain.Settings.WslStarterXml) = False Then
+        If String.IsNullOrEmpty(My.Settings.WslStarterXml) = False Then
             Try
                 Dim o As String
                 ' The script is stored as Base64 of GZip of a protobuf-serialized string, so these
                 ' steps must stay the exact reverse of saveSettings.
-                Dim ms = New System.IO.MemoryStream(System.Convert.FromBase64String(MyFrmMain.Settings.WslStarterXml))
+                Dim ms = New System.IO.MemoryStream(System.Convert.FromBase64String(My.Settings.WslStarterXml))
                 Dim ds As New GZipStream(ms, CompressionMode.Decompress)
                 o = ProtoBuf.Serializer.Deserialize(Of String)(ds)
                 ds.Close()
@@ -43,12 +43,12 @@ Public Class WslStarterForm : Inherits WinSSHTerm.BaseForm
             ' With nothing stored, the editor stays empty and only this hint is shown.
             MessageBox.Show(My.MlangStr.WslstarterFormBaseConfig, My.MlangStr.WslstarterForm, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1, 0, My.MlangStr.WslstarterFormGithub, My.MlangStr.WslstarterFormKeyword)
         End If
-        Me.tbxListenAddress.Text = MyFrmMain.Settings.WslStarterListenAddress
-        Me.tbxPort.Text = MyFrmMain.Settings.WslStarterPort
-        Me.tbxUsername.Text = MyFrmMain.Settings.WslStarterUser
-        Me.tbxPassword.Text = Tools.AesCrypt.DecryptCached(MyFrmMain.Settings.WslStarterPassword)
-        Me.cbxRunOnStartup.Checked = MyFrmMain.Settings.WslStarterAutostart
-        Me.cbxAutoCloseStartupWindow.Checked = MyFrmMain.Settings.WslStarterAutoCloseWindow
+        Me.tbxListenAddress.Text = My.Settings.WslStarterListenAddress
+        Me.tbxPort.Text = My.Settings.WslStarterPort
+        Me.tbxUsername.Text = My.Settings.WslStarterUser
+        Me.tbxPassword.Text = Tools.AesCrypt.DecryptCached(My.Settings.WslStarterPassword)
+        Me.cbxRunOnStartup.Checked = My.Settings.WslStarterAutostart
+        Me.cbxAutoCloseStartupWindow.Checked = My.Settings.WslStarterAutoCloseWindow
     End Sub
 
     Private Sub saveSettings()
@@ -64,18 +64,18 @@ Public Class WslStarterForm : Inherits WinSSHTerm.BaseForm
                 ds.Close()
                 Dim b = Convert.ToBase64String(ms.ToArray())
                 ms.Close()
-                MyFrmMain.Settings.WslStarterXml = b
+                My.Settings.WslStarterXml = b
             End If
         Catch ex As Exception
             Core.Runtime.MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, "Error saving WSL starter configuration: " & ex.Message, False)
         End Try
         ' These fields are saved even when compressing the script failed above.
-        MyFrmMain.Settings.WslStarterListenAddress = Me.tbxListenAddress.Text.Trim()
-        MyFrmMain.Settings.WslStarterPort = Me.tbxPort.Text.Trim()
-        MyFrmMain.Settings.WslStarterUser = Me.tbxUsername.Text.Trim()
-        MyFrmMain.Settings.WslStarterPassword = Tools.AesCrypt.EncryptCached(Me.tbxPassword.Text)
-        MyFrmMain.Settings.WslStarterAutoCloseWindow = Me.cbxAutoCloseStartupWindow.Checked
-        MyFrmMain.Settings.WslStarterAutostart = Me.cbxRunOnStartup.Checked
+        My.Settings.WslStarterListenAddress = Me.tbxListenAddress.Text.Trim()
+        My.Settings.WslStarterPort = Me.tbxPort.Text.Trim()
+        My.Settings.WslStarterUser = Me.tbxUsername.Text.Trim()
+        My.Settings.WslStarterPassword = Tools.AesCrypt.EncryptCached(Me.tbxPassword.Text)
+        My.Settings.WslStarterAutoCloseWindow = Me.cbxAutoCloseStartupWindow.Checked
+        My.Settings.WslStarterAutostart = Me.cbxRunOnStartup.Checked
     End Sub
 
     Private Function validateXml(ByVal quiet As Boolean) As Boolean
@@ -167,7 +167,7 @@ Public Class WslStarterForm : Inherits WinSSHTerm.BaseForm
         End If
         saveSettings()
         ' The three run buttons differ only in this argument: 0 here, 1 for setup, 2 for install.
-        Core.Runtime.Windows.Show(FrmForms_t.WslStarter, False, Nothing, Nothing, False, False, 0, False, -1, My.MlangStr.WslstarterFormKeyword)
+        Core.Runtime.Windows.Show(WindowType.WslStarter, False, Nothing, Nothing, False, False, 0, False, -1, My.MlangStr.WslstarterFormKeyword)
     End Sub
 
     Private Sub btnRunSetup_Click(sender As Object, e As EventArgs) Handles btnRunSetup.Click
@@ -179,7 +179,7 @@ Public Class WslStarterForm : Inherits WinSSHTerm.BaseForm
             Exit Sub
         End If
         saveSettings()
-        Core.Runtime.Windows.Show(FrmForms_t.WslStarter, False, Nothing, Nothing, False, False, 1, False, -1, My.MlangStr.WslstarterFormKeyword)
+        Core.Runtime.Windows.Show(WindowType.WslStarter, False, Nothing, Nothing, False, False, 1, False, -1, My.MlangStr.WslstarterFormKeyword)
     End Sub
 
     Private Sub btnRunInstall_Click(sender As Object, e As EventArgs) Handles btnRunInstall.Click
@@ -191,7 +191,7 @@ Public Class WslStarterForm : Inherits WinSSHTerm.BaseForm
             Exit Sub
         End If
         saveSettings()
-        Core.Runtime.Windows.Show(FrmForms_t.WslStarter, False, Nothing, Nothing, False, False, 2, False, -1, My.MlangStr.WslstarterFormKeyword)
+        Core.Runtime.Windows.Show(WindowType.WslStarter, False, Nothing, Nothing, False, False, 2, False, -1, My.MlangStr.WslstarterFormKeyword)
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
@@ -202,9 +202,9 @@ Public Class WslStarterForm : Inherits WinSSHTerm.BaseForm
     ''' Validation is enforced only when the stored autostart flag is set, and that flag holds the
     ''' value from the last save. Invalid XML then keeps the form open.
     ''' </summary>
-    Private Sub WslStarterForm_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.Closing
+    Private Sub WslStarterForm_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If mWslInstallationRequested = False Then
-            If MyFrmMain.Settings.WslStarterAutostart Then
+            If My.Settings.WslStarterAutostart Then
                 If validateXml(True) = False Then
                     e.Cancel = True
                     Exit Sub

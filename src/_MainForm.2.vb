@@ -53,7 +53,7 @@ Partial Public Class _MainForm
         Me.btnTool26 = New System.Windows.Forms.ToolStripButton()
         Me.btnTool27 = New System.Windows.Forms.ToolStripButton()
         Me.btnTool28 = New System.Windows.Forms.ToolStripButton()
-        Me.txtTool = New MyToolStripTextBox()
+        Me.MultiInputComboBox = New MyToolStripTextBox()
         Me.btnTool29 = New System.Windows.Forms.ToolStripButton()
         Me.sepTool1 = New System.Windows.Forms.ToolStripSeparator()
         Me.btnTool30 = New System.Windows.Forms.ToolStripButton()
@@ -116,15 +116,15 @@ Partial Public Class _MainForm
         Me.mnuMenu5Item7 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuMenu5Separator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuMenu5Item8 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuMenu6 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.XShellPopupMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuQuick1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuQuick2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuQuick3 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
+        Me.backgroundworkerJobs = New System.ComponentModel.BackgroundWorker()
         Me.mnuPopup = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.mnuPopupItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuPopupItem2 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.BackgroundWorker2 = New System.ComponentModel.BackgroundWorker()
+        Me.bgwConsToolStrip = New System.ComponentModel.BackgroundWorker()
         Me.mnuMenu4Item7 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripContainer1.ContentPanel.SuspendLayout()
         Me.ToolStripContainer1.TopToolStripPanel.SuspendLayout()
@@ -187,7 +187,7 @@ Partial Public Class _MainForm
         DockPaneStripToolWindowGradient1.InactiveTabGradient = TabGradient7
         DockPaneStripSkin1.ToolWindowGradient = DockPaneStripToolWindowGradient1
         DockPanelSkin1.DockPaneStripSkin = DockPaneStripSkin1
-        Me.DockPanel.Skin = DockPanelSkin1
+        Me.DockPanel.Theme = New MiniTheme(DockPanelSkin1)
         Me.DockPanel.TabIndex = 13
         Me.ToolStripSeparator34.Name = ""
         Me.ToolStripSeparator34.Size = New System.Drawing.Size(211, 6)
@@ -209,7 +209,7 @@ Partial Public Class _MainForm
         Me.ToolStripContainer1.TopToolStripPanel.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
         Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.MenuStrip1.GripMargin = New System.Windows.Forms.Padding(0)
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuMenu2, Me.mnuMenu3, Me.mnuMenu4, Me.mnuMenu5, Me.mnuMenu6, Me.mnuQuick1, Me.mnuQuick2, Me.mnuQuick3})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuMenu2, Me.mnuMenu3, Me.mnuMenu4, Me.mnuMenu5, Me.XShellPopupMenuItem, Me.mnuQuick1, Me.mnuQuick2, Me.mnuQuick3})
         Me.MenuStrip1.Location = New System.Drawing.Point(3, 0)
         Me.MenuStrip1.Name = ""
         Me.MenuStrip1.Padding = New System.Windows.Forms.Padding(0, 2, 0, 2)
@@ -429,10 +429,10 @@ Partial Public Class _MainForm
         Me.mnuMenu5Item8.Name = ""
         Me.mnuMenu5Item8.Size = New System.Drawing.Size(138, 22)
         Me.mnuMenu5Item8.Text = ""
-        Me.mnuMenu6.Name = ""
-        Me.mnuMenu6.Padding = New System.Windows.Forms.Padding(0)
-        Me.mnuMenu6.Size = New System.Drawing.Size(38, 20)
-        Me.mnuMenu6.Text = ""
+        Me.XShellPopupMenuItem.Name = ""
+        Me.XShellPopupMenuItem.Padding = New System.Windows.Forms.Padding(0)
+        Me.XShellPopupMenuItem.Size = New System.Drawing.Size(38, 20)
+        Me.XShellPopupMenuItem.Text = ""
         Me.mnuQuick1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
         Me.mnuQuick1.Image = My.Resources.Image07
         Me.mnuQuick1.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
@@ -455,7 +455,7 @@ Partial Public Class _MainForm
         Me.MyToolStrip1.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
         Me.MyToolStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.MyToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.MyToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnTool1, Me.btnTool2, Me.btnTool3, Me.btnTool4, Me.btnTool5, Me.btnTool6, Me.btnTool7, Me.btnTool8, Me.btnTool9, Me.btnTool10, Me.btnTool11, Me.btnTool12, Me.btnTool13, Me.btnTool14, Me.btnTool15, Me.btnTool16, Me.btnTool17, Me.btnTool18, Me.btnTool19, Me.btnTool20, Me.btnTool21, Me.btnTool22, Me.btnTool23, Me.btnTool24, Me.btnTool25, Me.btnTool26, Me.btnTool27, Me.btnTool28, Me.txtTool, Me.btnTool29, Me.sepTool1, Me.btnTool30, Me.btnTool31, Me.btnTool32})
+        Me.MyToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnTool1, Me.btnTool2, Me.btnTool3, Me.btnTool4, Me.btnTool5, Me.btnTool6, Me.btnTool7, Me.btnTool8, Me.btnTool9, Me.btnTool10, Me.btnTool11, Me.btnTool12, Me.btnTool13, Me.btnTool14, Me.btnTool15, Me.btnTool16, Me.btnTool17, Me.btnTool18, Me.btnTool19, Me.btnTool20, Me.btnTool21, Me.btnTool22, Me.btnTool23, Me.btnTool24, Me.btnTool25, Me.btnTool26, Me.btnTool27, Me.btnTool28, Me.MultiInputComboBox, Me.btnTool29, Me.sepTool1, Me.btnTool30, Me.btnTool31, Me.btnTool32})
         Me.MyToolStrip1.Name = ""
         Me.MyToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
         Me.MyToolStrip1.TabIndex = 14
@@ -627,9 +627,9 @@ Partial Public Class _MainForm
         Me.btnTool28.Size = New System.Drawing.Size(23, 22)
         Me.btnTool28.Text = ""
         Me.btnTool28.ToolTipText = ""
-        Me.txtTool.Font = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtTool.Name = ""
-        Me.txtTool.Size = New System.Drawing.Size(40, 25)
+        Me.MultiInputComboBox.Font = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MultiInputComboBox.Name = ""
+        Me.MultiInputComboBox.Size = New System.Drawing.Size(40, 25)
         Me.btnTool29.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.btnTool29.Name = ""
         Me.btnTool29.Size = New System.Drawing.Size(39, 22)

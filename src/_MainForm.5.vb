@@ -380,12 +380,12 @@ Partial Public Class _MainForm
             End If
         ElseIf rawkbd.Data.Keyboard.VKey = 122 And Misc.isAltGrPressed() And Not isDetachedPuttyHandle Then
             If My.Settings.ShortcutCloseMarkedTabs = 1 Then
-                CloseMarkedTabs()
+                closeDisconnectedConnections()
             End If
         ElseIf rawkbd.Data.Keyboard.VKey = 123 And Misc.isAltGrPressed() And Not isDetachedPuttyHandle Then
             If My.Settings.ShortcutReconnectMarkedTabs = 1 Then
 
-                ReconnectMarkedTabs()
+                reconnectDisconnectedConnections()
             End If
         ElseIf rawkbd.Data.Keyboard.VKey = 83 And Misc.isAltGrPressed() And Not isDetachedPuttyHandle Then
             If My.Settings.ShortcutSwitchWindow = 1 Then
@@ -413,16 +413,16 @@ Partial Public Class _MainForm
                 ' If either panel is hidden, both are shown. Only when both are visible are both
                 ' hidden, and the menu checks follow.
                 If (Core.Runtime.Windows.treePanel.IsHidden) Or (Core.Runtime.Windows.configPanel.IsHidden) Then
-                    Core.Runtime.Windows.treePanel.Show(DockPanel1)
-                    Core.Runtime.Windows.configPanel.Show(DockPanel1)
+                    Core.Runtime.Windows.treePanel.Show(DockPanel)
+                    Core.Runtime.Windows.configPanel.Show(DockPanel)
                     Core.Runtime.Windows.treePanel.Activate()
-                    ShowConnectionsWindowToolStripMenuItem.Checked = True
-                    ShowConfigWindowToolStripMenuItem.Checked = True
+                    mnuMenu2Item1.Checked = True
+                    mnuMenu2Item2.Checked = True
                 Else
                     Core.Runtime.Windows.treePanel.Hide()
                     Core.Runtime.Windows.configPanel.Hide()
-                    ShowConnectionsWindowToolStripMenuItem.Checked = False
-                    ShowConfigWindowToolStripMenuItem.Checked = False
+                    mnuMenu2Item1.Checked = False
+                    mnuMenu2Item2.Checked = False
                 End If
             End If
         ElseIf rawkbd.Data.Keyboard.VKey = 13 And Misc.isAltGrPressed() _
@@ -455,7 +455,7 @@ Partial Public Class _MainForm
         isRightAltPressed = False
     End Sub
 
-    Private Function KeyboardHookProc(ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
+    Private Function LowLevelKeyboardHookCallback(ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
         Try
             ' A negative nCode must be passed on unprocessed.
             If nCode < 0 Then
@@ -664,8 +664,8 @@ Partial Public Class _MainForm
         ' Nothing is activated while a child window is visible. An enabled overlay panel takes
         ' focus before any connection.
         If Core.Runtime.ChildWindowIsVisible = 0 Then
-            If OverlayPanel.Enabled Then
-                OverlayPanel.Focus()
+            If MultiInputComboBox.Enabled Then
+                MultiInputComboBox.Focus()
                 Return
             End If
             If Core.Runtime.IntFaceConList IsNot Nothing And Core.Runtime.IntFaceConList.Count > 0 Then
@@ -679,8 +679,8 @@ Partial Public Class _MainForm
 
     Public Sub ActivateConnection_WithDoubleClickDelay(Optional ByVal customWaitTimeInMillis As Integer = -1, Optional ByVal force As Boolean = False, Optional ByVal bringMainAppToForegroundAtFirst As Boolean = False)
         If Core.Runtime.ChildWindowIsVisible = 0 Then
-            If OverlayPanel.Enabled Then
-                OverlayPanel.Focus()
+            If MultiInputComboBox.Enabled Then
+                MultiInputComboBox.Focus()
                 Return
             End If
             Dim waitTime As Integer = 0

@@ -8,14 +8,14 @@ Partial Class _MainForm
         If Runtime.ChildWindowIsVisible = 0 Then
             ' FocusPanel takes priority when it is enabled. Connection focus is restored only when
             ' no child window is visible.
-            If FocusPanel.Enabled Then
-                FocusPanel.Focus()
+            If MultiInputComboBox.Enabled Then
+                MultiInputComboBox.Focus()
             Else
                 If ((Not Runtime.IntFaceConList Is Nothing) And (Runtime.IntFaceConList.Count > 0)) Then
                     Dim connName As String = Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow.Text
 
-                    For i = 0 To MainDockPanel.DockWindows.Count - 1
-                        Dim dw = MainDockPanel.DockWindows.Item(i)
+                    For i = 0 To DockPanel.DockWindows.Count - 1
+                        Dim dw = DockPanel.DockWindows.Item(i)
                         If dw.NestedPanes.Count > 0 Then
                             For j = 0 To dw.NestedPanes.Count - 1
                                 ' Every other pane showing a connection gets its border repainted,
@@ -35,7 +35,7 @@ Partial Class _MainForm
             End If
         End If
     End Sub
-    Private Sub ShortcutLastUsedTab()
+    Private Sub SwitchConnectionwindow()
         Dim conn As UI.Window.Connection = Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow
         Dim state As String = conn.Text
         Dim startWith As Integer = 0
@@ -94,7 +94,7 @@ Partial Class _MainForm
         Next
     End Sub
 
-    Private Sub ShortcutJumpToTab(ByVal number As Integer)
+    Private Sub selectTab(ByVal number As Integer)
         ' This runs when number is negative (a direct call), or when the ShortcutLastUsedTab
         ' setting is non-zero and equals number. A setting of 0 disables the shortcut.
         If number <= -1 OrElse Not (My.Settings.ShortcutLastUsedTab = 0 Or Not (My.Settings.ShortcutLastUsedTab = number)) Then
@@ -144,7 +144,7 @@ Partial Class _MainForm
         End If
     End Sub
 
-    Private Sub ShortcutMoveToWindow(ByVal wnd As String)
+    Private Sub LoadPanelByShortcut(ByVal wnd As String)
         ' A setting of 0 disables moving to another window.
         If My.Settings.ShortcutMoveToWindow = 0 Then Exit Sub
         Try
@@ -166,7 +166,7 @@ Partial Class _MainForm
         End Try
     End Sub
 
-    Private Sub ShortcutReconnect(Optional ByVal checkReconnectOption As Boolean = False)
+    Private Sub ReconnectTab(Optional ByVal checkReconnectOption As Boolean = False)
         Try
             Dim conn As UI.Window.Connection = Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow
 
@@ -194,7 +194,7 @@ Partial Class _MainForm
     ''' <summary>
     ''' Close the connection of the selected tab.
     ''' </summary>
-    Private Sub CloseCurrentConnectionWindow()
+    Private Sub CloseTab()
         Try
             If Runtime.FocusedIntFaceCon Is Nothing Then
                 Exit Sub
@@ -226,7 +226,7 @@ Partial Class _MainForm
         End Try
     End Sub
 
-    Private Function ShortcutPreviousTab(ByVal direction As Integer, ByVal from As Integer) As Boolean
+    Private Function selectTab(ByVal direction As Integer, ByVal from As Integer) As Boolean
         'Next tab == tab on the right -> direction = +1
         'Previous tab == tab on the left -> direction = -1
         If direction = -1 Then

@@ -7,6 +7,7 @@ Imports WinSSHTerm.Core
 Imports WinSSHTerm.Core.Protocol
 Imports WinSSHTerm.Core.Runtime
 Imports WinSSHTerm.Tools
+Imports ConInfoPair = WinSSHTerm.ClusterModeForm.ConInfoPair
 
 Partial Public Class _MainForm
     Inherits BaseForm
@@ -17,7 +18,7 @@ Partial Public Class _MainForm
         ' A negative index means the call did not come from a shortcut; otherwise it must match
         ' the configured shortcut, and 0 in the setting always exits.
         If shortcutIndex > -1 Then
-            If Settings.ShortcutOpenHistory = 0 Or Settings.ShortcutOpenHistory <> shortcutIndex Then
+            If My.Settings.ShortcutOpenHistory = 0 Or My.Settings.ShortcutOpenHistory <> shortcutIndex Then
                 Exit Sub
             End If
         End If
@@ -45,7 +46,7 @@ Partial Public Class _MainForm
 
             ' True only while the history window is showing.
             searchFormIsActive = True
-            Core.Runtime.Windows.Show(ConnectionHistoryWindow, False, Nothing, selectedIfc, False, False, Nothing, False, -1, "")
+            Core.Runtime.Windows.Show(WindowType.ConnectionHistory, False, Nothing, selectedIfc, False, False, Nothing, False, -1, "")
             searchFormIsActive = False
 
             If HistorySwitchToIfc IsNot Nothing Then
@@ -90,9 +91,9 @@ Partial Public Class _MainForm
                 ActivateConnection()
             End If
 
-            BC()
+            SetDynamicMenuStrip()
         Else
-            Core.Runtime.Windows.Show(ConnectionHistoryWindow, False, Nothing, Nothing, False, False, Nothing, False, -1, "")
+            Core.Runtime.Windows.Show(WindowType.ConnectionHistory, False, Nothing, Nothing, False, False, Nothing, False, -1, "")
         End If
     End Sub
 
@@ -388,7 +389,7 @@ Partial Public Class _MainForm
                 suffix = " will be terminated"
             End If
 
-            If cTaskDialog.MessageBox(Me, Info.Title, "Closing connections: " & IFCList.Count.ToString & " active session" & suffix & ". Continue?", "", "", "", "", eTaskDialogButtons.YesNo, eSysIcons.Question, eSysIcons.Information) = DialogResult.No Then
+            If cTaskDialog.MessageBox(Me, My.Application.Info.Title, "Closing connections: " & IFCList.Count.ToString & " active session" & suffix & ". Continue?", "", "", "", "", eTaskDialogButtons.YesNo, eSysIcons.Question, eSysIcons.Information) = DialogResult.No Then
                 Return False
             End If
         End If
@@ -447,14 +448,14 @@ Partial Public Class _MainForm
 
     Private Sub multiInputMenu_DropDownOpening(sender As Object, e As EventArgs)
         ' The reconnect items stay disabled unless at least one session is disconnected.
-        ReconnectMultiToolStripMenuItem.Enabled = False
-        ReconnectMultiSplitButton.Enabled = False
+        mnuMenu4Item10.Enabled = False
+        btnTool27.Enabled = False
 
         Dim ifc As ConnectionInterfaceControl
         For Each ifc In IntFaceConList
             If Not ifc.ConnectedState Then
-                ReconnectMultiToolStripMenuItem.Enabled = True
-                ReconnectMultiSplitButton.Enabled = True
+                mnuMenu4Item10.Enabled = True
+                btnTool27.Enabled = True
                 Exit For
             End If
         Next
@@ -483,7 +484,7 @@ Partial Public Class _MainForm
                     End If
                 End If
                 ClusterModefrm.Show(Me)
-                ClusterModeStripMenuItem.Checked = True
+                mnuMenu4Item2.Checked = True
             Else
                 ClusterModefrm.Visible = True
                 ClusterModefrm.Focus()
@@ -507,7 +508,7 @@ Partial Public Class _MainForm
                     ClusterModeClosed()
                 End Sub
             ClusterModefrm.Show(Me)
-            ClusterModeStripMenuItem.Checked = True
+            mnuMenu4Item2.Checked = True
         End If
     End Sub
 
@@ -522,7 +523,7 @@ Partial Public Class _MainForm
 
         ' With the panel enabled, input goes to every connected and selected session; otherwise
         ' only to the focused one, and only for button clicks.
-        If MultiInputPanel.Enabled Then
+        If MultiInputComboBox.Enabled Then
             For Each target As ConnectionInterfaceControl In IntFaceConList
                 If (target.ConnectedState) And (target.MultiInputSelectedState) Then
                     Misc.postMessageToPuttyInstances(target.Protocol, target, c, 258, Keys.None, 0UI)
@@ -534,7 +535,7 @@ Partial Public Class _MainForm
     End Sub
 
     Public Sub multiSendStringWithVariableReplace(s As String, Optional fromButtonClick As Boolean = False)
-        If MultiInputPanel.Enabled Then
+        If MultiInputComboBox.Enabled Then
             Dim sw As ConnectionPutty
             For Each target As ConnectionInterfaceControl In IntFaceConList
                 If (target.ConnectedState) And (target.MultiInputSelectedState) Then
@@ -574,7 +575,7 @@ Partial Public Class _MainForm
         For Each line As String In lines
             ' Both paths pass fromButtonClick False, so pasted text is sent only when the
             ' multi-input panel is enabled.
-            If Settings.EnableVariablesGlobally Then
+            If My.Settings.EnableVariablesGlobally Then
                 multiSendStringWithVariableReplace(line, False)
             Else
                 For Each ch As Char In line
@@ -582,7 +583,7 @@ Partial Public Class _MainForm
                 Next
             End If
         Next
-        MultiInputPanel.Focus()
+        MultiInputComboBox.Focus()
     End Sub
 
     Private Sub multiInputReconnect_Click(sender As Object, e As EventArgs)
@@ -631,7 +632,7 @@ Partial Public Class _MainForm
             ' Confirmation is asked only when a selected session is still connected; selected
             ' disconnected ones reconnect without asking.
             If selectedConnected > 0 Then
-                If cTaskDialog.MessageBox(Me, Info.Title, "Reconnecting connections: " & selectedConnected.ToString & " active session" & suffix & ". Continue?", "", "", "", "", eTaskDialogButtons.YesNo, eSysIcons.Question, eSysIcons.Information) = DialogResult.No Then
+                If cTaskDialog.MessageBox(Me, My.Application.Info.Title, "Reconnecting connections: " & selectedConnected.ToString & " active session" & suffix & ". Continue?", "", "", "", "", eTaskDialogButtons.YesNo, eSysIcons.Question, eSysIcons.Information) = DialogResult.No Then
                     doReconnect = False
                 End If
             End If
@@ -663,7 +664,7 @@ Partial Public Class _MainForm
         ' The selection is cleared first so only the matching tabs end up selected.
         multiInputUnselectTabs(Nothing)
 
-        If Settings.ShortcutMouseSelectDisconnectedTabs <> 0 Then
+        If My.Settings.ShortcutMouseSelectDisconnectedTabs <> 0 Then
             ' Only Ctrl on its own counts, and only when the shortcut setting is non-zero.
             If Control.ModifierKeys = Keys.Control Then
                 multiInputSelectTabs(Nothing, False, True, True)
@@ -680,7 +681,7 @@ Partial Public Class _MainForm
     Private Sub multiInputSelectInvisible_Click(sender As Object, e As EventArgs)
         multiInputUnselectTabs(Nothing)
 
-        If Settings.ShortcutMouseSelectInvisibleTabs <> 0 Then
+        If My.Settings.ShortcutMouseSelectInvisibleTabs <> 0 Then
             If Control.ModifierKeys = Keys.Control Then
                 multiInputSelectTabs(Nothing, True, False, True)
             Else

@@ -70,7 +70,7 @@ Partial Public Class _MainForm
             needRefresh = True
             If Not multiInputIsActive Then
                 multiInputIsActive = True
-                MultiInputMenuItem.Checked = multiInputIsActive
+                mnuMenu4Item1.Checked = multiInputIsActive
                 setMultiInputLocation()
                 multiInputRefreshForm()
             End If
@@ -87,7 +87,7 @@ Partial Public Class _MainForm
     ''' all. Focus then returns to the active connection.
     ''' </summary>
     Private Sub MultiInputSelectAllMenuItem_Click(sender As Object, e As EventArgs)
-        If Settings.ShortcutMouseSelectAllTabs Then
+        If My.Settings.ShortcutMouseSelectAllTabs Then
             ' The test is exact equality, so Ctrl together with another modifier does not count
             ' and the click unselects instead.
             If Control.ModifierKeys = Keys.Control Then
@@ -180,8 +180,8 @@ Partial Public Class _MainForm
 
         If counter = 0 Then
             MultiInputComboBox.Enabled = False
-            MultiInputTextBox.Enabled = False
-            MultiInputSendButton.Enabled = False
+            btnTool31.Enabled = False
+            btnTool29.Enabled = False
 
             MultiInputComboBox.Text = TranslationStrings.Empty
             If Not Runtime.DarkModeDisabled Then
@@ -192,8 +192,8 @@ Partial Public Class _MainForm
             End If
         ElseIf counter = 1 Then
             MultiInputComboBox.Enabled = True
-            MultiInputTextBox.Enabled = True
-            MultiInputSendButton.Enabled = True
+            btnTool31.Enabled = True
+            btnTool29.Enabled = True
 
             MultiInputComboBox.Text = TranslationStrings.Empty
             If Not Runtime.DarkModeDisabled Then
@@ -204,8 +204,8 @@ Partial Public Class _MainForm
             End If
         Else
             MultiInputComboBox.Enabled = True
-            MultiInputTextBox.Enabled = True
-            MultiInputSendButton.Enabled = True
+            btnTool31.Enabled = True
+            btnTool29.Enabled = True
 
             MultiInputComboBox.Text = TranslationStrings.Empty
             If Not Runtime.DarkModeDisabled Then
@@ -224,57 +224,57 @@ Partial Public Class _MainForm
             Dim startX As Integer = 0
 
             ' multi input buttons
-            setMultiInputScriptButton(startX, 0, MultiInputScriptButton1)
+            setMultiInputScriptButton(startX, 0, btnTool1)
             ' Indexes 0 to 24 are read from MultiInputScriptButtonList, so the list needs an entry
             ' at each of them.
-            setMultiInputScriptButton(startX, 1, MultiInputScriptButton2)
-            setMultiInputScriptButton(startX, 2, MultiInputScriptButton3)
-            setMultiInputScriptButton(startX, 3, MultiInputScriptButton4)
-            setMultiInputScriptButton(startX, 4, MultiInputScriptButton5)
-            setMultiInputScriptButton(startX, 5, MultiInputScriptButton6)
-            setMultiInputScriptButton(startX, 6, MultiInputScriptButton7)
-            setMultiInputScriptButton(startX, 7, MultiInputScriptButton8)
-            setMultiInputScriptButton(startX, 8, MultiInputScriptButton9)
-            setMultiInputScriptButton(startX, 9, MultiInputScriptButton10)
-            setMultiInputScriptButton(startX, 10, MultiInputScriptButton11)
-            setMultiInputScriptButton(startX, 11, MultiInputScriptButton12)
-            setMultiInputScriptButton(startX, 12, MultiInputScriptButton13)
-            setMultiInputScriptButton(startX, 13, MultiInputScriptButton14)
-            setMultiInputScriptButton(startX, 14, MultiInputScriptButton15)
-            setMultiInputScriptButton(startX, 15, MultiInputScriptButton16)
-            setMultiInputScriptButton(startX, 16, MultiInputScriptButton17)
-            setMultiInputScriptButton(startX, 17, MultiInputScriptButton18)
-            setMultiInputScriptButton(startX, 18, MultiInputScriptButton19)
-            setMultiInputScriptButton(startX, 19, MultiInputScriptButton20)
-            setMultiInputScriptButton(startX, 20, MultiInputScriptButton21)
-            setMultiInputScriptButton(startX, 21, MultiInputScriptButton22)
-            setMultiInputScriptButton(startX, 22, MultiInputScriptButton23)
-            setMultiInputScriptButton(startX, 23, MultiInputScriptButton24)
-            setMultiInputScriptButton(startX, 24, MultiInputScriptButton25)
+            setMultiInputScriptButton(startX, 1, btnTool2)
+            setMultiInputScriptButton(startX, 2, btnTool3)
+            setMultiInputScriptButton(startX, 3, btnTool4)
+            setMultiInputScriptButton(startX, 4, btnTool5)
+            setMultiInputScriptButton(startX, 5, btnTool6)
+            setMultiInputScriptButton(startX, 6, btnTool7)
+            setMultiInputScriptButton(startX, 7, btnTool8)
+            setMultiInputScriptButton(startX, 8, btnTool9)
+            setMultiInputScriptButton(startX, 9, btnTool10)
+            setMultiInputScriptButton(startX, 10, btnTool11)
+            setMultiInputScriptButton(startX, 11, btnTool12)
+            setMultiInputScriptButton(startX, 12, btnTool13)
+            setMultiInputScriptButton(startX, 13, btnTool14)
+            setMultiInputScriptButton(startX, 14, btnTool15)
+            setMultiInputScriptButton(startX, 15, btnTool16)
+            setMultiInputScriptButton(startX, 16, btnTool17)
+            setMultiInputScriptButton(startX, 17, btnTool18)
+            setMultiInputScriptButton(startX, 18, btnTool19)
+            setMultiInputScriptButton(startX, 19, btnTool20)
+            setMultiInputScriptButton(startX, 20, btnTool21)
+            setMultiInputScriptButton(startX, 21, btnTool22)
+            setMultiInputScriptButton(startX, 22, btnTool23)
+            setMultiInputScriptButton(startX, 23, btnTool24)
+            setMultiInputScriptButton(startX, 24, btnTool25)
 
 
             ' Only visible script buttons add to startX, so hidden slots take no width.
-            totalWidth = startX + MultiInputScriptsComboBox.Size.Width +
+            totalWidth = startX + btnTool26.Size.Width +
                          MultiInputComboBox.Size.Width +
-                         MultiInputTextBox.Size.Width +
-                         MultiInputToolStripSeparator.Width +
-                         MultiInputSendButton.Size.Width +
-                         MultiInputSelectAllButton.Size.Width +
-                         MultiInputUnselectAllButton.Size.Width +
-                         MultiInputConnectAllButton.Size.Width +
-                         MultiInputDisconnectAllButton.Size.Width
+                         btnTool31.Size.Width +
+                         sepTool1.Width +
+                         btnTool29.Size.Width +
+                         btnTool30.Size.Width +
+                         btnTool32.Size.Width +
+                         btnTool27.Size.Width +
+                         btnTool28.Size.Width
 
             ' Adds 5 pixels of margin at the right edge.
             totalWidth = totalWidth + 5
 
-            MainFormToolStripMultiInput.Visible = True
+            MyToolStrip1.Visible = True
             ' Right-aligns the toolbar against the main panel. For example, a panel 1200 wide and
             ' a total of 700 put the toolbar at x = 500. A total wider than the panel gives a
             ' negative x, and the toolbar's left part falls outside the panel.
-            MainFormToolStripMultiInput.Location = New Point(MainPanel.Size.Width - totalWidth, 0)
-            TabController.Location = New Point(0, 0)
+            MyToolStrip1.Location = New Point(ToolStripContainer1.Size.Width - totalWidth, 0)
+            MenuStrip1.Location = New Point(0, 0)
         Else
-            MainFormToolStripMultiInput.Visible = False
+            MyToolStrip1.Visible = False
         End If
     End Sub
 
@@ -310,7 +310,7 @@ Partial Public Class _MainForm
             multiInputIsActive = True
         End If
 
-        MultiInputMenuItem.Checked = multiInputIsActive
+        mnuMenu4Item1.Checked = multiInputIsActive
         setMultiInputLocation()
         multiInputRefreshForm()
     End Sub
@@ -340,55 +340,55 @@ Partial Public Class _MainForm
 
 
     Private Sub MultiInputScriptButton_Click(sender As Object, e As EventArgs)
-        If sender.Equals(MultiInputScriptButton1) Then
+        If sender.Equals(btnTool1) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton1Id))
-        ElseIf sender.Equals(MultiInputScriptButton2) Then
+        ElseIf sender.Equals(btnTool2) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton2Id))
-        ElseIf sender.Equals(MultiInputScriptButton3) Then
+        ElseIf sender.Equals(btnTool3) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton3Id))
-        ElseIf sender.Equals(MultiInputScriptButton4) Then
+        ElseIf sender.Equals(btnTool4) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton4Id))
-        ElseIf sender.Equals(MultiInputScriptButton5) Then
+        ElseIf sender.Equals(btnTool5) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton5Id))
-        ElseIf sender.Equals(MultiInputScriptButton6) Then
+        ElseIf sender.Equals(btnTool6) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton6Id))
-        ElseIf sender.Equals(MultiInputScriptButton7) Then
+        ElseIf sender.Equals(btnTool7) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton7Id))
-        ElseIf sender.Equals(MultiInputScriptButton8) Then
+        ElseIf sender.Equals(btnTool8) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton8Id))
-        ElseIf sender.Equals(MultiInputScriptButton9) Then
+        ElseIf sender.Equals(btnTool9) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton9Id))
-        ElseIf sender.Equals(MultiInputScriptButton10) Then
+        ElseIf sender.Equals(btnTool10) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton10Id))
-        ElseIf sender.Equals(MultiInputScriptButton11) Then
+        ElseIf sender.Equals(btnTool11) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton11Id))
-        ElseIf sender.Equals(MultiInputScriptButton12) Then
+        ElseIf sender.Equals(btnTool12) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton12Id))
-        ElseIf sender.Equals(MultiInputScriptButton13) Then
+        ElseIf sender.Equals(btnTool13) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton13Id))
-        ElseIf sender.Equals(MultiInputScriptButton14) Then
+        ElseIf sender.Equals(btnTool14) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton14Id))
-        ElseIf sender.Equals(MultiInputScriptButton15) Then
+        ElseIf sender.Equals(btnTool15) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton15Id))
-        ElseIf sender.Equals(MultiInputScriptButton16) Then
+        ElseIf sender.Equals(btnTool16) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton16Id))
-        ElseIf sender.Equals(MultiInputScriptButton17) Then
+        ElseIf sender.Equals(btnTool17) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton17Id))
-        ElseIf sender.Equals(MultiInputScriptButton18) Then
+        ElseIf sender.Equals(btnTool18) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton18Id))
-        ElseIf sender.Equals(MultiInputScriptButton19) Then
+        ElseIf sender.Equals(btnTool19) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton19Id))
-        ElseIf sender.Equals(MultiInputScriptButton20) Then
+        ElseIf sender.Equals(btnTool20) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton20Id))
-        ElseIf sender.Equals(MultiInputScriptButton21) Then
+        ElseIf sender.Equals(btnTool21) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton21Id))
-        ElseIf sender.Equals(MultiInputScriptButton22) Then
+        ElseIf sender.Equals(btnTool22) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton22Id))
-        ElseIf sender.Equals(MultiInputScriptButton23) Then
+        ElseIf sender.Equals(btnTool23) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton23Id))
-        ElseIf sender.Equals(MultiInputScriptButton24) Then
+        ElseIf sender.Equals(btnTool24) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton24Id))
-        ElseIf sender.Equals(MultiInputScriptButton25) Then
+        ElseIf sender.Equals(btnTool25) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton25Id))
         End If
 
@@ -424,7 +424,7 @@ Partial Public Class _MainForm
             For Each tmpStr In strs
                 ' Each line is sent with variable replacement when that is enabled globally;
                 ' otherwise it is sent character by character.
-                If Settings.EnableVariablesGlobally Then
+                If My.Settings.EnableVariablesGlobally Then
                     multiSendStringWithVariableReplace(tmpStr, True)
                 Else
                     For Each tmpChar As Char In tmpStr
@@ -566,7 +566,7 @@ Partial Public Class _MainForm
     Private Sub XShellPopupMenuItem_Click(sender As Object, e As EventArgs)
         Dim myToolStripMenuItem As MyToolStripMenuItem = TryCast(sender, MyToolStripMenuItem)
         If myToolStripMenuItem IsNot Nothing Then
-            If Settings.GeneralValidateConfigurationBeforeConnecting Then
+            If My.Settings.GeneralValidateConfigurationBeforeConnecting Then
                 Dim warningMessages As Dictionary(Of String, String) = Misc.validateConnectionList(New List(Of ConnectionInfo) From {myToolStripMenuItem.conInfo})
                 If warningMessages IsNot Nothing AndAlso warningMessages.ContainsKey(TranslationStrings.MultiConnectionHandlingInvalidWarning) AndAlso
                         (warningMessages(TranslationStrings.MultiConnectionHandlingInvalidWarning) = TranslationStrings.WARNING And warningMessages.ContainsKey(TranslationStrings.Message)) Then

@@ -1,4 +1,5 @@
-' Stand-in for the obfuscator's string decoder (abx.adn.Xy(), and the obfuscated table Languages.Translation.Xy)
+' Stand-in for the obfuscator's string decoder (abx.adn.Xy(), the obfuscated table Languages.Translation.Xy and
+' the generated MagicLibrary.MyGenerator.GenerateString)
 ' that the project doesn't hold. It decodes nothing: every member call returns String.Empty (see README.md).
 Imports System.Dynamic
 
@@ -32,6 +33,16 @@ Namespace Languages
     Public Module HiddenTranslation
 
         Public ReadOnly Translation As Object = New abx.EmptyStringDecoder()
+
+    End Module
+
+End Namespace
+
+Namespace MagicLibrary
+
+    Public Module HiddenGenerator
+
+        Public ReadOnly MyGenerator As Object = New abx.EmptyStringDecoder()
 
     End Module
 

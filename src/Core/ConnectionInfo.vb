@@ -591,4 +591,157 @@ Namespace Core
         End Function
     End Class
 
+    ''' <summary>
+    ''' Same fixed-list behaviour as AllowAgentForwardingStringConverter.
+    ''' </summary>
+    Public Class TerminalTypeStringConverter
+        Inherits StringConverter
+
+        Public Overrides Function GetStandardValuesSupported(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValues(context As ITypeDescriptorContext) As StandardValuesCollection
+            Return New StandardValuesCollection(Info.Connections.TerminalTypeStringArray)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Same fixed-list behaviour as AllowAgentForwardingStringConverter.
+    ''' </summary>
+    Public Class LogTypeStringConverter
+        Inherits StringConverter
+
+        Public Overrides Function GetStandardValuesSupported(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValues(context As ITypeDescriptorContext) As StandardValuesCollection
+            Return New StandardValuesCollection(Info.Connections.LogTypeStringArray)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Same fixed-list behaviour as AllowAgentForwardingStringConverter.
+    ''' </summary>
+    Public Class TCPKeepAliveStringConverter
+        Inherits StringConverter
+
+        Public Overrides Function GetStandardValuesSupported(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValues(context As ITypeDescriptorContext) As StandardValuesCollection
+            Return New StandardValuesCollection(Info.Connections.TCPKeepAliveStringArray)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Same fixed-list behaviour as AllowAgentForwardingStringConverter.
+    ''' </summary>
+    Public Class X11ForwardStringConverter
+        Inherits StringConverter
+
+        Public Overrides Function GetStandardValuesSupported(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValues(context As ITypeDescriptorContext) As StandardValuesCollection
+            Return New StandardValuesCollection(Info.Connections.X11ForwardStringArray)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Same fixed-list behaviour as AllowAgentForwardingStringConverter.
+    ''' </summary>
+    Public Class ScrollbarStringConverter
+        Inherits StringConverter
+
+        Public Overrides Function GetStandardValuesSupported(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValues(context As ITypeDescriptorContext) As StandardValuesCollection
+            Return New StandardValuesCollection(Info.Connections.ScrollbarStringArray)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Same fixed-list behaviour as AllowAgentForwardingStringConverter.
+    ''' </summary>
+    Public Class ConnectionSharingStringConverter
+        Inherits StringConverter
+
+        Public Overrides Function GetStandardValuesSupported(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValues(context As ITypeDescriptorContext) As StandardValuesCollection
+            Return New StandardValuesCollection(Info.Connections.ConnectionSharingStringArray)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Same fixed-list behaviour as AllowAgentForwardingStringConverter.
+    ''' </summary>
+    Public Class PSshProxyStringConverter
+        Inherits StringConverter
+
+        Public Overrides Function GetStandardValuesSupported(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValues(context As ITypeDescriptorContext) As StandardValuesCollection
+            Return New StandardValuesCollection(Info.Connections.PSshProxyStringArray)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Same fixed-list behaviour as AllowAgentForwardingStringConverter.
+    ''' </summary>
+    Public Class PTypeStringConverter
+        Inherits StringConverter
+
+        Public Overrides Function GetStandardValuesSupported(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValues(context As ITypeDescriptorContext) As StandardValuesCollection
+            Return New StandardValuesCollection(Info.Connections.PTypeStringArray)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Same fixed-list behaviour as AllowAgentForwardingStringConverter.
+    ''' </summary>
+    Public Class CopyFilesLogLevelStringConverter
+        Inherits StringConverter
+
+        Public Overrides Function GetStandardValuesSupported(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValuesExclusive(context As ITypeDescriptorContext) As Boolean
+            Return True
+        End Function
+        Public Overrides Function GetStandardValues(context As ITypeDescriptorContext) As StandardValuesCollection
+            Return New StandardValuesCollection(Info.Connections.CopyFilesLogLevelStringArray)
+        End Function
+    End Class
+
 End Namespace

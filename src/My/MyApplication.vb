@@ -8,6 +8,12 @@ Namespace My
 
     Partial Class MyApplication
 
+        ''' <summary>
+        ''' The connections file last loaded, and the count of connection nodes loaded so far.
+        ''' </summary>
+        Public Property ConnectionsFileName As String
+        Public Property amountOfConnectionNodes As Integer
+
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As StartupEventArgs) Handles Me.Startup
             ' Core.Runtime initialisieren
             Try

@@ -5,6 +5,10 @@ Public Class MyToolStrip
     Private Const WM_MOUSEACTIVATE As Integer = &H21
     Private Shared SuppressSequentialMouseActivate As Boolean = False
 
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         ' Focusing on WM_MOUSEACTIVATE lets the first click on an inactive window also reach the
         ' clicked item.

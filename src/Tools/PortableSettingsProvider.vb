@@ -41,7 +41,7 @@ Public Class PortableSettingsProvider
     ' -- Gets the file for retrieving and storing settings.
     Overridable Function GetAppSettingsFilename() As String
         ' The live file name is the product name plus SSHConfigBackupExtension.
-        Return ApplicationName & Core.IO.SSHConfigBackupExtension
+        Return ApplicationName & Core.Info.Settings.SettingsFileExtension
     End Function
 
     Public Overrides Sub SetPropertyValues(ByVal context As System.Configuration.SettingsContext, ByVal propvals As System.Configuration.SettingsPropertyValueCollection)
@@ -56,7 +56,7 @@ Public Class PortableSettingsProvider
             Dim newSettingsFilePath = System.IO.Path.Combine(GetAppSettingsPath, GetAppSettingsFilename)
             ' The date suffix keeps this intermediate copy apart from the live file. Two saves
             ' formatting to the same suffix share one name.
-            Dim archivedSettingsFilePath = System.IO.Path.Combine(GetAppSettingsPath, ApplicationName & dateSuffix & Core.IO.SSHConfigBackupExtension)
+            Dim archivedSettingsFilePath = System.IO.Path.Combine(GetAppSettingsPath, ApplicationName & dateSuffix & Core.Info.Settings.SettingsFileExtension)
 
             ' GetTempFileName already creates an empty file, which Save overwrites.
             Dim newSettingsFileTempPath = System.IO.Path.GetTempFileName

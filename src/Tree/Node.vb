@@ -105,6 +105,27 @@ Namespace Tree
 		End Function
 
 		''' <summary>
+		''' The inverse of GetNodeTypeFromString: the type text written for the codes 1 to 3. Any
+		''' other code gives an empty text.
+		''' </summary>
+		Public Shared Function GetNodeTypeString(nodeType As Integer) As String
+			Try
+				Select Case nodeType
+					Case 1
+						Return abx.adn.Kz()
+					Case 2
+						Return abx.adn.kA()
+					Case 3
+						Return abx.adn.ka()
+				End Select
+			Catch ex As Exception
+				MessageCollector.AddMessage(MsgClass.ErrorMsg, abx.adn.kB() & ex.Message, True)
+			End Try
+
+			Return String.Empty
+		End Function
+
+		''' <summary>
 		''' Depth-first search that adds only connection nodes; folders and the root are only
 		''' searched through. The match is a case-insensitive substring of Name, then of CustomId,
 		''' and each node is added at most once. Each call checks the count before it adds, so the
@@ -245,7 +266,7 @@ Namespace Tree
 
 					conI.LaunchToolRetVarsDict = New Dictionary(Of String, String)
 
-					ConnectionList.Add(conI)
+					Core.Runtime.ConnectionList.Add(conI)
 
 					Dim tnInfo As New TreeNode(conI.Name)
 					tnInfo.Tag = conI

@@ -6,6 +6,7 @@ Imports System.Xml
 Imports System.Text
 Imports WinSSHTerm.My.Resources
 Imports WinSSHTerm.Tree
+Imports TreeNodeType = WinSSHTerm.Tree.NodeType
 Imports PSTaskDialog
 Imports WinSSHTerm.Core
 Imports WinSSHTerm.Core.Runtime
@@ -134,7 +135,7 @@ Namespace Config.Connections
                 _secureConnectionData = False
                 ' Only top-level nodes set the flag. A shared node nested inside a non-shared
                 ' container does not count.
-                For Each root As TreeNode In treeForm.tvConnections.Nodes
+                For Each root As TreeNode In Windows.treeForm.tvConnections.Nodes
                     If Node.GetNodeType(root) = TreeNodeType.Connection Then
                         Dim connectionInfoE As ConnectionInfo = _connectionList(root.Tag)
                         If connectionInfoE.IsSharedConnection Then
@@ -147,7 +148,7 @@ Namespace Config.Connections
                         End If
                     End If
                 Next
-                For Each root As TreeNode In treeForm.tvConnections.Nodes
+                For Each root As TreeNode In Windows.treeForm.tvConnections.Nodes
                     Dim conInfo As ConnectionInfo = Nothing
                     Dim contInfo As ContainerInfo = Nothing
                     If Node.GetNodeType(root) = TreeNodeType.Connection Then 'Connection-Node
@@ -215,12 +216,12 @@ Namespace Config.Connections
                 Dim dNow As String = Date.Now.ToString([Property].DatumFormat)
                 ' Timestamped copy. It exists only during the save and is deleted right after the
                 ' target has been written.
-                Dim connectionsFileLastBack As String = Info.Connections.DefaultConnectionsPath & BACK & Info.Connections.DefaultConnectionsFileName & dNow & Info.Connections.DefaultConnectionsFileExt
+                Dim connectionsFileLastBack As String = Info.Connections.DefaultConnectionsPath & Path.DirectorySeparatorChar & Info.Connections.DefaultConnectionsFileName & dNow & Info.Connections.DefaultConnectionsFileExt
                 If appIsClosing Then 'app wird geschlossen
                     ' And does not short-circuit in Visual Basic, so PrepareSave reads and diffs
                     ' the reference file even when the prompt is disabled or forceSave is set.
                     If PrepareSave(DecryptedXmlFileContent) And My.Settings.CheckForConfigChangesOnExit And (Not forceSave) Then
-                        Dim dlgrslt As DialogResult = PSTaskDialog.cTaskDialog.MessageBox(My.Forms.frmMain, My.Application.Info.Title, Language.strSaveConChanged, "", "", "", Language.strCheckBoxNeverShowAgain, eTaskDialogButtons.YesNoCancel, eSysIcons.Question, eSysIcons.Information)
+                        Dim dlgrslt As DialogResult = PSTaskDialog.cTaskDialog.MessageBox(My.Forms._MainForm, My.Application.Info.Title, Language.strSaveConChanged, "", "", "", Language.strCheckBoxNeverShowAgain, eTaskDialogButtons.YesNoCancel, eSysIcons.Question, eSysIcons.Information)
                         ' No discards the changes but still returns True.
                         If dlgrslt = DialogResult.No Then
                             File.Delete(tempFilepath)
@@ -515,7 +516,7 @@ Namespace Config.Connections
 
                 ' The reference is the file built from DefaultConnectionsPath, BACK and the
                 ' default name without a timestamp, not ConnectionFileName.
-                Dim reader As New StreamReader(Info.Connections.DefaultConnectionsPath & BACK & Info.Connections.DefaultConnectionsFileName & Info.Connections.DefaultConnectionsFileExt)
+                Dim reader As New StreamReader(Info.Connections.DefaultConnectionsPath & Path.DirectorySeparatorChar & Info.Connections.DefaultConnectionsFileName & Info.Connections.DefaultConnectionsFileExt)
                 Dim neu As String = reader.ReadToEnd
                 reader.Close()
 

@@ -123,7 +123,7 @@ Public Class Load
                     .Fullscreen.EnterFullscreen(False)
 
                     'set checked state for full screen menu entry
-                    .WindowFullscreenToolStripMenuItem.Checked = True
+                    .mnuMenu2Item6.Checked = True
 
                 End If
 

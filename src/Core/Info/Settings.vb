@@ -11,5 +11,7 @@ Public Class Settings
     Public Shared ReadOnly LayoutFileName As String = My.Resources.LayoutFileName
     ''' Filename used to store the private key
     Public Shared ReadOnly KeyFileName As String = My.Resources.KeyFileName
+    ''' Extension of the settings file (product name and this), written by Tools.PortableSettingsProvider
+    Public Const SettingsFileExtension As String = ".settings"
 End Class
 End Namespace

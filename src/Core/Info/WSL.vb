@@ -13,6 +13,18 @@ Public Class WSL
     Public Const GithubUrl As String = "https://code.example/tools/wsl-starter"
 
     ''' <summary>
+    ''' Names of the WSL starter configuration: root element, its version attribute, the three
+    ''' sections, their script element and its "on" (platform) attribute.
+    ''' </summary>
+    Public Const ConfigRootTagName As String = "configuration"
+    Public Const XsdSchemaAttributeConfigVersion As String = "version"
+    Public Const Autostart1_2 As String = "autostart"
+    Public Const Setup1_2 As String = "setup"
+    Public Const Install2_2 As String = "install"
+    Public Const Script1_2 As String = "script"
+    Public Const XsdSchemaAttributeOn As String = "on"
+
+    ''' <summary>
     ''' Nested v2 layout: each Row needs ActionSection, TrayOptionsSection and TerminalSection in
     ''' this order. Only RegisterShellActionName and XML are optional; AppendToPuttyCommand is
     ''' required here, unlike the flat schema below.
