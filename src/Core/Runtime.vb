@@ -10,7 +10,7 @@ Namespace Core
 ''' session settings, the connection and container lists, the open connections, the colour
 ''' schemes, the dock windows (Windows) and the creation of the panels (Startup).
 ''' </summary>
-Public Class Runtime
+Partial Public Class Runtime
 
 #Region "Instance and start"
     ''' <summary>
