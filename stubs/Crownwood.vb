@@ -1,6 +1,7 @@
 ' Stand-in for the Crownwood.Magic tab library (TabControl, TabPage, TabPageCollection), which is not to be had here.
 ' Only what the program calls: TabControl.SelectedTab, SelectedIndex, TabPages and Focus; TabPage.Title, Tag and
-' Selected; TabPageCollection enumerated as TabPage and Count. Plain Windows Forms tabs do the work.
+' Selected; TabPageCollection enumerated as TabPage, Count, Add, Remove and Contains (the connection windows add and
+' move their tabs). Plain Windows Forms tabs do the work.
 Namespace Crownwood.Magic.Controls
 
     ''' <summary>
@@ -78,6 +79,18 @@ Namespace Crownwood.Magic.Collections
                 Return pages.Count
             End Get
         End Property
+
+        Public Sub Add(page As Crownwood.Magic.Controls.TabPage)
+            pages.Add(page)
+        End Sub
+
+        Public Sub Remove(page As Crownwood.Magic.Controls.TabPage)
+            pages.Remove(page)
+        End Sub
+
+        Public Function Contains(page As Crownwood.Magic.Controls.TabPage) As Boolean
+            Return pages.Contains(page)
+        End Function
 
         Public Function GetEnumerator() As IEnumerator(Of Crownwood.Magic.Controls.TabPage) Implements IEnumerable(Of Crownwood.Magic.Controls.TabPage).GetEnumerator
             Return pages.OfType(Of Crownwood.Magic.Controls.TabPage)().GetEnumerator()

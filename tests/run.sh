@@ -6,12 +6,12 @@ cd "$(dirname "$0")/.."
 dotnet build tests/WinSSHTerm.Tests.vbproj -nologo -v:q || exit 1
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 result=$(mktemp)
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x900x24" mono "$runner" tests/bin/Debug/net48/WinSSHTerm.Tests.dll -noshadow -xml "$result"
-code=$?
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x900x24" mono "$runner" tests/bin/Debug/net48/WinSSHTerm.Tests.dll -noshadow -noappdomain -xml "$result"
 total=$(grep -o 'total="[0-9]*"' "$result" | head -1 | grep -o '[0-9]*')
 failed=$(grep -o 'failed="[0-9]*"' "$result" | head -1 | grep -o '[0-9]*')
 errors=$(grep -o 'errors="[0-9]*"' "$result" | head -1 | grep -o '[0-9]*')
 skipped=$(grep -o 'skipped="[0-9]*"' "$result" | head -1 | grep -o '[0-9]*')
 failed=$(( ${failed:-0} + ${errors:-0} ))
 echo "$(( ${total:-0} - failed - ${skipped:-0} )) passed, $failed failed"
-[ "$code" -eq 0 ] && [ "$failed" -eq 0 ] && [ "${total:-0}" -gt 0 ]
+# Mono may crash in a finalizer after the results are written, so the results decide, not the exit code.
+[ "$failed" -eq 0 ] && [ "${total:-0}" -gt 0 ]

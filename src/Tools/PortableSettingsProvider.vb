@@ -40,7 +40,7 @@ Public Class PortableSettingsProvider
     End Function
     ' -- Gets the file for retrieving and storing settings.
     Overridable Function GetAppSettingsFilename() As String
-        ' The live file name is the product name plus SSHConfigBackupExtension.
+        ' The live file name is the product name plus the settings file extension.
         Return ApplicationName & Core.Info.Settings.SettingsFileExtension
     End Function
 
