@@ -151,7 +151,7 @@ Public Class ConvertKeyForm
             ' that lack a newline right away.
             Dim newThread As Thread = New Thread(New ThreadStart(Sub()
                                                                      Try
-                                                                         While pProcess.HasExited = False
+                                                                         While True
                                                                              ' At end of stream Read returns -1. Convert.ToChar
                                                                              ' then throws, and the empty Catch ends the thread.
                                                                              Dim c As Char = Convert.ToChar(pProcess.StandardError.Read)
@@ -173,7 +173,7 @@ Public Class ConvertKeyForm
                                                                  End Sub))
             Dim t1 As New Thread(New ThreadStart(Sub()
                                                      Try
-                                                         While pProcess.HasExited = False
+                                                         While True
                                                              Dim c As Char = Convert.ToChar(pProcess.StandardOutput.Read)
                                                              tbxOutputMutext.WaitOne()
                                                              If String.IsNullOrEmpty(c) = False Then

@@ -95,6 +95,13 @@ Public Class GroupConnectorForm
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' The groups are kept in the settings when the editor closes.
+    ''' </summary>
+    Private Sub GroupConnectorForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Runtime.SaveConGroups()
+    End Sub
+
     Private Sub btnGeneralSelect_Click(sender As Object, e As EventArgs) Handles btnGeneralSelect.Click
         Me.moveListToList(Me.gCIL)
     End Sub

@@ -98,6 +98,7 @@ Public Class HistoryForm : Inherits BaseForm
 
     Private Sub HistoryForm_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
+            calledNodeList.Clear()
             ' This sorts ascending and then reverses, so the newest entry is first. It reorders
             ' the shared list in place.
             Core.Runtime.IntFaceConList.Sort(Function(ByVal x As Core.ConnectionInterfaceControl, ByVal y As Core.ConnectionInterfaceControl) x.LastAccessTime.CompareTo(y.LastAccessTime))
@@ -112,11 +113,11 @@ Public Class HistoryForm : Inherits BaseForm
 
             For Each iFC In Core.Runtime.IntFaceConList
                 currentIFC = iFC
-                ' CInt rounds, so at 100 s Minutes is 2, Seconds is 40 and Hours is 0, and the
-                ' entry shows 2 minutes. Seconds only appear under 30 s.
-                Minutes = CInt(Now.Subtract(currentIFC.LastAccessTime).TotalMinutes) Mod 60
-                Seconds = CInt(Now.Subtract(currentIFC.LastAccessTime).TotalSeconds) Mod 60
-                Hours = CInt(Now.Subtract(currentIFC.LastAccessTime).TotalHours)
+                ' Whole units, cut down: at 100 s Minutes is 1, Seconds is 40 and Hours is 0, and
+                ' the entry shows 1 minute.
+                Minutes = Fix(Now.Subtract(currentIFC.LastAccessTime).TotalMinutes) Mod 60
+                Seconds = Fix(Now.Subtract(currentIFC.LastAccessTime).TotalSeconds) Mod 60
+                Hours = Fix(Now.Subtract(currentIFC.LastAccessTime).TotalHours)
                 If Hours > 0 Then
                     If Hours > 99 Then
                         lastUsedText = Language.NodeAgoOver100

@@ -30,7 +30,7 @@ Public Class MultiInputScriptsForm
         lbxScripts.SelectionMode = SelectionMode.One
         lbxScripts.HorizontalScrollbar = True
         'Unselect scripts in ListBox
-        If Core.Runtime.ConGroupsList.Count > 0 Then
+        If Core.Runtime.MultiInputScriptList.Count > 0 Then
             lbxScripts.ClearSelected()
         End If
         'Load last script
@@ -49,6 +49,7 @@ Public Class MultiInputScriptsForm
     Private Sub MultiInputScriptsForm_FormClosing() Handles Me.FormClosing
         'Save last Script
         My.Settings.MultiInputScriptsCurrentScript = Tools.Misc.ToBase64(tbxScript.Text)
+        Core.Runtime.SaveMultiInputScripts()
         My.Forms._MainForm.setMultiInputLocation()
         ' Clearing the search fires TextChanged, which rebinds the full list and re-enables the
         ' buttons.
@@ -185,7 +186,7 @@ Public Class MultiInputScriptsForm
         If Not String.IsNullOrEmpty(rawScript) Then
             ' CChar keeps only the first character of Environment.NewLine, so on Windows (CR LF)
             ' the text is split on CR alone.
-            Dim lines As String() = rawScript.Split(CChar(Environment.NewLine))
+            Dim lines As String() = rawScript.Split(CChar(vbCrLf))
             'Send lines
             For Each line As String In lines
                 If My.Settings.EnableVariablesGlobally Then

@@ -611,7 +611,7 @@ Public Class QuickConnectForm
             _conI.PType = Core.Runtime.QuickConnectDataSerialize.ReservedString1
             _conI.PHost = Core.Runtime.QuickConnectDataSerialize.PHost
             _conI.PPort = Core.Runtime.QuickConnectDataSerialize.PPort
-            _conI.PPassword = Core.Runtime.QuickConnectDataSerialize.PPassword
+            _conI.PPassword = Tools.AesCrypt.DecryptCached(Core.Runtime.QuickConnectDataSerialize.PPassword)
             _conI.PPrivKey = Core.Runtime.QuickConnectDataSerialize.PPrivKey
             _conI.PCert = Core.Runtime.QuickConnectDataSerialize.PCert
             _conI.PTelnetCmd = Core.Runtime.QuickConnectDataSerialize.PTelnetCmd
@@ -620,6 +620,7 @@ Public Class QuickConnectForm
             _conI.CmdLine = Core.Runtime.QuickConnectDataSerialize.LoginCmdLine
             _conI.EnvironmentColor = Core.Runtime.QuickConnectDataSerialize.EnvironmentColor
             _conI.Description = Core.Runtime.QuickConnectDataSerialize.Description
+            _conI.LogicalHost = Core.Runtime.QuickConnectDataSerialize.LogicalHost
 
             _conI.CustomId = Core.Runtime.QuickConnectDataSerialize.CustomId
             _conI.CustomType = Core.Runtime.QuickConnectDataSerialize.CustomType
@@ -632,12 +633,12 @@ Public Class QuickConnectForm
             _conI.SAllowAgentForwarding = Core.Runtime.QuickConnectDataSerialize.SAllowAgentForwarding
             _conI.STerminalType = Core.Runtime.QuickConnectDataSerialize.STerminalType
             _conI.SLogType = Core.Runtime.QuickConnectDataSerialize.SLogType
-            _conI.SLogFileName = Core.Runtime.QuickConnectDataSerialize.SLogFileName
+            _conI.SLogFileName = If(Core.Runtime.QuickConnectDataSerialize.SLogFileName, My.Resources.EmptyString)
             _conI.STCPKeepAlive = Core.Runtime.QuickConnectDataSerialize.sTCPKeepAlive
             _conI.SX11Forward = Core.Runtime.QuickConnectDataSerialize.SX11Forward
             _conI.SScrollbar = Core.Runtime.QuickConnectDataSerialize.SScrollbar
-            _conI.SCustomSession = Core.Runtime.QuickConnectDataSerialize.sCustomSession
-            _conI.SConnectionSharing = Core.Runtime.QuickConnectDataSerialize.SConnectionSharing
+            _conI.SCustomSession = If(Core.Runtime.QuickConnectDataSerialize.sCustomSession, My.Resources.EmptyString)
+            _conI.SConnectionSharing = If(Core.Runtime.QuickConnectDataSerialize.SConnectionSharing, My.Resources.EmptyString)
 
             _conI.LaunchTool = Core.Runtime.QuickConnectDataSerialize.SLaunchTool
             _conI.LaunchToolB64 = Core.Runtime.QuickConnectDataSerialize.SLaunchToolB64

@@ -63,6 +63,7 @@ Partial Class TemplateVariablesForm
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgvConnectionsHiddenTemplVars.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableWithoutHeaderText
         Me.dgvConnectionsHiddenTemplVars.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.DataGridViewTextBoxColumn3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.dgvConnectionsHiddenTemplVars.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn3, Me.DataGridViewPasswordTextBoxColumn2})
         Me.dgvConnectionsHiddenTemplVars.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnEnter
         Me.dgvConnectionsHiddenTemplVars.Location = New System.Drawing.Point(3, 208)
@@ -81,7 +82,6 @@ Partial Class TemplateVariablesForm
         Me.DataGridViewTextBoxColumn3.HeaderText = "Variable"
         Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
         Me.DataGridViewTextBoxColumn3.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DataGridViewTextBoxColumn3.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
         'DataGridViewPasswordTextBoxColumn2
         '
@@ -101,6 +101,8 @@ Partial Class TemplateVariablesForm
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgvConnectionsTemplVars.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableWithoutHeaderText
         Me.dgvConnectionsTemplVars.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.column1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.column2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.dgvConnectionsTemplVars.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.column1, Me.column2})
         Me.dgvConnectionsTemplVars.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnEnter
         Me.dgvConnectionsTemplVars.Location = New System.Drawing.Point(3, 3)
@@ -119,7 +121,6 @@ Partial Class TemplateVariablesForm
         Me.column1.HeaderText = "Variable"
         Me.column1.Name = "column1"
         Me.column1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.column1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
         'column2
         '
@@ -128,7 +129,6 @@ Partial Class TemplateVariablesForm
         Me.column2.HeaderText = "Value"
         Me.column2.Name = "column2"
         Me.column2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.column2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
         'TableLayoutPanel1
         '

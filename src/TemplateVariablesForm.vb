@@ -115,7 +115,7 @@ Public Class TemplateVariablesForm
     ''' </summary>
     Private Sub dgvConnectionsTemplVars_CellLeave(sender As Object, e As DataGridViewCellEventArgs) Handles dgvConnectionsTemplVars.CellLeave
         Dim dgvComboBoxEditingControl As TextBox = CType(dgvConnectionsTemplVars.EditingControl, TextBox)
-        If dgvConnectionsTemplVars.CurrentCell.ColumnIndex = 0 Then
+        If dgvComboBoxEditingControl IsNot Nothing AndAlso dgvConnectionsTemplVars.CurrentCell.ColumnIndex = 0 Then
             dgvComboBoxEditingControl.CharacterCasing = CharacterCasing.Normal
             ' Characters matching the pattern resource are removed, not rejected. If nothing is
             ' left, the name stays empty, gets no markers, and the row is skipped on save.
@@ -128,7 +128,7 @@ Public Class TemplateVariablesForm
     End Sub
     Private Sub dgvHiddenConnectionsTemplVars_CellLeave(sender As Object, e As DataGridViewCellEventArgs) Handles dgvConnectionsHiddenTemplVars.CellLeave
         Dim dgvComboBoxEditingControl As TextBox = CType(dgvConnectionsHiddenTemplVars.EditingControl, TextBox)
-        If dgvConnectionsHiddenTemplVars.CurrentCell.ColumnIndex = 0 Then
+        If dgvComboBoxEditingControl IsNot Nothing AndAlso dgvConnectionsHiddenTemplVars.CurrentCell.ColumnIndex = 0 Then
             dgvComboBoxEditingControl.CharacterCasing = CharacterCasing.Normal
             dgvComboBoxEditingControl.Text = Regex.Replace(dgvComboBoxEditingControl.Text, My.Resources.templVarNames_MustBeUpper, "")
             If Not String.IsNullOrEmpty(dgvComboBoxEditingControl.Text) Then

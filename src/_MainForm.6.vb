@@ -377,7 +377,7 @@ Partial Class _MainForm
         End Try
     End Sub
 
-    Public Sub startPuttygen()
+    Public Sub startPuttygen() Handles mnuMenu4Item5.Click
         Try
             Dim filestartup As String = String.Empty
             If Not My.Settings.PuttygenCustomLocationEnabled Then

@@ -97,7 +97,13 @@ Partial Public Class _MainForm
         End If
     End Sub
 
+    ''' <summary>
+    ''' Detaches every terminal window from its tab, or puts the detached ones back.
+    ''' </summary>
     Private Sub DetachBtn_Click(sender As Object, e As MouseEventArgs)
+        For Each ifc As ConnectionInterfaceControl In IntFaceConList
+            ifc.Protocol.ToggleDetached()
+        Next
         ActivateConnection()
     End Sub
 
@@ -272,6 +278,10 @@ Partial Public Class _MainForm
     Private Sub openConnectionGroup(groupIndex As Integer)
         Dim pair As ConInfoPair
 
+        ' With ConGroupsCloseConnectionsOnOpen the open connections are closed first (after the
+        ' confirmation); a No keeps them and opens nothing.
+        If My.Settings.ConGroupsCloseConnectionsOnOpen AndAlso Not closeAllConnections() Then Exit Sub
+
         ' Connections open in a fixed order: gCIL, aCIL, asCIL, then gsCIL, each with its own tag;
         ' entries without connection info are skipped.
         If ConGroupsList(groupIndex) IsNot Nothing Then
@@ -434,19 +444,19 @@ Partial Public Class _MainForm
         End Try
     End Sub
 
-    Private Sub reconnectDisconnected_Click(sender As Object, e As EventArgs)
+    Private Sub reconnectDisconnected_Click(sender As Object, e As EventArgs) Handles mnuMenu4Item10.Click
         reconnectDisconnectedConnections()
     End Sub
 
-    Private Sub closeDisconnected_Click(sender As Object, e As EventArgs)
+    Private Sub closeDisconnected_Click(sender As Object, e As EventArgs) Handles mnuMenu4Item11.Click
         closeDisconnectedConnections()
     End Sub
 
-    Private Sub closeAll_Click(sender As Object, e As EventArgs)
+    Private Sub closeAll_Click(sender As Object, e As EventArgs) Handles mnuMenu4Item12.Click
         closeAllConnections()
     End Sub
 
-    Private Sub multiInputMenu_DropDownOpening(sender As Object, e As EventArgs)
+    Private Sub multiInputMenu_DropDownOpening(sender As Object, e As EventArgs) Handles mnuMenu4.DropDownOpening
         ' The reconnect items stay disabled unless at least one session is disconnected.
         mnuMenu4Item10.Enabled = False
         btnTool27.Enabled = False
@@ -461,7 +471,7 @@ Partial Public Class _MainForm
         Next
     End Sub
 
-    Private Sub clusterMode_Click(sender As Object, e As EventArgs)
+    Private Sub clusterMode_Click(sender As Object, e As EventArgs) Handles mnuMenu4Item2.Click
         showClusterModeWindow(Nothing)
     End Sub
 
@@ -514,6 +524,8 @@ Partial Public Class _MainForm
 
     Private Sub ClusterModeClosed()
         ClusterModefrm = Nothing
+        IsClusterMode = False
+        mnuMenu4Item2.Checked = False
     End Sub
 
     Public Sub multiSendChar(c As Char, Optional fromButtonClick As Boolean = False, Optional ifc As ConnectionInterfaceControl = Nothing)
@@ -564,14 +576,14 @@ Partial Public Class _MainForm
         End If
     End Sub
 
-    Private Sub setting_ControlKeyPressed(sender As Object, e As KeyPressEventArgs)
+    Private Sub setting_ControlKeyPressed(sender As Object, e As KeyPressEventArgs) Handles MultiInputComboBox.KeyPress
         multiSendChar(e.KeyChar, False, Nothing)
         ' Marked handled so the key is not processed further by the control.
         e.Handled = True
     End Sub
 
-    Private Sub multiInputPaste_Click(sender As Object, e As EventArgs)
-        Dim lines() As String = Clipboard.GetText.Split(Environment.NewLine)
+    Private Sub multiInputPaste_Click(sender As Object, e As EventArgs) Handles btnTool29.Click
+        Dim lines() As String = Clipboard.GetText.Split(vbCrLf)
         For Each line As String In lines
             ' Both paths pass fromButtonClick False, so pasted text is sent only when the
             ' multi-input panel is enabled.
@@ -586,7 +598,7 @@ Partial Public Class _MainForm
         MultiInputComboBox.Focus()
     End Sub
 
-    Private Sub multiInputReconnect_Click(sender As Object, e As EventArgs)
+    Private Sub multiInputReconnect_Click(sender As Object, e As EventArgs) Handles btnTool27.Click
         Dim selectedDisconnected As Integer = 0
         Dim selectedConnected As Integer = 0
         Dim selectedCount As Integer = 0
@@ -643,7 +655,7 @@ Partial Public Class _MainForm
         End If
     End Sub
 
-    Private Sub multiInputClose_Click(sender As Object, e As EventArgs)
+    Private Sub multiInputClose_Click(sender As Object, e As EventArgs) Handles btnTool28.Click
         Dim ifc As ConnectionInterfaceControl
         Dim items As New List(Of ConnectionInterfaceControl)
 
@@ -660,7 +672,7 @@ Partial Public Class _MainForm
         End If
     End Sub
 
-    Private Sub multiInputSelectDisconnected_Click(sender As Object, e As EventArgs)
+    Private Sub multiInputSelectDisconnected_Click(sender As Object, e As EventArgs) Handles btnTool31.Click
         ' The selection is cleared first so only the matching tabs end up selected.
         multiInputUnselectTabs(Nothing)
 
@@ -678,7 +690,7 @@ Partial Public Class _MainForm
         ActivateConnection()
     End Sub
 
-    Private Sub multiInputSelectInvisible_Click(sender As Object, e As EventArgs)
+    Private Sub multiInputSelectInvisible_Click(sender As Object, e As EventArgs) Handles btnTool30.Click
         multiInputUnselectTabs(Nothing)
 
         If My.Settings.ShortcutMouseSelectInvisibleTabs <> 0 Then

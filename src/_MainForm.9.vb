@@ -86,7 +86,7 @@ Partial Public Class _MainForm
     ''' Ctrl+click selects all tabs only when the shortcut setting is on. Any other click unselects
     ''' all. Focus then returns to the active connection.
     ''' </summary>
-    Private Sub MultiInputSelectAllMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MultiInputSelectAllMenuItem_Click(sender As Object, e As EventArgs) Handles btnTool32.Click
         If My.Settings.ShortcutMouseSelectAllTabs Then
             ' The test is exact equality, so Ctrl together with another modifier does not count
             ' and the click unselects instead.
@@ -144,7 +144,7 @@ Partial Public Class _MainForm
         End If
 
         Dim foundSelectionSign As Boolean = False
-        If conTabPage.Title.Substring(0, 2) = ChrW(&H2022) Then
+        If conTabPage.Title.StartsWith(ChrW(&H2022) & " ", StringComparison.Ordinal) Then
             conTabPage.Title = conTabPage.Title.Substring(2)
             foundSelectionSign = True
         End If
@@ -158,8 +158,8 @@ Partial Public Class _MainForm
 
 
     Private Sub tabAddSelectionSign(conTabPage As TabPage)
-        If Not conTabPage.Title.Substring(0, 2) = ChrW(&H2022) Then
-            conTabPage.Title = ChrW(&H2022) & conTabPage.Title
+        If Not conTabPage.Title.StartsWith(ChrW(&H2022) & " ", StringComparison.Ordinal) Then
+            conTabPage.Title = ChrW(&H2022) & " " & conTabPage.Title
         End If
     End Sub
 
@@ -180,7 +180,7 @@ Partial Public Class _MainForm
 
         If counter = 0 Then
             MultiInputComboBox.Enabled = False
-            btnTool31.Enabled = False
+            btnTool28.Enabled = False
             btnTool29.Enabled = False
 
             MultiInputComboBox.Text = TranslationStrings.Empty
@@ -192,7 +192,7 @@ Partial Public Class _MainForm
             End If
         ElseIf counter = 1 Then
             MultiInputComboBox.Enabled = True
-            btnTool31.Enabled = True
+            btnTool28.Enabled = True
             btnTool29.Enabled = True
 
             MultiInputComboBox.Text = TranslationStrings.Empty
@@ -204,7 +204,7 @@ Partial Public Class _MainForm
             End If
         Else
             MultiInputComboBox.Enabled = True
-            btnTool31.Enabled = True
+            btnTool28.Enabled = True
             btnTool29.Enabled = True
 
             MultiInputComboBox.Text = TranslationStrings.Empty
@@ -322,7 +322,7 @@ Partial Public Class _MainForm
     ''' Both paths open the same window. When a connection tab is selected, its session is refocused
     ''' first and the focused state refreshed.
     ''' </summary>
-    Private Sub MultiInputScriptsEditButton_Click(sender As Object, e As EventArgs)
+    Private Sub MultiInputScriptsEditButton_Click(sender As Object, e As EventArgs) Handles btnTool26.Click
         If Runtime.IntFaceConList IsNot Nothing And Runtime.IntFaceConList.Count > 0 Then
             Dim connectionWindow As Connection = Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow
             If connectionWindow.TabController.SelectedTab IsNot Nothing Then
@@ -339,7 +339,7 @@ Partial Public Class _MainForm
     End Sub
 
 
-    Private Sub MultiInputScriptButton_Click(sender As Object, e As EventArgs)
+    Private Sub MultiInputScriptButton_Click(sender As Object, e As EventArgs) Handles btnTool1.Click, btnTool2.Click, btnTool3.Click, btnTool4.Click, btnTool5.Click, btnTool6.Click, btnTool7.Click, btnTool8.Click, btnTool9.Click, btnTool10.Click, btnTool11.Click, btnTool12.Click, btnTool13.Click, btnTool14.Click, btnTool15.Click, btnTool16.Click, btnTool17.Click, btnTool18.Click, btnTool19.Click, btnTool20.Click, btnTool21.Click, btnTool22.Click, btnTool23.Click, btnTool24.Click, btnTool25.Click
         If sender.Equals(btnTool1) Then
             processButtonClick(CInt(TranslationStrings.MultiInputScriptButton1Id))
         ElseIf sender.Equals(btnTool2) Then
@@ -419,7 +419,7 @@ Partial Public Class _MainForm
         Next
 
         If Not String.IsNullOrEmpty(scriptName) Then
-            Dim strs() As String = scriptName.Split(CChar(Environment.NewLine))
+            Dim strs() As String = scriptName.Split(CChar(vbCrLf))
 
             For Each tmpStr In strs
                 ' Each line is sent with variable replacement when that is enabled globally;
@@ -446,21 +446,21 @@ Partial Public Class _MainForm
     ''' The menu is built only on the first open. After that it is rebuilt when the admin entry is
     ''' clicked.
     ''' </summary>
-    Private Sub XShellPopupMenuItem_DropDownOpened(sender As Object, e As EventArgs)
+    Private Sub XShellPopupMenuItem_DropDownOpened(sender As Object, e As EventArgs) Handles XShellPopupMenuItem.DropDownOpened
         If Not XShellPopupMenuItem.HasDropDownItems Then
             updateXShellPopupMenuItem()
         End If
     End Sub
 
-    Private Sub QuickConnectToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub QuickConnectToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuQuick1.Click, mnuMenu3Item3.Click
         Runtime.OpenQuickConnectForm(False)
     End Sub
 
-    Private Sub QuickSearchMenuListItem_Click(sender As Object, e As EventArgs)
+    Private Sub QuickSearchMenuListItem_Click(sender As Object, e As EventArgs) Handles mnuQuick2.Click, mnuMenu3Item1.Click
         ActivateSearchForm(-1)
     End Sub
 
-    Private Sub RemoteUpdateCheckToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RemoteUpdateCheckToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuMenu5Item7.Click
         checkForUpdates(-1)
     End Sub
 
@@ -620,6 +620,38 @@ Partial Public Class _MainForm
 
 
 #End Region
+
+#End Region
+
+#Region "Groups"
+
+    ''' <summary>
+    ''' File > Groups lists the groups below the edit item, rebuilt on every opening. Like the
+    ''' group items of the connections menu, each item's Name is the group's index and a click
+    ''' opens the group (groupClick).
+    ''' </summary>
+    Private Sub mMenFileGroups_DropDownOpening(sender As Object, e As EventArgs) Handles mnuFileItem4.DropDownOpening
+        While mnuFileItem4.DropDownItems.Count > 1
+            mnuFileItem4.DropDownItems.RemoveAt(1)
+        End While
+
+        If Runtime.ConGroupsList.Count > 0 Then
+            mnuFileItem4.DropDownItems.Add(New ToolStripSeparator)
+            For Each conGroup As ConGroup In Runtime.ConGroupsList
+                Dim toolStripItem As New ToolStripMenuItem With {
+                    .Text = conGroup.GroupName,
+                    .Name = CStr(Runtime.ConGroupsList.IndexOf(conGroup))
+                }
+                AddHandler toolStripItem.Click, AddressOf groupClick
+
+                If Not Runtime.DarkModeDisabled Then
+                    toolStripItem.ForeColor = Runtime.DarkForeColor
+                End If
+
+                mnuFileItem4.DropDownItems.Add(toolStripItem)
+            Next
+        End If
+    End Sub
 
 #End Region
 

@@ -80,13 +80,6 @@ Partial Public Class Runtime
             MessageCollector.AddMessage(MsgClass.ErrorMsg, ex.Message, False)
         End Try
     End Sub
-
-    ''' <summary>
-    ''' Preferences: finds the configured tools and their versions (issue 7).
-    ''' </summary>
-    Public Shared Sub checkBinaries()
-        Throw New NotImplementedException()
-    End Sub
 #End Region
 
 #Region "Connections tree"
@@ -147,49 +140,14 @@ Partial Public Class Runtime
         FocusedIntFaceCon = ifc
     End Sub
 
-    ''' <summary>Opening connections (issue 5).</summary>
-    Public Shared Sub OpenConnection(conInfo As ConnectionInfo, panel As String, force As Boolean, windowName As String, extra As Object)
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>Opening connections: reopens a connection in its tab (issue 5).</summary>
-    Public Shared Sub Reconnect(ifc As ConnectionInterfaceControl, tabPage As Crownwood.Magic.Controls.TabPage)
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>Opening connections: moves a connection to another connection window (issue 5).</summary>
-    Public Shared Sub MoveToWindow(ifc As ConnectionInterfaceControl, windowName As String)
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>Opening connections: the file-transfer client for a connection (issue 5).</summary>
-    Public Shared Sub CopyFiles(conInfo As ConnectionInfo)
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>Opening connections: tries the connection's access (issue 5).</summary>
-    Public Shared Sub CheckAccess(conInfo As ConnectionInfo)
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>Quick connect (issue 5).</summary>
-    Public Shared Sub OpenQuickConnectForm(sendTo As Boolean)
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>Opening connections: full screen of the focused terminal (issue 5).</summary>
-    Public Shared Sub togglePuTTYFullScreen()
-        Throw New NotImplementedException()
-    End Sub
-
 #End Region
 
 #Region "Groups, cluster mode and multi-input"
-    Public Shared ConGroupsList As New BindingList(Of ConGroup)
+    Public Shared ConGroupsList As BindingList(Of ConGroup) = LoadConGroups()
     Public Shared IsClusterMode As Boolean
     Public Shared ClusterModefrm As ClusterModeForm
-    Public Shared MultiInputScriptList As New BindingList(Of MultiInputScript)
-    Public Shared MultiInputScriptButtonList As New BindingList(Of MultiInputScriptButton)
+    Public Shared MultiInputScriptList As BindingList(Of MultiInputScript) = LoadMultiInputScripts()
+    Public Shared MultiInputScriptButtonList As BindingList(Of MultiInputScriptButton) = LoadMultiInputScriptButtons()
 #End Region
 
 #Region "Appearance"
@@ -237,15 +195,6 @@ Partial Public Class Runtime
         Public Const WM_KEYDOWN As Integer = &H100
         Public Const WM_KEYUP As Integer = &H101
         Public Const WM_SYSKEYDOWN As Integer = &H104
-
-        ''' <summary>
-        ''' Shows one of the program's windows, modal (search, history, scripts, WSL starter:
-        ''' issues 5, 6 and 8).
-        ''' </summary>
-        Public Shared Sub Show(windowType As Integer, modeless As Boolean, owner As Object, ifc As ConnectionInterfaceControl,
-                               flag1 As Boolean, flag2 As Boolean, mode As Integer, flag3 As Boolean, index As Integer, key As String)
-            Throw New NotImplementedException()
-        End Sub
     End Class
 
     ''' <summary>
@@ -263,6 +212,7 @@ Partial Public Class Runtime
 
             Windows.configPanel = New DockContent()
             Windows.configPanel = New UI.Window.Config(Windows.configPanel)
+            LoadConnections()
         End Sub
 
         ''' <summary>

@@ -120,6 +120,7 @@ Namespace My
 
             ' check keyfile
             Runtime.LoadKeyFile()
+            Runtime.AskMasterPasswordAtLaunch()
 
             ' set standard tab-layout to inverse value of setting
             Runtime.StandardTabLayoutEnabled = Not My.Settings.GeneralUseDarkTabLayout

@@ -2104,6 +2104,15 @@ Namespace My
         End Property
 
         '''<summary>
+        '''  Looks up a localized string similar to URLUpdateCheck.
+        '''</summary>
+        Friend ReadOnly Property URLUpdateCheck() As String
+            Get
+                Return ResourceManager.GetString("URLUpdateCheck", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
         '''  Looks up a localized string similar to ValidationFailedProperty.
         '''</summary>
         Friend ReadOnly Property ValidationFailedProperty() As String

@@ -12,7 +12,7 @@ Namespace Tools
 ''' Shared helpers used across the program: Base64 and file helpers, configured tool paths, key
 ''' state, processes of this session, colour and dictionary (de)serialization, XML checks.
 ''' </summary>
-Public Class Misc
+Partial Public Class Misc
 
 #Region "Text and Base64"
     ''' <summary>
@@ -309,35 +309,6 @@ Public Class Misc
 #End Region
 
 #Region "Later issues"
-    ''' <summary>Multi-input: sends a key message to the terminal windows (issue 6).</summary>
-    Public Shared Sub postMessageToPuttyInstances(protocol As Object, ifc As Object, excluded As Object, msg As Integer, wParam As Integer, lParam As Integer)
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>Opening connections: checks a list of connections before they open (issue 5).</summary>
-    Public Shared Function validateConnectionList(conInfoList As Object) As Dictionary(Of String, String)
-        Throw New NotImplementedException()
-    End Function
-
-    ''' <summary>Quick connect: the name given to a connection from its host (issue 5).</summary>
-    Public Shared Function getHostname(conInfo As ConnectionInfo, isWslConnection As Boolean, withPort As Boolean) As String
-        Throw New NotImplementedException()
-    End Function
-
-    ''' <summary>WSL starter connections (issue 8).</summary>
-    Public Shared Function checkIfIsWslConnection(conInfo As ConnectionInfo, showMessage As Boolean) As Boolean
-        Throw New NotImplementedException()
-    End Function
-
-    ''' <summary>Preferences: versions of the configured tools (issue 7).</summary>
-    Public Shared Sub collectBinaryInfo()
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>Preferences: tool paths that are package-manager shims (issue 7).</summary>
-    Public Shared Sub handleChocolateyShims()
-        Throw New NotImplementedException()
-    End Sub
 
 #End Region
 
@@ -394,6 +365,35 @@ Public Class Misc
             _form.WindowState = FormWindowState.Normal
             _form.Bounds = Screen.FromControl(_form).Bounds
             Value = True
+        End Sub
+
+        ''' <summary>
+        ''' Back to the border, state and bounds recorded on entering. After a start in full
+        ''' screen nothing was recorded: the form gets a sizable border, the normal state and the
+        ''' saved window bounds (My.Settings.WindowLocation and WindowSize).
+        ''' </summary>
+        Public Sub ExitFullscreen()
+            If _savedBounds.IsEmpty Then
+                _savedBorderStyle = FormBorderStyle.Sizable
+                _savedWindowState = FormWindowState.Normal
+                _savedBounds = New Rectangle(My.Settings.WindowLocation, My.Settings.WindowSize)
+            End If
+            _form.FormBorderStyle = _savedBorderStyle
+            _form.WindowState = FormWindowState.Normal
+            If Not _savedBounds.Size.IsEmpty Then _form.Bounds = _savedBounds
+            _form.WindowState = _savedWindowState
+            Value = False
+        End Sub
+
+        ''' <summary>
+        ''' View > Full screen: enters full screen (recording the current state) or leaves it.
+        ''' </summary>
+        Public Sub ToggleFullscreen()
+            If Value Then
+                ExitFullscreen()
+            Else
+                EnterFullscreen(True)
+            End If
         End Sub
     End Class
 

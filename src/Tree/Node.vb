@@ -423,6 +423,7 @@ Namespace Tree
 					SelectedNode.Parent.Nodes.Insert(SelectedNode.Index - 1, clonedNode)
 					SelectedNode.Remove()
 					SelectedNode = clonedNode
+					RelinkTreeNodes(clonedNode)
 
 					TreeView.EndUpdate()
 				Else
@@ -437,6 +438,7 @@ Namespace Tree
 						Windows.treeForm.tvConnections.Nodes.Insert(SelectedNode.Index - 1, clonedNode)
 						SelectedNode.Remove()
 						SelectedNode = clonedNode
+						RelinkTreeNodes(clonedNode)
 
 						TreeView.EndUpdate()
 					End If
@@ -466,6 +468,7 @@ Namespace Tree
 					SelectedNode.Parent.Nodes.Insert(SelectedNode.Index + 2, clonedNode)
 					SelectedNode.Remove()
 					SelectedNode = clonedNode
+					RelinkTreeNodes(clonedNode)
 
 					TreeView.EndUpdate()
 				Else
@@ -477,12 +480,25 @@ Namespace Tree
 					Windows.treeForm.tvConnections.Nodes.Insert(SelectedNode.Index + 2, clonedNode)
 					SelectedNode.Remove()
 					SelectedNode = clonedNode
+					RelinkTreeNodes(clonedNode)
 
 					TreeView.EndUpdate()
 				End If
 			Catch ex As Exception
 				MessageCollector.AddMessage(MsgClass.ErrorMsg, abx.adn.kh() & ex.Message, True)
 			End Try
+		End Sub
+
+		''' <summary>
+		''' A moved node is a clone: its tags (and those of its subtree) point back at it, so Save
+		''' and SetNodeImage reach the node in the tree, not the removed original.
+		''' </summary>
+		Private Shared Sub RelinkTreeNodes(tn As TreeNode)
+			If TypeOf tn.Tag Is ConnectionInfo Then CType(tn.Tag, ConnectionInfo).TreeNode = tn
+			If TypeOf tn.Tag Is ContainerInfo Then CType(tn.Tag, ContainerInfo).TreeNode = tn
+			For Each child As TreeNode In tn.Nodes
+				RelinkTreeNodes(child)
+			Next
 		End Sub
 
 		Public Shared Sub ExpandAllNodes()

@@ -25,6 +25,12 @@ Public Class WSL
     Public Const XsdSchemaAttributeOn As String = "on"
 
     ''' <summary>
+    ''' The WSL launcher, in the system folder. Where the run time has no system folder (Mono
+    ''' gives ""), the bare name is looked up from the working folder.
+    ''' </summary>
+    Public Shared ReadOnly WslExePath As String = IO.Path.Combine(Environment.SystemDirectory, "wsl.exe")
+
+    ''' <summary>
     ''' Nested v2 layout: each Row needs ActionSection, TrayOptionsSection and TerminalSection in
     ''' this order. Only RegisterShellActionName and XML are optional; AppendToPuttyCommand is
     ''' required here, unlike the flat schema below.
