@@ -143,11 +143,21 @@ Partial Public Class Runtime
 #End Region
 
 #Region "Groups, cluster mode and multi-input"
-    Public Shared ConGroupsList As BindingList(Of ConGroup) = LoadConGroups()
+    ''' <summary>
+    ''' The groups, scripts and script buttons are read from the settings by LoadSettingsLists once the
+    ''' settings provider is in place (MyApplication_Startup), not while this class initializes.
+    ''' </summary>
+    Public Shared ConGroupsList As New BindingList(Of ConGroup)
     Public Shared IsClusterMode As Boolean
     Public Shared ClusterModefrm As ClusterModeForm
-    Public Shared MultiInputScriptList As BindingList(Of MultiInputScript) = LoadMultiInputScripts()
-    Public Shared MultiInputScriptButtonList As BindingList(Of MultiInputScriptButton) = LoadMultiInputScriptButtons()
+    Public Shared MultiInputScriptList As New BindingList(Of MultiInputScript)
+    Public Shared MultiInputScriptButtonList As New BindingList(Of MultiInputScriptButton)
+
+    Public Shared Sub LoadSettingsLists()
+        ConGroupsList = LoadConGroups()
+        MultiInputScriptList = LoadMultiInputScripts()
+        MultiInputScriptButtonList = LoadMultiInputScriptButtons()
+    End Sub
 #End Region
 
 #Region "Appearance"

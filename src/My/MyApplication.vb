@@ -115,6 +115,7 @@ Namespace My
                 ' Late-bound set of each property's provider by name.
                 CallByName(p, AppInfo.ProviderPropertyName(), CallType.Set, provider)
             Next
+            Runtime.LoadSettingsLists()
             ' initialize decryption
             AesCrypt.Init()
 
