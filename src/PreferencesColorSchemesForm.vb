@@ -92,6 +92,15 @@ Public Class PreferencesColorSchemesForm
         colorSchemeList5.Clear()
         colorSchemeList6.Clear()
 
+        ' A slot with no stored scheme yet (the settings hold none on a new install) starts as
+        ' a copy of the dark preset, and its tab colours as the dark tab colours.
+        For Each slot As BindingList(Of ColorRGB) In {Runtime.ColorScheme2List, Runtime.ColorScheme3List, Runtime.ColorScheme4List, Runtime.ColorScheme5List, Runtime.ColorScheme6List}
+            fillEmptySlot(slot, Runtime.ColorScheme0List)
+        Next
+        For Each slot As BindingList(Of ColorRGB) In {Runtime.TabColor2List, Runtime.TabColor3List, Runtime.TabColor4List, Runtime.TabColor5List, Runtime.TabColor6List}
+            fillEmptySlot(slot, Runtime.TabColor0List)
+        Next
+
         For id = 0 To 21
             colorSchemeList2.Add(New ColorRGB(Runtime.ColorScheme2List(id).Red, Runtime.ColorScheme2List(id).Green, Runtime.ColorScheme2List(id).Blue))
             colorSchemeList3.Add(New ColorRGB(Runtime.ColorScheme3List(id).Red, Runtime.ColorScheme3List(id).Green, Runtime.ColorScheme3List(id).Blue))
@@ -122,6 +131,15 @@ Public Class PreferencesColorSchemesForm
     End Sub
 
     ''' <summary>
+    ''' Fills an empty or short slot list with copies of the preset's colours.
+    ''' </summary>
+    Private Shared Sub fillEmptySlot(slot As BindingList(Of ColorRGB), preset As BindingList(Of ColorRGB))
+        For id = slot.Count To preset.Count - 1
+            slot.Add(New ColorRGB(preset(id).Red, preset(id).Green, preset(id).Blue))
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Only OK saves. Cancel or the close box drops every edit because Runtime was never touched.
     ''' </summary>
     Private Sub PreferencesColorSchemesForm_Closing(sender As Object, e As EventArgs) Handles MyBase.FormClosing
@@ -145,8 +163,8 @@ Public Class PreferencesColorSchemesForm
 
         If currentSelectedColorScheme <> -1 Then
             updateCurrentColorScheme()
-            dgvColorSchemeColors.Rows.Clear()
-            dgvTabColors.Rows.Clear()
+            colorSchemeList.Clear()
+            tabColorList.Clear()
         End If
 
         Dim selctedColorScheme As Integer = 0
@@ -355,8 +373,8 @@ Public Class PreferencesColorSchemesForm
             Runtime.TabColor6List.Add(New ColorRGB(tabColorList6(id).Red, tabColorList6(id).Green, tabColorList6(id).Blue))
         Next
 
-        ' Stores the index of the last shown scheme, or -1 if none was shown.
-        My.Settings.TerminalCopyPaste = currentSelectedColorScheme
+        ' Stores the schemes, their tab colours and names, which the main window reads at start.
+        Tools.Misc.serializeColorSchemesToSettings()
 
     End Sub
 
@@ -389,13 +407,13 @@ Public Class PreferencesColorSchemesForm
         ' Both lists must hold 22 entries, and the tab lists 3.
         If Not selectedColorSchemeList Is Nothing Then
             For id = 0 To 21
-                selectedColorSchemeList(id) = currentColorSchemeList(id)
+                selectedColorSchemeList(id) = colorSchemeList(id)
             Next
         End If
 
         If Not currentTabColorSchemeList Is Nothing Then
             For id = 0 To 2
-                currentTabColorSchemeList(id) = currentTabColorList(id)
+                currentTabColorSchemeList(id) = tabColorList(id)
             Next
         End If
 

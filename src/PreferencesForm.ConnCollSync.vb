@@ -10,6 +10,16 @@ Public Class ConnCollSync
     ''' The list of saved connection files named in the reset prompt.
     ''' </summary>
     Public Shared Function GetSaveFilesConnList() As String
-        Throw New NotImplementedException()
+        Dim names As New List(Of String)
+        Try
+            If IO.Directory.Exists(Core.Info.Connections.DefaultConnectionsPath) Then
+                For Each connectionFile As String In IO.Directory.GetFiles(Core.Info.Connections.DefaultConnectionsPath, "*" & Core.Info.Connections.DefaultConnectionsFileExt)
+                    names.Add(IO.Path.GetFileName(connectionFile))
+                Next
+            End If
+        Catch ex As Exception
+            Core.Runtime.MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, ex.Message, True)
+        End Try
+        Return String.Join(Environment.NewLine, names)
     End Function
 End Class

@@ -124,6 +124,7 @@ Public Class TemplateVariablesForm
                 dgvComboBoxEditingControl.Text = My.Resources.templVarToEnclosingChar & dgvComboBoxEditingControl.Text & My.Resources.templVarEndcosingChar
             End If
         End If
+        If dgvComboBoxEditingControl Is Nothing AndAlso dgvConnectionsTemplVars.CurrentCell.ColumnIndex = 0 Then cleanNameCell(dgvConnectionsTemplVars.CurrentCell)
 
     End Sub
     Private Sub dgvHiddenConnectionsTemplVars_CellLeave(sender As Object, e As DataGridViewCellEventArgs) Handles dgvConnectionsHiddenTemplVars.CellLeave
@@ -135,7 +136,18 @@ Public Class TemplateVariablesForm
                 dgvComboBoxEditingControl.Text = My.Resources.templVarToEnclosingChar & dgvComboBoxEditingControl.Text & My.Resources.templVarEndcosingChar
             End If
         End If
+        If dgvComboBoxEditingControl Is Nothing AndAlso dgvConnectionsHiddenTemplVars.CurrentCell.ColumnIndex = 0 Then cleanNameCell(dgvConnectionsHiddenTemplVars.CurrentCell)
 
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid has already ended the edit when CellLeave comes (no editing control), so there
+    ''' the name is cleaned and wrapped in the cell itself, by the same rule.
+    ''' </summary>
+    Private Shared Sub cleanNameCell(cell As DataGridViewCell)
+        Dim name As String = Regex.Replace(Convert.ToString(cell.Value), My.Resources.templVarNames_MustBeUpper, "")
+        Dim cleaned As String = If(String.IsNullOrEmpty(name), name, My.Resources.templVarToEnclosingChar & name & My.Resources.templVarEndcosingChar)
+        If Convert.ToString(cell.Value) <> cleaned Then cell.Value = cleaned
     End Sub
 
     ''' <summary>

@@ -79,6 +79,7 @@ Partial Public Class _MainForm
     Private Sub _MainForm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         If My.Settings.XServerAutomaticStart Then startXServer(False)
         If My.Settings.PageantAutomaticStartMode = 0 Or My.Settings.PageantAutomaticStartMode = 1 Then startPageant(False)
+        If My.Settings.WslStarterAutostart Then Core.Runtime.Windows.Show(WindowType.WslStarter, False, Nothing, Nothing, False, False, 0, False, -1, My.MlangStr.WslstarterFormKeyword)
     End Sub
 
     ''' <summary>
@@ -399,13 +400,6 @@ Partial Public Class _MainForm
     End Class
 
     ''' <summary>
-    ''' Resizes the terminal windows to their tabs (issue 5, opening connections).
-    ''' </summary>
-    Private Sub ResizeConnectionWindows()
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>
     ''' The title: the program's name; a copy that is not the first running one (IsMasterInstance
     ''' False, see MyApplication and WndProc) adds its process id, the id its session copy is named by.
     ''' </summary>
@@ -421,20 +415,6 @@ Partial Public Class _MainForm
     End Function
 
     ''' <summary>
-    ''' Opens the window that moves the selected tab to another connection window (issue 5).
-    ''' </summary>
-    Private Sub ActivateMoveToWindowForm(ByVal sel As Integer)
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>
-    ''' The connection that loses the focus on a tab switch (issue 5).
-    ''' </summary>
-    Private Sub deactivateConnection()
-        Throw New NotImplementedException()
-    End Sub
-
-    ''' <summary>
     ''' Updates the menu bar after a search or history switch: the multi-input bar and the Tools
     ''' menu's reconnect items follow the open connections.
     ''' </summary>
@@ -442,14 +422,6 @@ Partial Public Class _MainForm
         multiInputRefreshForm()
         multiInputMenu_DropDownOpening(Me, EventArgs.Empty)
     End Sub
-
-    ''' <summary>
-    ''' Whether tabPage is the selected tab of its window; without the second argument it is
-    ''' selected again after its title changed (issue 5).
-    ''' </summary>
-    Private Function A(tabPage As Crownwood.Magic.Controls.TabPage, Optional ByVal isCheck As Boolean = False) As Boolean
-        Throw New NotImplementedException()
-    End Function
 
     ''' <summary>
     ''' Refreshes the state of the focused connection before the scripts window opens (issue 6).

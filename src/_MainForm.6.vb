@@ -268,6 +268,60 @@ Partial Class _MainForm
         Return True
     End Function
 
+    ''' <summary>
+    ''' Resizes the terminal windows to their tabs.
+    ''' </summary>
+    Private Sub ResizeConnectionWindows()
+        For Each ifc As Core.ConnectionInterfaceControl In Runtime.IntFaceConList
+            ifc.Protocol.ResizeToTab()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Offers the other connection windows for the selected tab (a negative sel always, else only
+    ''' when sel is the configured shortcut); the one picked gets the tab (LoadPanelByShortcut).
+    ''' </summary>
+    Private Sub ActivateMoveToWindowForm(ByVal sel As Integer)
+        If sel > -1 AndAlso (My.Settings.ShortcutMoveToWindow = 0 Or My.Settings.ShortcutMoveToWindow <> sel) Then Exit Sub
+        If Runtime.FocusedIntFaceCon Is Nothing Then Exit Sub
+        Try
+            Dim menu As New ContextMenuStrip()
+            For Each windowName As String In Runtime.ConnectionWindowNames
+                If windowName <> Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow.Text Then
+                    Dim target As String = windowName
+                    menu.Items.Add(target, Nothing, Sub() LoadPanelByShortcut(target))
+                End If
+            Next
+            AddHandler menu.Closed, Sub() moveToWindowIsActive = False
+            moveToWindowIsActive = True
+            menu.Show(Me, New Point(ClientSize.Width \ 2, ClientSize.Height \ 3))
+        Catch ex As Exception
+            moveToWindowIsActive = False
+            Core.Runtime.MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, My.Language.strTheError & ex.Message, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The connection that loses the focus on a tab switch: its frame is drawn again as inactive.
+    ''' </summary>
+    Private Sub deactivateConnection()
+        If Runtime.FocusedIntFaceCon IsNot Nothing Then
+            Runtime.FocusedIntFaceCon.Protocol.RepaintBorderArea()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Whether tabPage is the selected tab of its window; without the second argument it is
+    ''' selected again after its title changed.
+    ''' </summary>
+    Private Function A(tabPage As Crownwood.Magic.Controls.TabPage, Optional ByVal isCheck As Boolean = False) As Boolean
+        Dim tabControl As Crownwood.Magic.Controls.TabControl = TryCast(tabPage.Parent, Crownwood.Magic.Controls.TabControl)
+        If tabControl Is Nothing Then Return False
+        If isCheck Then Return tabPage.Selected
+        tabControl.SelectedTab = tabPage
+        Return True
+    End Function
+
     Public Sub startXServer(ByVal isManualStart As Boolean)
         Try
             Dim filestartup As String = String.Empty

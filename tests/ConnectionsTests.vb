@@ -42,6 +42,7 @@ Public Class ConnectionsTests
         ' A connections file left behind would be read by the next start of the main window.
         File.Delete(Runtime.LocalConnectionsFileName())
         File.Delete(Path.Combine(Info.Connections.DefaultConnectionsPath, Info.Connections.CachedSharedConnectionsFileFromFileSytem & Info.Connections.DefaultConnectionsFileExt))
+        File.Delete(WebCacheFile())
     End Sub
 
     ''' <summary>A fresh tree window (root node only), as CreatePanels makes it.</summary>
@@ -191,7 +192,12 @@ Public Class ConnectionsTests
     End Sub
 
     <Fact>
-    Public Sub SharedFileFromAUrlIsDownloadedWithTheWebClient()
+    Public Sub SharedConnectionsLoadFromAUrlThroughTheWebCache()
+        NewConnection("from-web", "10.2.2.2", "pw")
+        Settings.ConnectionsSharedFileMP = AesCrypt.EncryptCached("shared pass")
+        Dim exportFile As String = Path.GetTempFileName()
+        Assert.True(Runtime.ExportConnections(exportFile, True))
+        Dim body As Byte() = File.ReadAllBytes(exportFile)
         Dim port As Integer = 18000 + New Random().Next(1000)
         Dim listener As New HttpListener()
         listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
@@ -199,20 +205,28 @@ Public Class ConnectionsTests
         Dim serve As Threading.Tasks.Task = Threading.Tasks.Task.Run(
             Sub()
                 Dim ctx As HttpListenerContext = listener.GetContext()
-                Dim body As Byte() = Text.Encoding.UTF8.GetBytes("##shared body")
                 ctx.Response.OutputStream.Write(body, 0, body.Length)
                 ctx.Response.Close()
             End Sub)
-        Dim target As String = Path.GetTempFileName()
         Try
-            Runtime.DownloadSharedConnections("http://127.0.0.1:" & port & "/cons.xml", target)
-            Assert.Equal("##shared body", File.ReadAllText(target))
+            NewTree()
+            Settings.ConnectionsSharedFileEnabled = True
+            Settings.ConnectionsSharedFileLoadType = 1
+            Settings.ConnectionsWebRequestEnableHttpBasicAuth = False
+            Settings.ConnectionsSharedFileURL = "http://127.0.0.1:" & port & "/shared.xml"
+            Runtime.LoadSharedConnections()
+            Assert.Contains(tree.tvConnections.Nodes.Cast(Of TreeNode)(), Function(n) n.Text = "from-web")
+            Assert.Equal(body, File.ReadAllBytes(WebCacheFile()))
         Finally
             serve.Wait(5000)
             listener.Stop()
-            File.Delete(target)
+            File.Delete(exportFile)
         End Try
     End Sub
+
+    Private Shared Function WebCacheFile() As String
+        Return Path.Combine(Info.Connections.DefaultConnectionsPath, Info.Connections.CachedSharedConnectionsFileFromWeb & Info.Connections.DefaultConnectionsFileExt)
+    End Function
 
     <Fact>
     Public Sub TamperedSharedFileIsRefusedBeforeDecryption()

@@ -149,6 +149,27 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub StartInFullscreenLeavesItForTheSavedWindowBounds()
+        Settings.WindowAppearance = FormWindowState.Normal
+        Settings.WindowLocation = New Point(60, 50)
+        Settings.WindowSize = New Size(700, 500)
+        Settings.WindowFullscreen = True
+        Try
+            Dim mainWindow As _MainForm = StartMainWindow()
+            Assert.True(mainWindow.Fullscreen.Value)
+            Assert.True(mainWindow.mnuMenu2Item6.Checked)
+            Assert.Equal(Screen.FromControl(mainWindow).Bounds, mainWindow.Bounds)
+
+            mainWindow.mnuMenu2Item6.PerformClick()
+            Assert.False(mainWindow.Fullscreen.Value)
+            Assert.Equal(FormBorderStyle.Sizable, mainWindow.FormBorderStyle)
+            Assert.Equal(New Rectangle(60, 50, 700, 500), mainWindow.Bounds)
+        Finally
+            Settings.WindowFullscreen = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Win32MessagePathsMeetTheirErrorsInsideTheWindow()
         Dim mainWindow As _MainForm = StartMainWindow()
         Dim wndProc As MethodInfo = GetType(_MainForm).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic)

@@ -23,6 +23,7 @@ Public Class MultiInputTests
     Private ReadOnly oldPuttyEnabled As Boolean = settings.TerminalCustomPuttyLocationEnabled
     Private ReadOnly oldPutty As String = settings.TerminalCustomPuttyLocation
     Private ReadOnly treeNodes As New List(Of TreeNode)
+    Private ReadOnly openBefore As New List(Of ConnectionInterfaceControl)(Runtime.IntFaceConList)
 
     Public Sub New()
         mainWindow.Show()
@@ -47,7 +48,7 @@ Public Class MultiInputTests
         For Each ifc As ConnectionInterfaceControl In Runtime.IntFaceConList.ToList()
             If sessions.Contains(ifc) Then
                 Runtime.IntFaceConList.Remove(ifc)
-            Else
+            ElseIf Not openBefore.Contains(ifc) Then
                 ifc.Protocol.Close(False, False, True)
             End If
         Next
@@ -214,26 +215,81 @@ Public Class MultiInputTests
     End Sub
 
     <Fact>
+    Public Sub ScriptsWindowAssignsAScriptToAButtonAndKeepsItWhenClosed()
+        Dim script As New MultiInputScript With {.Name = "tail", .ScriptContent = "tail -f log"}
+        Runtime.MultiInputScriptList.Add(script)
+        Try
+            Using scriptsWindow As New MultiInputScriptsForm()
+                scriptsWindow.Show()
+                Windows.Forms.Application.DoEvents()
+                scriptsWindow.lbxScripts.SelectedItem = script
+                scriptsWindow.dgvButtons.Rows(6).Selected = True
+                scriptsWindow.btnButtonSet.PerformClick()
+                scriptsWindow.Close()
+            End Using
+
+            Dim slot As MultiInputScriptButton = Runtime.LoadMultiInputScriptButtons()(6)
+            Assert.Equal({"tail", "7", script.getId()}, {slot.Script, slot.Button, slot.ScriptId})
+            Assert.True(mainWindow.btnTool7.Visible = mainWindow.multiInputIsActive)
+        Finally
+            Runtime.MultiInputScriptList.Remove(script)
+            Runtime.MultiInputScriptButtonList(6) = New MultiInputScriptButton()
+            Runtime.SaveMultiInputScripts()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ClusterModeOpensItsConnectionsMarkedAndClosingClearsTheMenuCheck()
-        Assert.Empty(Runtime.IntFaceConList)
+        ' With sessions open, cluster mode asks first: none may be open here.
+        Runtime.IntFaceConList.Clear()
         Dim ci As ConnectionInfo = addTreeConnection("node1", "cluster")
+        Try
+            mainWindow.showClusterModeWindow(New List(Of ConInfoPair) From {pairOf(ci)})
+            Windows.Forms.Application.DoEvents()
 
-        mainWindow.showClusterModeWindow(New List(Of ConInfoPair) From {pairOf(ci)})
-        Windows.Forms.Application.DoEvents()
+            Assert.True(Runtime.IsClusterMode)
+            Assert.True(mainWindow.mnuMenu4Item2.Checked)
+            Dim ifc As ConnectionInterfaceControl = Runtime.IntFaceConList.Single()
+            Assert.Same(ci, ifc.Info)
+            Assert.True(ifc.MultiInputSelectedState)
+            Assert.Equal(ChrW(&H2022) & " node1", tabOf(ifc).Title)
+            Assert.True(mainWindow.multiInputIsActive)
 
-        Assert.True(Runtime.IsClusterMode)
-        Assert.True(mainWindow.mnuMenu4Item2.Checked)
-        Dim ifc As ConnectionInterfaceControl = Runtime.IntFaceConList.Single()
-        Assert.Same(ci, ifc.Info)
-        Assert.True(ifc.MultiInputSelectedState)
-        Assert.Equal(ChrW(&H2022) & " node1", tabOf(ifc).Title)
-        Assert.True(mainWindow.multiInputIsActive)
+            Runtime.ClusterModefrm.Close()
+            Assert.Null(Runtime.ClusterModefrm)
+            Assert.False(Runtime.IsClusterMode)
+            Assert.False(mainWindow.mnuMenu4Item2.Checked)
+            Assert.Empty(Runtime.IntFaceConList)
+        Finally
+            Runtime.IntFaceConList.AddRange(openBefore)
+        End Try
+    End Sub
 
-        Runtime.ClusterModefrm.Close()
-        Assert.Null(Runtime.ClusterModefrm)
-        Assert.False(Runtime.IsClusterMode)
-        Assert.False(mainWindow.mnuMenu4Item2.Checked)
-        Assert.Empty(Runtime.IntFaceConList)
+    <Fact>
+    Public Sub GroupEditorPutsTheChosenConnectionsIntoTheGroupsWindowListAndKeepsThem()
+        Dim ci As ConnectionInfo = addTreeConnection("mail", "office")
+        Dim group As New ConGroup With {.GroupName = "office"}
+        Runtime.ConGroupsList.Add(group)
+        Try
+            Using editor As New GroupConnectorForm()
+                editor.Show()
+                Windows.Forms.Application.DoEvents()
+                editor.lbxGroups.SelectedItem = group
+                editor.lbxConnections.ClearSelected()
+                editor.lbxConnections.SelectedIndex = editor.lbxConnections.FindStringExact("office/mail")
+                editor.btnAdmiralSelect.PerformClick()
+                editor.btnGroupsSave.PerformClick()
+                editor.Close()
+            End Using
+
+            ' The second window's list is the group's aCIL, opened with "a".
+            Assert.Empty(group.gCIL)
+            Assert.Same(ci, group.aCIL.Single().getConInfo())
+            Assert.Equal("office/mail", Runtime.LoadConGroups().Single(Function(g) g.GroupName = "office").aCIL.Single().CIPName)
+        Finally
+            Runtime.ConGroupsList.Remove(group)
+            Runtime.SaveConGroups()
+        End Try
     End Sub
 
     <Fact>

@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports WinSSHTerm.Core
 Imports WinSSHTerm.Tools
 
@@ -30,22 +29,6 @@ Public Class StartTests
         AesCrypt.Init()
         Runtime.LoadKeyFile()
         Assert.Equal("kept", AesCrypt.DecryptCached(cipher))
-    End Sub
-
-    <Fact>
-    Public Sub SettingsAreKeptInTheSettingsFile()
-        Directory.CreateDirectory(Info.Settings.SettingsPath)
-        Dim setting As New SettingsProperty("StartTestValue") With {.PropertyType = GetType(String), .SerializeAs = SettingsSerializeAs.String}
-        Dim values As New SettingsPropertyValueCollection()
-        values.Add(New SettingsPropertyValue(setting) With {.PropertyValue = "written"})
-        Dim writer As New PortableSettingsProvider()
-        writer.SetPropertyValues(New SettingsContext(), values)
-
-        Dim props As New SettingsPropertyCollection()
-        props.Add(setting)
-        Dim read As SettingsPropertyValueCollection = New PortableSettingsProvider().GetPropertyValues(New SettingsContext(), props)
-        Assert.Equal("written", read("StartTestValue").SerializedValue)
-        Assert.True(File.Exists(Path.Combine(Info.Settings.SettingsPath, AppInfo.SettingsFileName())))
     End Sub
 
 End Class

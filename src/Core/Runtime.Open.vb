@@ -341,9 +341,10 @@ Partial Public Class Runtime
                     form = New HistoryForm(ifc)
                 Case Global.WinSSHTerm.WindowType.MultiInputScripts
                     form = New MultiInputScriptsForm()
+                Case Global.WinSSHTerm.WindowType.WslStarter
+                    form = New WslStarterFormRunner(mode)
                 Case Else
-                    ' The WSL starter's runs (WindowType.WslStarter) belong to issue 8.
-                    Throw New NotImplementedException()
+                    Throw New ArgumentOutOfRangeException(NameOf(type))
             End Select
             ChildWindowIsVisible += 1
             Try

@@ -144,20 +144,42 @@ Partial Public Class Runtime
 
 #Region "Groups, cluster mode and multi-input"
     ''' <summary>
-    ''' The groups, scripts and script buttons are read from the settings by LoadSettingsLists once the
-    ''' settings provider is in place (MyApplication_Startup), not while this class initializes.
+    ''' The groups, scripts and script buttons are read from the settings on first use, which comes
+    ''' after MyApplication_Startup has put the settings provider in place; reading them while this
+    ''' class initializes would load every setting before that.
     ''' </summary>
-    Public Shared ConGroupsList As New BindingList(Of ConGroup)
+    Public Shared Property ConGroupsList As BindingList(Of ConGroup)
+        Get
+            If _conGroupsList Is Nothing Then _conGroupsList = LoadConGroups()
+            Return _conGroupsList
+        End Get
+        Set(value As BindingList(Of ConGroup))
+            _conGroupsList = value
+        End Set
+    End Property
+    Private Shared _conGroupsList As BindingList(Of ConGroup)
     Public Shared IsClusterMode As Boolean
     Public Shared ClusterModefrm As ClusterModeForm
-    Public Shared MultiInputScriptList As New BindingList(Of MultiInputScript)
-    Public Shared MultiInputScriptButtonList As New BindingList(Of MultiInputScriptButton)
-
-    Public Shared Sub LoadSettingsLists()
-        ConGroupsList = LoadConGroups()
-        MultiInputScriptList = LoadMultiInputScripts()
-        MultiInputScriptButtonList = LoadMultiInputScriptButtons()
-    End Sub
+    Public Shared Property MultiInputScriptList As BindingList(Of MultiInputScript)
+        Get
+            If _multiInputScriptList Is Nothing Then _multiInputScriptList = LoadMultiInputScripts()
+            Return _multiInputScriptList
+        End Get
+        Set(value As BindingList(Of MultiInputScript))
+            _multiInputScriptList = value
+        End Set
+    End Property
+    Private Shared _multiInputScriptList As BindingList(Of MultiInputScript)
+    Public Shared Property MultiInputScriptButtonList As BindingList(Of MultiInputScriptButton)
+        Get
+            If _multiInputScriptButtonList Is Nothing Then _multiInputScriptButtonList = LoadMultiInputScriptButtons()
+            Return _multiInputScriptButtonList
+        End Get
+        Set(value As BindingList(Of MultiInputScriptButton))
+            _multiInputScriptButtonList = value
+        End Set
+    End Property
+    Private Shared _multiInputScriptButtonList As BindingList(Of MultiInputScriptButton)
 #End Region
 
 #Region "Appearance"

@@ -115,13 +115,15 @@ Namespace My
                 ' Late-bound set of each property's provider by name.
                 CallByName(p, AppInfo.ProviderPropertyName(), CallType.Set, provider)
             Next
-            Runtime.LoadSettingsLists()
             ' initialize decryption
             AesCrypt.Init()
 
             ' check keyfile
             Runtime.LoadKeyFile()
             Runtime.AskMasterPasswordAtLaunch()
+
+            ' offer to install the tools that are missing
+            Runtime.checkBinaries()
 
             ' set standard tab-layout to inverse value of setting
             Runtime.StandardTabLayoutEnabled = Not My.Settings.GeneralUseDarkTabLayout

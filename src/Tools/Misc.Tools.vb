@@ -32,6 +32,36 @@ Partial Public Class Misc
     End Sub
 
     ''' <summary>
+    ''' Writes the user colour schemes 2 to 6, their tab colours and the scheme names into the
+    ''' settings, in the form deserialzeColor and the main window's start read back: Base64 text of
+    ''' a gzip-compressed protobuf list.
+    ''' </summary>
+    Public Shared Sub serializeColorSchemesToSettings()
+        With My.Settings
+            .TerminalColorScheme2 = serializeToBase64(New List(Of ColorRGB)(Core.Runtime.ColorScheme2List))
+            .TerminalColorScheme3 = serializeToBase64(New List(Of ColorRGB)(Core.Runtime.ColorScheme3List))
+            .TerminalColorScheme4 = serializeToBase64(New List(Of ColorRGB)(Core.Runtime.ColorScheme4List))
+            .TerminalColorScheme5 = serializeToBase64(New List(Of ColorRGB)(Core.Runtime.ColorScheme5List))
+            .TerminalColorScheme6 = serializeToBase64(New List(Of ColorRGB)(Core.Runtime.ColorScheme6List))
+            .TerminalTabColors2 = serializeToBase64(New List(Of ColorRGB)(Core.Runtime.TabColor2List))
+            .TerminalTabColors3 = serializeToBase64(New List(Of ColorRGB)(Core.Runtime.TabColor3List))
+            .TerminalTabColors4 = serializeToBase64(New List(Of ColorRGB)(Core.Runtime.TabColor4List))
+            .TerminalTabColors5 = serializeToBase64(New List(Of ColorRGB)(Core.Runtime.TabColor5List))
+            .TerminalTabColors6 = serializeToBase64(New List(Of ColorRGB)(Core.Runtime.TabColor6List))
+            .TerminalColorSchemeNames = serializeToBase64(New List(Of ColorSchemeName)(Core.Runtime.ColorSchemeNamesList))
+        End With
+    End Sub
+
+    Private Shared Function serializeToBase64(Of T)(list As List(Of T)) As String
+        Using ms As New MemoryStream()
+            Using gz As New IO.Compression.GZipStream(ms, IO.Compression.CompressionMode.Compress, True)
+                ProtoBuf.Serializer.Serialize(gz, list)
+            End Using
+            Return Convert.ToBase64String(ms.ToArray())
+        End Using
+    End Function
+
+    ''' <summary>
     ''' When GeneralReplaceChocolateyShims is on, a custom tool location that is a Chocolatey shim
     ''' (an exe in a "chocolatey\bin" folder that only starts the real program) is replaced by the
     ''' program the shim points at; the shim tells it when run with --shimgen-noop.

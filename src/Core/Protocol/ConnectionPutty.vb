@@ -342,6 +342,18 @@ Namespace Core.Protocol
         End Sub
 
         ''' <summary>
+        ''' Fits an embedded terminal window to its tab (a detached one keeps its size).
+        ''' </summary>
+        Public Sub ResizeToTab()
+            If PuttyHandle = IntPtr.Zero OrElse InterfaceControl.DetachedPuttyHandle <> 0 Then Exit Sub
+            Try
+                MoveWindow(PuttyHandle, 0, 0, InterfaceControl.Width, InterfaceControl.Height, True)
+            Catch ex As Exception
+                Runtime.MessageCollector.AddMessage(MsgClass.InfoMsg, "The terminal window could not be resized: " & ex.Message, True)
+            End Try
+        End Sub
+
+        ''' <summary>
         ''' Repaints the frame around the embedded terminal.
         ''' </summary>
         Public Sub RepaintBorderArea()

@@ -8,8 +8,8 @@ Namespace UI.Window
 	Partial Class Tree
 
 		''' <summary>
-		''' Adds a copy of an ad-hoc connection (quick connect) to the tree, below the root node,
-		''' and to the connection list, and selects it. The copy keeps later edits in the quick
+		''' Adds a copy of an ad-hoc connection (quick connect) to the tree, at the top level beside
+		''' the root node like the loaded connections, and to the connection list, and selects it. The copy keeps later edits in the quick
 		''' connect window out of the tree.
 		''' </summary>
 		Public Sub AddConnection(conInfo As ConnectionInfo)
@@ -19,11 +19,7 @@ Namespace UI.Window
 				Dim newTreeNode As New TreeNode(newConInfo.Name) With {.Tag = newConInfo, .ImageIndex = 3, .SelectedImageIndex = 3}
 				newConInfo.TreeNode = newTreeNode
 				Runtime.ConnectionList.Add(newConInfo)
-				If tvConnections.Nodes.Count > 0 Then
-					tvConnections.Nodes(0).Nodes.Add(newTreeNode)
-				Else
-					tvConnections.Nodes.Add(newTreeNode)
-				End If
+				tvConnections.Nodes.Add(newTreeNode)
 				tvConnections.SelectedNode = newTreeNode
 			Catch ex As Exception
 				Runtime.MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, My.Language.strTheError & ex.Message, True)
