@@ -32,6 +32,8 @@ Public Class PreferencesTests
             .CheckForWinSCP = False
             .CheckForXServer = False
             .CheckForPageant = False
+            ' Favorites without a master password would stop OK with a warning.
+            .ConnectionsSharedFileHiddenTemplVars = ""
         End With
     End Sub
 
