@@ -98,11 +98,13 @@ Partial Public Class _MainForm
     End Sub
 
     ''' <summary>
-    ''' Detaches every terminal window from its tab, or puts the detached ones back.
+    ''' Detaches every terminal window from its tab (Tools > Detach all), or puts the detached ones
+    ''' back (Tools > Reattach all).
     ''' </summary>
-    Private Sub DetachBtn_Click(sender As Object, e As MouseEventArgs)
+    Private Sub DetachBtn_Click(sender As Object, e As MouseEventArgs) Handles mnuMenu4Item8.MouseUp, mnuMenu4Item9.MouseUp
+        Dim detach As Boolean = sender Is mnuMenu4Item8
         For Each ifc As ConnectionInterfaceControl In IntFaceConList
-            ifc.Protocol.ToggleDetached()
+            If (ifc.DetachedPuttyHandle = 0) = detach Then ifc.Protocol.ToggleDetached()
         Next
         ActivateConnection()
     End Sub

@@ -157,6 +157,23 @@ Public Class OpenConnectionTests
     End Sub
 
     <Fact>
+    Public Sub DetachAllAndReattachAllMoveEveryTerminalWindow()
+        Runtime.OpenConnection(newConnection("detached"), "g", True, "", Nothing)
+        Dim ifc As ConnectionInterfaceControl = Runtime.FocusedIntFaceCon
+        ' Mono gives no window handles: the terminal window gets a made-up one.
+        ifc.Protocol.PuttyHandle = New IntPtr(4242)
+        Dim mainWindow As _MainForm = WinSSHTerm.My.MyProject.Forms._MainForm
+        Dim release = Sub(item As Windows.Forms.ToolStripMenuItem) GetType(Windows.Forms.ToolStripItem).GetMethod("OnMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(item, {New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, 0, 0, 0)})
+        release(mainWindow.mnuMenu4Item8)
+        release(mainWindow.mnuMenu4Item8)
+        Assert.Equal(4242, ifc.DetachedPuttyHandle)
+        Assert.Contains(ifc.Protocol.PuttyHandle, Runtime.DetachedPuttyHandleList)
+        release(mainWindow.mnuMenu4Item9)
+        Assert.Equal(0, ifc.DetachedPuttyHandle)
+        Assert.DoesNotContain(ifc.Protocol.PuttyHandle, Runtime.DetachedPuttyHandleList)
+    End Sub
+
+    <Fact>
     Public Sub WithoutForceAnOpenConnectionGetsItsTabSelected()
         Dim ci As ConnectionInfo = newConnection("once")
         Runtime.OpenConnection(ci, "g", True, "", Nothing)
