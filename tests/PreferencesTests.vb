@@ -146,14 +146,10 @@ Public Class PreferencesTests
         End While
         Assert.Contains(":9 -multiwindow -clipboard", File.ReadAllText(logFile))
 
-        ' The stand-in runs under Mono's name, so the X server's stop (by the name vcxsrv) cannot
-        ' find it here: the test ends it itself.
-        For Each standIn As Process In Process.GetProcesses()
-            Try
-                If CommandLineOf(standIn).Contains(XServerStandIn) Then standIn.Kill()
-            Catch ex As Exception
-            End Try
-        Next
+        Dim standIns As List(Of Process) = Misc.getProcsOfCurrentSessionByName("vcxsrv")
+        Assert.NotEmpty(standIns)
+        prefs.btnXServerStop.PerformClick()
+        Assert.All(standIns, Sub(p) Assert.True(p.WaitForExit(5000)))
         prefs.btnCancel.PerformClick()
     End Sub
 
