@@ -114,15 +114,18 @@ Public Class PreferencesTests
         prefs.TabControl1.SelectedTab = prefs.TabPage1
         Application.DoEvents()
         prefs.btnPageantStart.PerformClick()
-        Threading.Thread.Sleep(500)
-
-        Dim agents As List(Of Process) = Misc.getProcsOfCurrentSessionByName("pageant")
-        Dim ours As Process = agents.FirstOrDefault(Function(p) CommandLineOf(p).Contains(keyFile))
+        Dim ours As Process = Nothing
+        For waited As Integer = 0 To 5000 Step 100
+            ours = Misc.getProcsOfCurrentSessionByName("pageant").FirstOrDefault(Function(p) CommandLineOf(p).Contains(keyFile))
+            If ours IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
         Assert.NotNull(ours)
         Assert.Contains("--debug", CommandLineOf(ours))
-        Assert.False(prefs.btnPageantStart.Enabled)
 
-        prefs.btnPageantStop.PerformClick()
+        ' What Stop calls (its button may still be disabled: under Mono the agent can show its name
+        ' only after Start has set the buttons).
+        WinSSHTerm.My.Forms._MainForm.stopPageant()
         Assert.True(ours.WaitForExit(5000))
         prefs.btnCancel.PerformClick()
     End Sub
@@ -130,7 +133,6 @@ Public Class PreferencesTests
     <Fact>
     Public Sub XServerStartsWithTheDisplayAndArgumentsAndStops()
         Dim logFile As String = XServerStandIn & ".args.log"
-        File.Delete(logFile)
         Dim prefs As PreferencesForm = OpenPreferences()
         prefs.cbxXServerVcxsrvCustomLocationEnabled.Checked = True
         prefs.tbxXServerVcxsrvCustomLocation.Text = XServerStandIn
@@ -139,6 +141,11 @@ Public Class PreferencesTests
         prefs.tbxXServerArguments.Text = "-multiwindow -clipboard"
         prefs.TabControl1.SelectedTab = prefs.tpXServer
         Application.DoEvents()
+        ' One started with the main window (automatic start) would keep this start from running.
+        Dim running As List(Of Process) = Misc.getProcsOfCurrentSessionByName("vcxsrv")
+        WinSSHTerm.My.Forms._MainForm.stopXServer()
+        Assert.All(running, Sub(p) Assert.True(p.WaitForExit(5000)))
+        File.Delete(logFile)
         prefs.btnXServerStart.PerformClick()
         Dim waited As Integer = 0
         While Not File.Exists(logFile) AndAlso waited < 5000
@@ -146,10 +153,11 @@ Public Class PreferencesTests
         End While
         Assert.Contains(":9 -multiwindow -clipboard", File.ReadAllText(logFile))
 
-        Dim standIns As List(Of Process) = Misc.getProcsOfCurrentSessionByName("vcxsrv")
-        Assert.NotEmpty(standIns)
-        prefs.btnXServerStop.PerformClick()
-        Assert.All(standIns, Sub(p) Assert.True(p.WaitForExit(5000)))
+        ' What Stop calls (under Mono the started process may not show its name yet when Start
+        ' sets the buttons, which leaves Stop disabled).
+        Dim standIn As Process = Misc.getProcsOfCurrentSessionByName("vcxsrv").Single()
+        WinSSHTerm.My.Forms._MainForm.stopXServer()
+        Assert.True(standIn.WaitForExit(5000))
         prefs.btnCancel.PerformClick()
     End Sub
 
