@@ -629,6 +629,7 @@ Partial Public Class _MainForm
         Me.btnTool28.ToolTipText = ""
         Me.MultiInputComboBox.Font = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MultiInputComboBox.Name = ""
+        Me.MultiInputComboBox.AutoSize = False
         Me.MultiInputComboBox.Size = New System.Drawing.Size(40, 25)
         Me.btnTool29.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.btnTool29.Name = ""
