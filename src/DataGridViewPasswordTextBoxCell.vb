@@ -68,8 +68,9 @@ Public Class DataGridViewPasswordTextBoxCell
     Private PreviousUseSystemPasswordChar As Boolean
 
     Public Overrides Sub DetachEditingControl()
-        MyBase.DetachEditingControl()
+        ' Taken before the base call: Mono's grid lets go of its editing control there.
         Dim passwordTextBox As TextBox = CType(DataGridView.EditingControl, TextBox)
+        MyBase.DetachEditingControl()
 
         passwordTextBox.PasswordChar = PreviousPasswordChar
         passwordTextBox.UseSystemPasswordChar = PreviousUseSystemPasswordChar

@@ -128,6 +128,8 @@ Public Class PreferencesTests
         WinSSHTerm.My.Forms._MainForm.stopPageant()
         Assert.True(ours.WaitForExit(5000))
         prefs.btnCancel.PerformClick()
+        ' Main windows shown by later tests would start the agent again from the saved location.
+        WinSSHTerm.My.Settings.PageantCustomLocationEnabled = False
     End Sub
 
     <Fact>
@@ -159,6 +161,7 @@ Public Class PreferencesTests
         WinSSHTerm.My.Forms._MainForm.stopXServer()
         Assert.True(standIn.WaitForExit(5000))
         prefs.btnCancel.PerformClick()
+        WinSSHTerm.My.Settings.XServerCustomVcxsrvLocationEnabled = False
     End Sub
 
     <Fact>

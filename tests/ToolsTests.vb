@@ -286,7 +286,12 @@ Public Class ToolsTests
         Using f As New TemplateVariablesForm()
             RunModal(f, Sub()
                             f.dgvConnectionsTemplVars.Rows.Add("{{HOST}}", "example.org")
-                            f.dgvConnectionsHiddenTemplVars.Rows.Add("{{SECRET}}", "s3cret")
+                            ' The hidden value is typed into its masked cell, as a user enters it.
+                            Dim hidden As DataGridView = f.dgvConnectionsHiddenTemplVars
+                            hidden.CurrentCell = hidden.Rows(hidden.Rows.Add("{{SECRET}}", "")).Cells(1)
+                            hidden.BeginEdit(False)
+                            hidden.EditingControl.Text = "s3cret"
+                            hidden.EndEdit()
                             f.dgvConnectionsHiddenTemplVars.Rows.Add("{{SECRET}}", "dropped")
                             shown = AnsweringMessageBoxes(Sub() f.btnOk.PerformClick())
                         End Sub)

@@ -8,6 +8,9 @@ runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2
 result=$(mktemp)
 # The program keeps its files beside the entry assembly, which under the runner is the runner's own folder: start clean.
 rm -rf "$(dirname "$runner")/config"
+# The tests don't run the program's start, which joins the settings to its own provider: Mono's default one keeps them
+# for the runner under the home folder, and they would carry over from an earlier run.
+rm -rf "$HOME/.local/share/.NET Foundation/xunit.console.exe_"*
 MONO_IOMAP=all timeout 900 xvfb-run -a -s "-screen 0 1280x900x24" mono "$runner" tests/bin/Debug/net48/WinSSHTerm.Tests.dll -noshadow -noappdomain -verbose -xml "$result"
 total=$(grep -o 'total="[0-9]*"' "$result" | head -1 | grep -o '[0-9]*')
 failed=$(grep -o 'failed="[0-9]*"' "$result" | head -1 | grep -o '[0-9]*')

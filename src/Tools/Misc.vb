@@ -308,10 +308,6 @@ Partial Public Class Misc
     End Sub
 #End Region
 
-#Region "Later issues"
-
-#End Region
-
     ''' <summary>
     ''' Queues the terminal client's own default session ("Default Settings" beside the program's
     ''' session in the registry) as the starting values of the program's session; the caller
