@@ -104,7 +104,7 @@ Public Class ConvertKeyForm
         Dim binaryPuTTYgenPath As String = ""
         Dim isOk As Boolean = False
         If My.Settings.ConvertKeyCustomPathWinSCPBinaryEnabled Then
-            binaryPuTTYgenPath = My.Settings.ConvertKeyCustomPathWinSCPBinary.Trim()
+            binaryPuTTYgenPath = IO.Path.GetDirectoryName(My.Settings.ConvertKeyCustomPathWinSCPBinary.Trim()) & "\puttygen.exe"
             If IO.File.Exists(binaryPuTTYgenPath) Then
                 isOk = True
             End If
@@ -132,7 +132,12 @@ Public Class ConvertKeyForm
                 If cbxChangePassphrase.Checked Then
                     keyPassword = "-change-passphrase "
                 End If
-                .Arguments = QuoteArgument(tbxInputKey.Text) & " -o " & QuoteArgument(tbxOutputKey.Text) & " -C " & QuoteArgument(tbxKeyComment.Text) & " " & keyPassword
+                ' An empty comment box leaves the key's comment as it is.
+                Dim keyComment As String = ""
+                If tbxKeyComment.Text.Trim() <> "" Then
+                    keyComment = " -C " & QuoteArgument(tbxKeyComment.Text)
+                End If
+                .Arguments = QuoteArgument(tbxInputKey.Text) & " -o " & QuoteArgument(tbxOutputKey.Text) & keyComment & " " & keyPassword
                 .CreateNoWindow = True
                 ' Stream redirection requires UseShellExecute to be False.
                 .UseShellExecute = False

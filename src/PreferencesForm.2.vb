@@ -243,13 +243,13 @@ Partial Public Class PreferencesForm
 #Region "xServer"
     ''' <summary>
     ''' The display location and custom settings are saved first and only then is the server
-    ''' started. The result of IsXServerRunning is ignored; it is called only to update the buttons.
+    ''' started. IsXServerRunning is called only to update the buttons, until the server shows.
     ''' </summary>
     Private Sub XServerStartButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnXServerStart.Click
         My.Settings.TerminalXDisplayLocation = tbTerminalXDisplayLocation.Text
         saveFormXServer()
         My.cnc.GetInstance().startXServer(True)
-        IsXServerRunning()
+        waitUntilRunning(AddressOf IsXServerRunning)
     End Sub
 
 
@@ -272,7 +272,7 @@ Partial Public Class PreferencesForm
         My.Settings.PageantCustomParams = txtboxPageantCustomParams.Text
         My.Settings.PageantCustomParamsEnabled = cboPageantAppendCustomParamsEnabled.Checked
         My.cnc.GetInstance().startPageant(True)
-        IsPageantRunning()
+        waitUntilRunning(AddressOf IsPageantRunning)
     End Sub
 
 
@@ -674,6 +674,17 @@ Partial Public Class PreferencesForm
     ''' Any process in the current session whose name matches the tool file name, without its
     ''' extension, counts as running. A count of zero enables Start and disables Stop.
     ''' </summary>
+    ''' <summary>
+    ''' A started program may show under its name only a moment after its start (under Mono): the
+    ''' running check, which sets the buttons, is repeated until it shows, for two seconds at most.
+    ''' </summary>
+    Private Shared Sub waitUntilRunning(isRunning As Func(Of Boolean))
+        For waited As Integer = 0 To 2000 Step 50
+            If isRunning() Then Exit Sub
+            Threading.Thread.Sleep(50)
+        Next
+    End Sub
+
     Private Function IsXServerRunning() As Boolean
         If Misc.getProcsOfCurrentSessionByName(Path.GetFileNameWithoutExtension(General.XServerToolsPath)).Count = 0 Then
             btnXServerStart.Enabled = True

@@ -50,7 +50,8 @@ Partial Public Class _MainForm
         mnuQuick1.Visible = My.Settings.ViewShowQuickConnectInMenuBar
         mnuQuick2.Visible = My.Settings.ViewShowSearchInMenuBar
         mnuQuick3.Visible = My.Settings.ViewShowHistoryInMenuBar
-        ' The connections menu is filled when it first opens (XShellPopupMenuItem_DropDownOpened).
+        ' The connections menu is filled whenever the connections are loaded or saved and the groups
+        ' saved (Core.Runtime), and rebuilt from its first entry.
         XShellPopupMenuItem.Visible = My.Settings.ConnectionsShowInMenuBar
 
         Opacity = 1
@@ -292,6 +293,7 @@ Partial Public Class _MainForm
 
     Private Sub mnuMenu2Item6_Click(sender As Object, e As EventArgs) Handles mnuMenu2Item6.Click
         runMenuJob(Sub() Fullscreen.ToggleFullscreen())
+        runMenuJob(AddressOf setMultiInputLocation)
         mnuMenu2Item6.Checked = Fullscreen.Value
     End Sub
 
@@ -408,11 +410,25 @@ Partial Public Class _MainForm
     End Sub
 
     ''' <summary>
-    ''' Ctrl+mouse wheel over a terminal changes its font size (issue 5).
+    ''' Ctrl+mouse wheel over a terminal: the terminal client changes its font size itself, which
+    ''' changes its window's size. The task starts ctrlMouseWheelFontSizeChangeKeyCheckTimer on the
+    ''' UI thread, which fits the window to its tab again once Ctrl is released.
     ''' </summary>
     Private Function CreateCtrlMouseWheelTask() As Task
-        Throw New NotImplementedException()
+        Return New Task(Sub() BeginInvoke(Sub() ctrlMouseWheelFontSizeChangeKeyCheckTimer.Start()))
     End Function
+
+    Private Sub ctrlMouseWheelFontSizeChangeKeyCheckTimer_Tick(sender As Object, e As EventArgs) Handles ctrlMouseWheelFontSizeChangeKeyCheckTimer.Tick
+        Try
+            ' The high bit of GetAsyncKeyState is set while the key is down; 17 is Ctrl.
+            If (Core.Native.GetAsyncKeyState(17) And 32768) <> 0 Then Exit Sub
+            ctrlMouseWheelFontSizeChangeKeyCheckTimer.Stop()
+            If Core.Runtime.FocusedIntFaceCon IsNot Nothing Then puttyResizeDebounceTimerManager.Touch(Core.Runtime.FocusedIntFaceCon)
+        Catch ex As Exception
+            ctrlMouseWheelFontSizeChangeKeyCheckTimer.Stop()
+            Core.Runtime.MessageCollector.AddMessage(MsgClass.ErrorMsg, Language.strTheError & ex.Message, True)
+        End Try
+    End Sub
 
     ''' <summary>
     ''' Updates the menu bar after a search or history switch: the multi-input bar and the Tools
@@ -424,10 +440,17 @@ Partial Public Class _MainForm
     End Sub
 
     ''' <summary>
-    ''' Refreshes the state of the focused connection before the scripts window opens (issue 6).
+    ''' Before the scripts window opens: the selected tab of the focused connection's window becomes
+    ''' the focused connection, as on a tab switch (selectTab), and the menus follow it. The caller
+    ''' has attached to that session's thread; it is detached here.
     ''' </summary>
     Private Sub refreshFocusedConnectionState()
-        Throw New NotImplementedException()
+        Dim ifc = TryCast(Core.Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow.TabController.SelectedTab.Tag, Core.ConnectionInterfaceControl)
+        ifc.Protocol.DetachThread()
+        deactivateConnection()
+        Core.Runtime.setFocusedIntFaceCon(ifc)
+        Core.Runtime.FocusedIntFaceCon.LastAccessTime = Now
+        SetDynamicMenuStrip()
     End Sub
 
     ''' <summary>

@@ -474,6 +474,8 @@ Partial Class _MainForm
             For Each p As Process In xserver_procinfo
                 If Not p.HasExited Then
                     p.Kill()
+                    ' Its end is waited for, so a look for the process right after finds it gone.
+                    p.WaitForExit(5000)
                 End If
             Next
         Catch ex As Exception
@@ -489,6 +491,8 @@ Partial Class _MainForm
             For Each p As Process In pageant_procinfo
                 If Not p.HasExited Then
                     p.Kill()
+                    ' Its end is waited for, so a look for the process right after finds it gone.
+                    p.WaitForExit(5000)
                 End If
             Next
         Catch ex As Exception

@@ -110,10 +110,10 @@ Partial Public Class _MainForm
     End Sub
 
     Public Sub saveColorSchemeToSession(cL As BindingList(Of ColorRGB))
-        ' Requires at least 22 entries; each is stored as "R,G,B" under Color0 to Color21, e.g.
-        ' Color5 = "255,128,0".
+        ' Requires at least 22 entries; each is stored as "R,G,B" under PuTTY's Colour0 to Colour21,
+        ' e.g. Colour5 = "255,128,0".
         For i As Integer = 0 To 21
-            SessionConfig.SetParameter(String.Format("Color{0}", i), String.Format("{0},{1},{2}", cL(i).Red, cL(i).Green, cL(i).Blue))
+            SessionConfig.SetParameter(String.Format("Colour{0}", i), String.Format("{0},{1},{2}", cL(i).Red, cL(i).Green, cL(i).Blue))
         Next
     End Sub
 

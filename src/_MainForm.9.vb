@@ -464,7 +464,7 @@ Partial Public Class _MainForm
         checkForUpdates(-1)
     End Sub
 
-    Private Sub updateXShellPopupMenuItem()
+    Friend Sub updateXShellPopupMenuItem()
         ' Clearing first keeps repeated rebuilds from duplicating items.
         XShellPopupMenuItem.DropDownItems.Clear()
 

@@ -302,6 +302,20 @@ Public Class ConnectionsTests
     End Sub
 
     <Fact>
+    Public Sub EmptyRenameKeepsTheLabelInTheTreeAndTheFile()
+        NewConnection("keep", "h", "")
+        tree.Show()
+        TreeNodeHelper.StartRenameSelectedNode()
+        Dim editBox As TextBox = CType(GetType(TreeView).GetField("edit_text_box", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(tree.tvConnections), TextBox)
+        editBox.Text = ""
+        tree.tvConnections.SelectedNode.EndEdit(False)
+        Assert.Equal("keep", tree.tvConnections.SelectedNode.Text)
+        Assert.True(Runtime.SaveConnections(False))
+        Assert.Equal("keep", CType(ReadXml(Runtime.LocalConnectionsFileName()).DocumentElement.ChildNodes(0), XmlElement).GetAttribute("Name"))
+        tree.Close()
+    End Sub
+
+    <Fact>
     Public Sub DuplicateCopiesTheConnectionBesideItInItsFolder()
         Dim folder As TreeNode = NewFolder("F")
         Dim original As ConnectionInfo = NewConnection("orig", "10.9.9.9", "pw")

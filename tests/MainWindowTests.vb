@@ -109,7 +109,7 @@ Public Class MainWindowTests
             Assert.StartsWith(Info.General.WinsshtermSessionPath, Info.General.PuttySessionPath)
             Using copy As RegistryKey = Registry.CurrentUser.OpenSubKey(Info.General.PuttySessionPath)
                 Assert.Equal("8", copy.GetValue("Revision"))
-                Assert.NotNull(copy.GetValue("Color0"))
+                Assert.NotNull(copy.GetValue("Colour0"))
             End Using
         Finally
             Registry.CurrentUser.DeleteSubKeyTree(sessionPath, False)

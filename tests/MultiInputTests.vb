@@ -179,6 +179,59 @@ Public Class MultiInputTests
     End Sub
 
     <Fact>
+    Public Sub ScriptsButtonWithATabSelectedFocusesItAndOpensTheScriptsWindow()
+        Runtime.OpenConnection(New ConnectionInfo With {.Name = "first", .Hostname = "127.0.0.1"}, "g", True, "", Nothing)
+        Dim first As ConnectionInterfaceControl = Runtime.FocusedIntFaceCon
+        Runtime.OpenConnection(New ConnectionInfo With {.Name = "second", .Hostname = "127.0.0.1"}, "g", True, "", Nothing)
+        Dim second As ConnectionInterfaceControl = Runtime.FocusedIntFaceCon
+        Runtime.setFocusedIntFaceCon(first)
+        multiInputOn()
+        Dim opened As Boolean = False
+        Using closer As New Timer With {.Interval = 100}
+            AddHandler closer.Tick, Sub()
+                                        For Each scriptsWindow As MultiInputScriptsForm In Windows.Forms.Application.OpenForms.OfType(Of MultiInputScriptsForm)().ToList()
+                                            opened = True
+                                            scriptsWindow.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            mainWindow.btnTool26.PerformClick()
+        End Using
+        Assert.True(opened)
+        Assert.Same(second, Runtime.FocusedIntFaceCon)
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionsMenuListsTheSavedTreeAndGroupsAndOpensAConnection()
+        Dim tree As UI.Window.Tree = Runtime.Windows.treeForm
+        tree.tvConnections.SelectedNode = tree.tvConnections.Nodes(0)
+        tree.AddFolder()
+        treeNodes.Add(tree.tvConnections.SelectedNode)
+        tree.tvConnections.SelectedNode.Text = "menu folder"
+        Dim ci As New ConnectionInfo With {.Name = "menu1", .Hostname = "127.0.0.1"}
+        tree.AddNewConnection(ci)
+        tree.tvConnections.SelectedNode.Text = "menu1"
+        tree.tvConnections.SelectedNode = tree.tvConnections.Nodes(0)
+        tree.AddNewConnection(New ConnectionInfo With {.Name = "menu2"})
+        treeNodes.Add(tree.tvConnections.SelectedNode)
+        tree.tvConnections.SelectedNode.Text = "menu2"
+        Dim group As New ConGroup With {.GroupName = "menu group"}
+        Runtime.ConGroupsList.Add(group)
+        Try
+            mainWindow.mnuFileItem1.PerformClick()
+            Dim items As List(Of ToolStripItem) = mainWindow.XShellPopupMenuItem.DropDownItems.Cast(Of ToolStripItem)().ToList()
+            Assert.Contains(items, Function(i) i.Text = "menu group")
+            Assert.Contains(items, Function(i) i.Text = "menu2")
+            Dim folder As ToolStripMenuItem = items.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Text = "menu folder")
+            folder.DropDownItems(0).PerformClick()
+            Assert.Contains(Runtime.IntFaceConList, Function(i) i.Info Is ci)
+        Finally
+            Runtime.ConGroupsList.Remove(group)
+            File.Delete(Runtime.LocalConnectionsFileName())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ScriptsButtonsAndGroupsAreKeptAcrossSaveAndLoad()
         Dim script As New MultiInputScript With {.Name = "uptime", .ScriptContent = "uptime"}
         Runtime.MultiInputScriptList.Add(script)

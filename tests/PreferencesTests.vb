@@ -123,9 +123,7 @@ Public Class PreferencesTests
         Assert.NotNull(ours)
         Assert.Contains("--debug", CommandLineOf(ours))
 
-        ' What Stop calls (its button may still be disabled: under Mono the agent can show its name
-        ' only after Start has set the buttons).
-        WinSSHTerm.My.Forms._MainForm.stopPageant()
+        prefs.btnPageantStop.PerformClick()
         Assert.True(ours.WaitForExit(5000))
         prefs.btnCancel.PerformClick()
         ' Main windows shown by later tests would start the agent again from the saved location.
@@ -155,13 +153,49 @@ Public Class PreferencesTests
         End While
         Assert.Contains(":9 -multiwindow -clipboard", File.ReadAllText(logFile))
 
-        ' What Stop calls (under Mono the started process may not show its name yet when Start
-        ' sets the buttons, which leaves Stop disabled).
         Dim standIn As Process = Misc.getProcsOfCurrentSessionByName("vcxsrv").Single()
-        WinSSHTerm.My.Forms._MainForm.stopXServer()
+        prefs.btnXServerStop.PerformClick()
         Assert.True(standIn.WaitForExit(5000))
         prefs.btnCancel.PerformClick()
         WinSSHTerm.My.Settings.XServerCustomVcxsrvLocationEnabled = False
+    End Sub
+
+    <Fact>
+    Public Sub XServerStopAndStartCanFollowEachOtherInOneWindow()
+        Dim prefs As PreferencesForm = OpenPreferences()
+        prefs.cbxXServerVcxsrvCustomLocationEnabled.Checked = True
+        prefs.tbxXServerVcxsrvCustomLocation.Text = XServerStandIn
+        prefs.TabControl1.SelectedTab = prefs.tpXServer
+        Application.DoEvents()
+        WinSSHTerm.My.Forms._MainForm.stopXServer()
+        For i As Integer = 1 To 10
+            File.Delete(XServerStandIn & ".args.log")
+            prefs.btnXServerStart.PerformClick()
+            Assert.True(prefs.btnXServerStop.Enabled, "Stop after start " & i)
+            ' Stopped once it is up (it writes its arguments then).
+            Dim waited As Integer = 0
+            While Not File.Exists(XServerStandIn & ".args.log") AndAlso waited < 5000
+                Threading.Thread.Sleep(50) : waited += 50
+            End While
+            prefs.btnXServerStop.PerformClick()
+            Assert.True(prefs.btnXServerStart.Enabled, "Start after stop " & i)
+        Next
+        prefs.btnCancel.PerformClick()
+        WinSSHTerm.My.Settings.XServerCustomVcxsrvLocationEnabled = False
+    End Sub
+
+    <Fact>
+    Public Sub ChosenColourSchemeLandsInTheSessionUnderPuttysNames()
+        ' A dark tab layout already set: OK asks nothing about it.
+        WinSSHTerm.My.Settings.GeneralUseDarkTabLayout = True
+        Dim prefs As PreferencesForm = OpenPreferences()
+        prefs.lbxTerminalColorSchemes.SelectedIndex = 1
+        prefs.btnOk.PerformClick()
+        Application.DoEvents()
+        Using session As RegistryKey = Registry.CurrentUser.OpenSubKey(Info.General.PuttySessionPath)
+            Dim last As ColorRGB = Runtime.ColorScheme1List(21)
+            Assert.Equal(last.Red & "," & last.Green & "," & last.Blue, CStr(session.GetValue("Colour21")))
+        End Using
     End Sub
 
     <Fact>

@@ -76,6 +76,17 @@ Public Class ToolsTests
         Return d
     End Function
 
+    ''' <summary>
+    ''' A file-transfer client's folder with Debian's key generator beside its exe, where the
+    ''' convert-key window looks for it; returns the exe's path.
+    ''' </summary>
+    Private Shared Function WinscpWithKeyGenerator() As String
+        Dim dir As String = TempDir()
+        File.WriteAllText(Path.Combine(dir, "WinSCP.exe"), "")
+        Process.Start("ln", "-s /usr/bin/puttygen " & Path.Combine(dir, "puttygen.exe")).WaitForExit()
+        Return Path.Combine(dir, "WinSCP.exe")
+    End Function
+
     Private Shared Sub Pump(until As Func(Of Boolean), Optional seconds As Integer = 10)
         Dim stopAt As DateTime = DateTime.Now.AddSeconds(seconds)
         While Not until() AndAlso DateTime.Now < stopAt
@@ -98,7 +109,7 @@ Public Class ToolsTests
             f.tbxKeyComment.Text = "converted key"
             f.cbxChangePassphrase.Checked = False
             f.cbxEnableCustomWinSCPPath.Checked = True
-            f.tbxCustomWinSCPPath.Text = "/usr/bin/puttygen"
+            f.tbxCustomWinSCPPath.Text = WinscpWithKeyGenerator()
             f.btnConvertKey.PerformClick()
             Dim p As Process = GetField(Of Process)(f, "pProcess")
             Assert.Equal("""" & inKey & """ -o """ & outKey & """ -C ""converted key"" ", p.StartInfo.Arguments)
@@ -112,6 +123,28 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub ConvertKey_EmptyCommentBoxKeepsTheKeysComment()
+        Dim dir As String = TempDir()
+        Dim inKey As String = Path.Combine(dir, "k")
+        Dim outKey As String = Path.Combine(dir, "k.ppk")
+        Run("ssh-keygen", "-q -t ed25519 -N """" -C keep-me -f """ & inKey & """")
+        Using f As New ConvertKeyForm()
+            f.Show()
+            f.tbxInputKey.Text = inKey
+            f.tbxOutputKey.Text = outKey
+            f.tbxKeyComment.Text = ""
+            f.cbxChangePassphrase.Checked = False
+            f.cbxEnableCustomWinSCPPath.Checked = True
+            f.tbxCustomWinSCPPath.Text = WinscpWithKeyGenerator()
+            f.btnConvertKey.PerformClick()
+            Dim p As Process = GetField(Of Process)(f, "pProcess")
+            Pump(Function() p.HasExited AndAlso File.Exists(outKey))
+            Assert.Contains("Comment: keep-me", File.ReadAllLines(outKey))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ConvertKey_PassphrasePromptIsAnsweredThroughSend()
         Dim dir As String = TempDir()
         Dim inKey As String = Path.Combine(dir, "k")
@@ -122,7 +155,7 @@ Public Class ToolsTests
             f.tbxInputKey.Text = inKey
             f.tbxOutputKey.Text = outKey
             f.cbxEnableCustomWinSCPPath.Checked = True
-            f.tbxCustomWinSCPPath.Text = "/usr/bin/puttygen"
+            f.tbxCustomWinSCPPath.Text = WinscpWithKeyGenerator()
             f.btnConvertKey.PerformClick()
             Pump(Function() f.tbxOutput.Text.Contains("passphrase"), 5)
             Assert.Contains("passphrase", f.tbxOutput.Text)
@@ -142,9 +175,9 @@ Public Class ToolsTests
             f.Show()
             f.tbxInputKey.Text = "/nonexistent/key"
             f.cbxEnableCustomWinSCPPath.Checked = True
-            f.tbxCustomWinSCPPath.Text = "/nonexistent/puttygen"
+            f.tbxCustomWinSCPPath.Text = "/nonexistent/WinSCP.exe"
             Dim shown As String = AnsweringMessageBoxes(Sub() f.btnConvertKey.PerformClick())
-            Assert.Contains("Searched in: /nonexistent/puttygen", shown)
+            Assert.Contains("Searched in: /nonexistent\puttygen.exe", shown)
             Assert.Null(GetField(Of Process)(f, "pProcess"))
             ' A blank custom path switches the custom path off when the settings are kept.
             f.tbxCustomWinSCPPath.Text = " "
@@ -160,7 +193,7 @@ Public Class ToolsTests
             f.tbxInputKey.Text = "/nonexistent/key"
             f.tbxOutputKey.Text = Path.Combine(TempDir(), "out.key")
             f.cbxEnableCustomWinSCPPath.Checked = True
-            f.tbxCustomWinSCPPath.Text = "/usr/bin/puttygen"
+            f.tbxCustomWinSCPPath.Text = WinscpWithKeyGenerator()
             f.btnConvertKey.PerformClick()
             Pump(Function() f.tbxOutput.Text.Contains("nonexistent"), 5)
             Assert.Contains("/nonexistent/key", f.tbxOutput.Text)

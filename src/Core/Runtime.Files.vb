@@ -10,7 +10,7 @@ Partial Public Class Runtime
     ''' <summary>
     ''' Start: fills the new tree with the local connections file (when it exists) and then with
     ''' the shared connections (when they are switched on). The lists and the counter start empty,
-    ''' because Config.Connections.Load only adds to them.
+    ''' because Config.Connections.Load only adds to them. The menu bar's connections list follows.
     ''' </summary>
     Public Shared Sub LoadConnections()
         Try
@@ -31,6 +31,7 @@ Partial Public Class Runtime
         If My.Settings.ConnectionsSharedFileEnabled Then
             LoadSharedConnections()
         End If
+        My.Forms._MainForm.updateXShellPopupMenuItem()
     End Sub
 
     ''' <summary>

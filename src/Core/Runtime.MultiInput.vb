@@ -62,6 +62,7 @@ Partial Public Class Runtime
         Try
             My.Settings.ConnectionGroups = serializeSettingsList(ConGroupsList.ToList())
             My.Settings.Save()
+            My.Forms._MainForm.updateXShellPopupMenuItem()
         Catch ex As Exception
             MessageCollector.AddMessage(MsgClass.ErrorMsg, "Error saving the connection groups: " & ex.Message, False)
         End Try

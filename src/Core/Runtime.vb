@@ -88,7 +88,8 @@ Partial Public Class Runtime
 
     ''' <summary>
     ''' Saves the connections tree to the local connections file (never to a shared or cached
-    ''' file). Returns what Config.Connections.Save returns (False when the user cancels).
+    ''' file). Returns what Config.Connections.Save returns (False when the user cancels); a save
+    ''' before closing rebuilds the menu bar's connections list.
     ''' </summary>
     Public Shared Function SaveConnections(appIsClosing As Boolean, Optional forceSave As Boolean = False) As Boolean
         Try
@@ -97,7 +98,9 @@ Partial Public Class Runtime
             conSave.ConnectionList = ConnectionList
             conSave.ContainerList = ContainerList
             conSave.export = 0
-            Return conSave.Save(appIsClosing, forceSave)
+            Dim saved As Boolean = conSave.Save(appIsClosing, forceSave)
+            If saved AndAlso Not appIsClosing Then My.Forms._MainForm.updateXShellPopupMenuItem()
+            Return saved
         Catch ex As Exception
             MessageCollector.AddMessage(MsgClass.ErrorMsg, ex.Message, False)
         End Try

@@ -161,12 +161,14 @@ Public Class PortableSettingsProvider
             Catch ex As Exception
                 Element = Nothing
             End Try
+            ' An unset value (under Mono a Point or Size setting with no default has none) is
+            ' written as the empty text, the form GetValue gives a missing one.
             If (Not Element Is Nothing) Then
-                Element.InnerText = propVal.SerializedValue.ToString
+                Element.InnerText = Convert.ToString(propVal.SerializedValue)
             Else
                 'Create the node
                 Element = Me.SettingsXML.CreateElement(propVal.Name)
-                Element.InnerText = propVal.SerializedValue.ToString
+                Element.InnerText = Convert.ToString(propVal.SerializedValue)
                 Me.SettingsXML.SelectSingleNode(elementName).AppendChild(Element)
             End If
         Catch ex As Exception

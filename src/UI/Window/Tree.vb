@@ -137,8 +137,12 @@ Namespace UI.Window
 			If e.Button = MouseButtons.Right Then tvConnections.SelectedNode = e.Node
 		End Sub
 
+		''' <summary>
+		''' An empty name is not taken: the node keeps its label.
+		''' </summary>
 		Private Sub tvConnections_AfterLabelEdit(sender As Object, e As NodeLabelEditEventArgs) Handles tvConnections.AfterLabelEdit
 			Try
+				If e.Label IsNot Nothing AndAlso e.Label.Length = 0 Then e.CancelEdit = True
 				Global.WinSSHTerm.Tree.Node.FinishRenameSelectedNode(e.Label)
 			Catch ex As Exception
 				MessageCollector.AddMessage(MsgClass.ErrorMsg, Language.strTheError & ex.Message, True)
