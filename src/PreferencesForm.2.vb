@@ -671,10 +671,6 @@ Partial Public Class PreferencesForm
 
 
     ''' <summary>
-    ''' Any process in the current session whose name matches the tool file name, without its
-    ''' extension, counts as running. A count of zero enables Start and disables Stop.
-    ''' </summary>
-    ''' <summary>
     ''' A started program may show under its name only a moment after its start (under Mono): the
     ''' running check, which sets the buttons, is repeated until it shows, for two seconds at most.
     ''' </summary>
@@ -685,6 +681,10 @@ Partial Public Class PreferencesForm
         Next
     End Sub
 
+    ''' <summary>
+    ''' Any process in the current session whose name matches the tool file name, without its
+    ''' extension, counts as running. A count of zero enables Start and disables Stop.
+    ''' </summary>
     Private Function IsXServerRunning() As Boolean
         If Misc.getProcsOfCurrentSessionByName(Path.GetFileNameWithoutExtension(General.XServerToolsPath)).Count = 0 Then
             btnXServerStart.Enabled = True

@@ -217,6 +217,10 @@ Public Class MultiInputTests
         tree.tvConnections.SelectedNode.Text = "menu2"
         Dim group As New ConGroup With {.GroupName = "menu group"}
         Runtime.ConGroupsList.Add(group)
+        ' What the program's start readies before a save: the key.
+        Directory.CreateDirectory(Info.Connections.DefaultConnectionsPath)
+        AesCrypt.Init()
+        Runtime.LoadKeyFile()
         Try
             mainWindow.mnuFileItem1.PerformClick()
             Dim items As List(Of ToolStripItem) = mainWindow.XShellPopupMenuItem.DropDownItems.Cast(Of ToolStripItem)().ToList()

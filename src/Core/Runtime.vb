@@ -89,7 +89,7 @@ Partial Public Class Runtime
     ''' <summary>
     ''' Saves the connections tree to the local connections file (never to a shared or cached
     ''' file). Returns what Config.Connections.Save returns (False when the user cancels); a save
-    ''' before closing rebuilds the menu bar's connections list.
+    ''' other than the one on closing rebuilds the menu bar's connections list.
     ''' </summary>
     Public Shared Function SaveConnections(appIsClosing As Boolean, Optional forceSave As Boolean = False) As Boolean
         Try
