@@ -96,52 +96,48 @@ Public Class ToolsTests
     End Sub
 
 #Region "Convert key"
-    <Fact>
-    Public Sub ConvertKey_RunsTheKeyGeneratorOnAnSshKeygenKey()
-        Dim dir As String = TempDir()
-        Dim inKey As String = Path.Combine(dir, "id test")
-        Dim outKey As String = Path.Combine(dir, "out.key")
+    ''' <summary>
+    ''' Makes an ssh-keygen key commented "orig" at inKey and converts it to outKey through the
+    ''' convert-key window, with boxComment in its comment box and the key generator beside a
+    ''' file-transfer client's exe; returns the key generator's process once it has written.
+    ''' </summary>
+    Private Shared Function ConvertSshKeygenKey(inKey As String, outKey As String, boxComment As String) As Process
         Run("ssh-keygen", "-q -t ed25519 -N """" -C orig -f """ & inKey & """")
         Using f As New ConvertKeyForm()
             f.Show()
             f.tbxInputKey.Text = inKey
             f.tbxOutputKey.Text = outKey
-            f.tbxKeyComment.Text = "converted key"
+            f.tbxKeyComment.Text = boxComment
             f.cbxChangePassphrase.Checked = False
             f.cbxEnableCustomWinSCPPath.Checked = True
             f.tbxCustomWinSCPPath.Text = WinscpWithKeyGenerator()
             f.btnConvertKey.PerformClick()
             Dim p As Process = GetField(Of Process)(f, "pProcess")
-            Assert.Equal("""" & inKey & """ -o """ & outKey & """ -C ""converted key"" ", p.StartInfo.Arguments)
             Pump(Function() p.HasExited AndAlso File.Exists(outKey))
-            Dim written As String() = File.ReadAllLines(outKey)
-            Assert.Equal("PuTTY-User-Key-File-3: ssh-ed25519", written(0))
-            Assert.Contains("Comment: converted key", written)
             f.Close()
+            Return p
         End Using
+    End Function
+
+    <Fact>
+    Public Sub ConvertKey_RunsTheKeyGeneratorOnAnSshKeygenKey()
+        Dim dir As String = TempDir()
+        Dim inKey As String = Path.Combine(dir, "id test")
+        Dim outKey As String = Path.Combine(dir, "out.key")
+        Dim p As Process = ConvertSshKeygenKey(inKey, outKey, "converted key")
+        Assert.Equal("""" & inKey & """ -o """ & outKey & """ -C ""converted key"" ", p.StartInfo.Arguments)
+        Dim written As String() = File.ReadAllLines(outKey)
+        Assert.Equal("PuTTY-User-Key-File-3: ssh-ed25519", written(0))
+        Assert.Contains("Comment: converted key", written)
         Assert.Equal("converted key", Settings.ConvertKeyKeyComment)
     End Sub
 
     <Fact>
     Public Sub ConvertKey_EmptyCommentBoxKeepsTheKeysComment()
         Dim dir As String = TempDir()
-        Dim inKey As String = Path.Combine(dir, "k")
         Dim outKey As String = Path.Combine(dir, "k.ppk")
-        Run("ssh-keygen", "-q -t ed25519 -N """" -C keep-me -f """ & inKey & """")
-        Using f As New ConvertKeyForm()
-            f.Show()
-            f.tbxInputKey.Text = inKey
-            f.tbxOutputKey.Text = outKey
-            f.tbxKeyComment.Text = ""
-            f.cbxChangePassphrase.Checked = False
-            f.cbxEnableCustomWinSCPPath.Checked = True
-            f.tbxCustomWinSCPPath.Text = WinscpWithKeyGenerator()
-            f.btnConvertKey.PerformClick()
-            Dim p As Process = GetField(Of Process)(f, "pProcess")
-            Pump(Function() p.HasExited AndAlso File.Exists(outKey))
-            Assert.Contains("Comment: keep-me", File.ReadAllLines(outKey))
-            f.Close()
-        End Using
+        ConvertSshKeygenKey(Path.Combine(dir, "k"), outKey, "")
+        Assert.Contains("Comment: orig", File.ReadAllLines(outKey))
     End Sub
 
     <Fact>
