@@ -92,15 +92,6 @@ Public Class PreferencesColorSchemesForm
         colorSchemeList5.Clear()
         colorSchemeList6.Clear()
 
-        ' A slot with no stored scheme yet (the settings hold none on a new install) starts as
-        ' a copy of the dark preset, and its tab colours as the dark tab colours.
-        For Each slot As BindingList(Of ColorRGB) In {Runtime.ColorScheme2List, Runtime.ColorScheme3List, Runtime.ColorScheme4List, Runtime.ColorScheme5List, Runtime.ColorScheme6List}
-            fillEmptySlot(slot, Runtime.ColorScheme0List)
-        Next
-        For Each slot As BindingList(Of ColorRGB) In {Runtime.TabColor2List, Runtime.TabColor3List, Runtime.TabColor4List, Runtime.TabColor5List, Runtime.TabColor6List}
-            fillEmptySlot(slot, Runtime.TabColor0List)
-        Next
-
         For id = 0 To 21
             colorSchemeList2.Add(New ColorRGB(Runtime.ColorScheme2List(id).Red, Runtime.ColorScheme2List(id).Green, Runtime.ColorScheme2List(id).Blue))
             colorSchemeList3.Add(New ColorRGB(Runtime.ColorScheme3List(id).Red, Runtime.ColorScheme3List(id).Green, Runtime.ColorScheme3List(id).Blue))
@@ -133,7 +124,7 @@ Public Class PreferencesColorSchemesForm
     ''' <summary>
     ''' Fills an empty or short slot list with copies of the preset's colours.
     ''' </summary>
-    Private Shared Sub fillEmptySlot(slot As BindingList(Of ColorRGB), preset As BindingList(Of ColorRGB))
+    Friend Shared Sub fillEmptySlot(slot As BindingList(Of ColorRGB), preset As BindingList(Of ColorRGB))
         For id = slot.Count To preset.Count - 1
             slot.Add(New ColorRGB(preset(id).Red, preset(id).Green, preset(id).Blue))
         Next

@@ -293,7 +293,6 @@ Partial Public Class _MainForm
 
     Private Sub mnuMenu2Item6_Click(sender As Object, e As EventArgs) Handles mnuMenu2Item6.Click
         runMenuJob(Sub() Fullscreen.ToggleFullscreen())
-        runMenuJob(AddressOf setMultiInputLocation)
         mnuMenu2Item6.Checked = Fullscreen.Value
     End Sub
 

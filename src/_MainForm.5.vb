@@ -32,6 +32,14 @@ Partial Public Class _MainForm
         _resizePending = False
     End Sub
 
+    ''' <summary>
+    ''' The multi-input bar is placed at the right once the tool-strip panel has laid out the new
+    ''' size (under Mono the panel's layout does not keep the bar's anchor).
+    ''' </summary>
+    Private Sub _MainForm_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+        If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf setMultiInputLocation))
+    End Sub
+
     Protected Overrides Sub WndProc(ByRef m As Message)
         Try
             Select Case m.Msg

@@ -149,6 +149,19 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub MultiInputBarStaysAtTheRightOfTheMenuRowAfterAResize()
+        Dim mainWindow As _MainForm = StartMainWindow()
+        mainWindow.mnuMenu4Item1.PerformClick()
+        Dim rightGap As Integer = mainWindow.ToolStripContainer1.Width - mainWindow.MyToolStrip1.Left
+        mainWindow.Width += 200
+        Application.DoEvents()
+        Assert.Equal(rightGap, mainWindow.ToolStripContainer1.Width - mainWindow.MyToolStrip1.Left)
+        mainWindow.Width -= 300
+        Application.DoEvents()
+        Assert.True(mainWindow.MyToolStrip1.Left > mainWindow.MenuStrip1.Right, mainWindow.MyToolStrip1.Left & " <= " & mainWindow.MenuStrip1.Right)
+    End Sub
+
+    <Fact>
     Public Sub StartInFullscreenLeavesItForTheSavedWindowBounds()
         Settings.WindowAppearance = FormWindowState.Normal
         Settings.WindowLocation = New Point(60, 50)

@@ -199,6 +199,25 @@ Public Class PreferencesTests
     End Sub
 
     <Fact>
+    Public Sub UneditedSchemeSlotGoesToTheSessionAsTheDarkPreset()
+        ' A fresh config: slot 2 (Default) holds no stored scheme when the program starts.
+        WinSSHTerm.My.Settings.TerminalColorScheme2 = ""
+        WinSSHTerm.My.Settings.TerminalTabColors2 = ""
+        WinSSHTerm.My.Settings.GeneralUseDarkTabLayout = True
+        GetType(_MainForm).GetMethod("setDefaultSettingsAndApplyApplicationSettings", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(WinSSHTerm.My.MyProject.Forms._MainForm, Nothing)
+        Dim prefs As PreferencesForm = OpenPreferences()
+        prefs.lbxTerminalColorSchemes.SelectedIndex = 2
+        prefs.btnOk.PerformClick()
+        Application.DoEvents()
+        Using session As RegistryKey = Registry.CurrentUser.OpenSubKey(Info.General.PuttySessionPath)
+            For id = 0 To 21
+                Dim preset As ColorRGB = Runtime.ColorScheme0List(id)
+                Assert.Equal(preset.Red & "," & preset.Green & "," & preset.Blue, CStr(session.GetValue("Colour" & id)))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ColourSchemeEditedAfterAPresetIsSavedAndReadBackAtStart()
         Dim editor As New PreferencesColorSchemesForm()
         editor.Show()
