@@ -122,15 +122,6 @@ Public Class PreferencesColorSchemesForm
     End Sub
 
     ''' <summary>
-    ''' Fills an empty or short slot list with copies of the preset's colours.
-    ''' </summary>
-    Friend Shared Sub fillEmptySlot(slot As BindingList(Of ColorRGB), preset As BindingList(Of ColorRGB))
-        For id = slot.Count To preset.Count - 1
-            slot.Add(New ColorRGB(preset(id).Red, preset(id).Green, preset(id).Blue))
-        Next
-    End Sub
-
-    ''' <summary>
     ''' Only OK saves. Cancel or the close box drops every edit because Runtime was never touched.
     ''' </summary>
     Private Sub PreferencesColorSchemesForm_Closing(sender As Object, e As EventArgs) Handles MyBase.FormClosing

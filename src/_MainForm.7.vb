@@ -326,10 +326,10 @@ Partial Public Class _MainForm
         ' A slot with no stored scheme yet (the settings hold none on a new install) starts as
         ' a copy of the dark preset, and its tab colours as the dark tab colours.
         For Each slot As BindingList(Of ColorRGB) In {Core.Runtime.ColorScheme2List, Core.Runtime.ColorScheme3List, Core.Runtime.ColorScheme4List, Core.Runtime.ColorScheme5List, Core.Runtime.ColorScheme6List}
-            PreferencesColorSchemesForm.fillEmptySlot(slot, Core.Runtime.ColorScheme0List)
+            Misc.fillEmptySlot(slot, Core.Runtime.ColorScheme0List)
         Next
         For Each slot As BindingList(Of ColorRGB) In {Core.Runtime.TabColor2List, Core.Runtime.TabColor3List, Core.Runtime.TabColor4List, Core.Runtime.TabColor5List, Core.Runtime.TabColor6List}
-            PreferencesColorSchemesForm.fillEmptySlot(slot, Core.Runtime.TabColor0List)
+            Misc.fillEmptySlot(slot, Core.Runtime.TabColor0List)
         Next
 
         ' A value outside 0 to 6 matches no case, so no colour scheme is written to the session.

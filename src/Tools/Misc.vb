@@ -115,6 +115,15 @@ Partial Public Class Misc
             Core.Runtime.MessageCollector.AddMessage(MsgClass.ErrorMsg, ex.Message, True)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Fills an empty or short slot list with copies of the preset's colours.
+    ''' </summary>
+    Public Shared Sub fillEmptySlot(slot As BindingList(Of ColorRGB), preset As BindingList(Of ColorRGB))
+        For id = slot.Count To preset.Count - 1
+            slot.Add(New ColorRGB(preset(id).Red, preset(id).Green, preset(id).Blue))
+        Next
+    End Sub
 #End Region
 
 #Region "Files and paths"
