@@ -157,10 +157,11 @@ Public Class BaseForm
             Using myoverflowarrow_brush As New SolidBrush(darkFore)
                 ' The bar sits 2 px above the arrow box, from Right-7 to Right-3. With the box
                 ' above (Right = 13), it runs from x 6 to 10 at y 7.
-                Dim myoverflowarrow_pen As Pen = New Pen(myoverflowarrow_brush)
+                Using myoverflowarrow_pen As Pen = New Pen(myoverflowarrow_brush)
 
-                ' Arrow Top
-                e.Graphics.DrawLine(myoverflowarrow_pen, Fix(arrowRect.Right - 7), Fix(arrowRect.Y - 2), Fix(arrowRect.Right - 3), Fix(arrowRect.Y - 2))
+                    ' Arrow Top
+                    e.Graphics.DrawLine(myoverflowarrow_pen, Fix(arrowRect.Right - 7), Fix(arrowRect.Y - 2), Fix(arrowRect.Right - 3), Fix(arrowRect.Y - 2))
+                End Using
             End Using
         End Sub
 
