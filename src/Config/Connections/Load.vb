@@ -162,23 +162,26 @@ Namespace Config.Connections
                 Else
                     xmlDoc.Load(_connectionFileName)
                 End If
-                ' BeginUpdate holds off redraws while many nodes are added. EndUpdate is only
-                ' reached when nothing throws.
+                ' BeginUpdate holds off redraws while many nodes are added. EndUpdate is always
+                ' reached once BeginUpdate has run.
                 Core.Runtime.Windows.treeForm.tvConnections.BeginUpdate()
-                'START
-                AddNodeFromXML(xmlDoc.DocumentElement, Core.Runtime.Windows.treeForm.tvConnections,
-                                                 loadSharedConnections)
-                'recursieve deels uitklappen
-                For Each ContainerInfo As ContainerInfo In ContainerList
-                    ' Expansion is a separate pass after the whole tree is built, using the flag
-                    ' read from each container. Because the list is not cleared, containers from
-                    ' earlier loads are expanded again too.
-                    If ContainerInfo.IsExpanded Then
-                        ContainerInfo.TreeNode.Expand()
-                    End If
-                Next
-                'EINDE
-                Core.Runtime.Windows.treeForm.tvConnections.EndUpdate()
+                Try
+                    'START
+                    AddNodeFromXML(xmlDoc.DocumentElement, Core.Runtime.Windows.treeForm.tvConnections,
+                                                     loadSharedConnections)
+                    'recursieve deels uitklappen
+                    For Each ContainerInfo As ContainerInfo In ContainerList
+                        ' Expansion is a separate pass after the whole tree is built, using the flag
+                        ' read from each container. Because the list is not cleared, containers from
+                        ' earlier loads are expanded again too.
+                        If ContainerInfo.IsExpanded Then
+                            ContainerInfo.TreeNode.Expand()
+                        End If
+                    Next
+                    'EINDE
+                Finally
+                    Core.Runtime.Windows.treeForm.tvConnections.EndUpdate()
+                End Try
                 Core.Runtime.Windows.treeForm.InitialRefresh()
             Catch ex As Exception
                 Throw
