@@ -19,9 +19,11 @@ Namespace Config.Session
         ''' </summary>
         ''' <returns>True if the tree does NOT exist.</returns>
         Public Overrides Function needsInitialization() As Boolean
-            If Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.ScriptRunnerPuttyProxySessionPath & randomString) Is Nothing Then
-                Return True
-            End If
+            Using sessionKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.ScriptRunnerPuttyProxySessionPath & randomString)
+                If sessionKey Is Nothing Then
+                    Return True
+                End If
+            End Using
             Return False
         End Function
 
@@ -87,17 +89,17 @@ Namespace Config.Session
         Public Overrides Function Write() As Boolean
             If (dictStringList.Count > 0) Or (dictIntegerList.Count > 0) Then
                 Try
-                    Dim oKey As Microsoft.Win32.RegistryKey = openKey()
+                    Using oKey As Microsoft.Win32.RegistryKey = openKey()
 
-                    For Each param As KeyValuePair(Of String, String) In dictStringList
-                        oKey.SetValue(param.Key, param.Value)
-                    Next
+                        For Each param As KeyValuePair(Of String, String) In dictStringList
+                            oKey.SetValue(param.Key, param.Value)
+                        Next
 
-                    For Each param As KeyValuePair(Of String, Integer) In dictIntegerList
-                        oKey.SetValue(param.Key, param.Value)
-                    Next
+                        For Each param As KeyValuePair(Of String, Integer) In dictIntegerList
+                            oKey.SetValue(param.Key, param.Value)
+                        Next
 
-                    oKey.Close()
+                    End Using
 
                     ' Cleared only after every value is written, so a failed write keeps the
                     ' queue.
