@@ -260,6 +260,13 @@ Public Class ConnectionsTests
         Dim saved As XmlNodeList = ReadXml(Runtime.LocalConnectionsFileName()).DocumentElement.ChildNodes
         Assert.Equal(1, saved.Count)
         Assert.Equal("local", CType(saved(0), XmlElement).GetAttribute("Name"))
+        ' The plain export loads as a shared file: it passes the schema check on its way in.
+        NewTree()
+        Settings.ConnectionsSharedFileEnabled = True
+        Settings.ConnectionsSharedFileLoadType = 0
+        Settings.ConnectionsSharedFilePath = exportFile
+        Assert.Equal("", AnsweringMessageBoxes(AddressOf Runtime.LoadSharedConnections))
+        Assert.Contains(tree.tvConnections.Nodes.Cast(Of TreeNode)(), Function(n) n.Text = "shared")
         File.Delete(exportFile)
     End Sub
 

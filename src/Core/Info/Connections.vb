@@ -135,7 +135,7 @@ Public Class Connections
     ''' The XSD schema of the old connectionstable xml structure (before version 2.2)
     ''' </summary>
     Public Shared ReadOnly XsdSchemaString As String =
-        "<xs:schema targetNamespace=""" & My.Resources.MsNamespace & """ elementFormDefault=""qualified"" xmlns=""" & My.Resources.MsNamespace & """ xmlns:mstns=""" & My.Resources.MsNamespace & """ xmlns:xs=""" & My.Resources.W3Namespace & """>" &
+        "<xs:schema targetNamespace=""" & My.Resources.MsNamespace & """ elementFormDefault=""qualified"" xmlns=""" & My.Resources.MsNamespace & """ xmlns:mstns=""" & My.Resources.MsNamespace & """ xmlns:xs=""" & My.Resources.W3Namespace & """ xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"">" &
         "<xs:element name=""" & My.Resources.connections & """>" &
         "<xs:complexType>" &
         "<xs:sequence>" &
