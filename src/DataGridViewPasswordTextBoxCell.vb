@@ -41,9 +41,9 @@ Public Class DataGridViewPasswordTextBoxCell
         ' The system character takes precedence over PasswordChar. A zero PasswordChar means no
         ' masking. For example, "secret" shows as six mask characters. A Nothing value goes to
         ' base formatting.
-        If PUseSystemPasswordChar AndAlso value IsNot Nothing Then
+        If PUseSystemPasswordChar AndAlso value IsNot Nothing AndAlso value IsNot DBNull.Value Then
             Return New String(Convert.ToChar(9679), CType(value, String).Length)
-        ElseIf PPasswordChar <> Nothing AndAlso value IsNot Nothing Then
+        ElseIf PPasswordChar <> Nothing AndAlso value IsNot Nothing AndAlso value IsNot DBNull.Value Then
             Return New String(PPasswordChar, CType(value, String).Length)
         Else
             Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context)
