@@ -36,27 +36,30 @@ Public Class InstallWinSCPForm
                 System.IO.Directory.CreateDirectory(dest)
 
                 Dim zipTool As Tools.ZipStorer = Tools.ZipStorer.Open(ofdWinSCPexecPath.FileName, IO.FileAccess.Read)
-                Dim zipTool_dir As System.Collections.Generic.List(Of Tools.ZipStorer.ZipFileEntry) = zipTool.ReadCentralDir()
-                Dim strFilePath As String = TR.GetString("-")
-                ' The trailing separator stops the prefix test from matching a sibling folder.
-                ' Without it, root "C:\t\WinSCP" would match "C:\t\WinSCP2\x.exe".
-                Dim destRoot As String = System.IO.Path.GetFullPath(dest)
-                If Not destRoot.EndsWith(System.IO.Path.DirectorySeparatorChar.ToString()) Then
-                    destRoot &= System.IO.Path.DirectorySeparatorChar
-                End If
-                For Each entryTool As Tools.ZipStorer.ZipFileEntry In zipTool_dir
-                    ' GetFullPath resolves "..", so an entry such as "..\x.exe" is checked by
-                    ' where it actually lands.
-                    strFilePath = System.IO.Path.GetFullPath(System.IO.Path.Combine(dest, entryTool.FilenameInZip))
-                    ' The comparison ignores case because Windows paths are case-insensitive.
-                    If Not strFilePath.StartsWith(destRoot, StringComparison.OrdinalIgnoreCase) Then
-                        ' One entry outside dest stops the whole import through the Catch. Entries
-                        ' extracted before it stay on disk.
-                        Throw New System.IO.IOException(entryTool.FilenameInZip)
+                Try
+                    Dim zipTool_dir As System.Collections.Generic.List(Of Tools.ZipStorer.ZipFileEntry) = zipTool.ReadCentralDir()
+                    Dim strFilePath As String = TR.GetString("-")
+                    ' The trailing separator stops the prefix test from matching a sibling folder.
+                    ' Without it, root "C:\t\WinSCP" would match "C:\t\WinSCP2\x.exe".
+                    Dim destRoot As String = System.IO.Path.GetFullPath(dest)
+                    If Not destRoot.EndsWith(System.IO.Path.DirectorySeparatorChar.ToString()) Then
+                        destRoot &= System.IO.Path.DirectorySeparatorChar
                     End If
-                    zipTool.ExtractFile(entryTool, strFilePath)
-                Next
-                zipTool.Close()
+                    For Each entryTool As Tools.ZipStorer.ZipFileEntry In zipTool_dir
+                        ' GetFullPath resolves "..", so an entry such as "..\x.exe" is checked by
+                        ' where it actually lands.
+                        strFilePath = System.IO.Path.GetFullPath(System.IO.Path.Combine(dest, entryTool.FilenameInZip))
+                        ' The comparison ignores case because Windows paths are case-insensitive.
+                        If Not strFilePath.StartsWith(destRoot, StringComparison.OrdinalIgnoreCase) Then
+                            ' One entry outside dest stops the whole import through the Catch. Entries
+                            ' extracted before it stay on disk.
+                            Throw New System.IO.IOException(entryTool.FilenameInZip)
+                        End If
+                        zipTool.ExtractFile(entryTool, strFilePath)
+                    Next
+                Finally
+                    zipTool.Close()
+                End Try
 
                 Me.Cursor = Cursors.Default
 
