@@ -45,22 +45,25 @@ Public Class InstallXServerForm
                     toolsFullPath &= System.IO.Path.DirectorySeparatorChar
                 End If
                 Dim ZipToUnpack As ZipStorer = ZipStorer.Open(ofdXServerExecPath.FileName, FileAccess.Read)
+                Try
 
-                ' Wir lassen uns das Inhaltsverzeichnis in dem gerade geöffneten Zip-Archiv anzeigen.
-                Dim zipdir As List(Of ZipStorer.ZipFileEntry) = ZipToUnpack.ReadCentralDir()
-                Dim FileName As String = String.Empty
-                For Each zfe As ZipStorer.ZipFileEntry In zipdir
-                    ' Dateiname aus zipdir
-                    FileName = System.IO.Path.GetFullPath(System.IO.Path.Combine(toolsPath, zfe.FilenameInZip))
-                    ' Entries that resolve outside the tools folder, such as ones containing "..",
-                    ' are skipped silently.
-                    If Not FileName.StartsWith(toolsFullPath, StringComparison.OrdinalIgnoreCase) Then
-                        Continue For
-                    End If
-                    ' Datei extrahieren
-                    ZipToUnpack.ExtractFile(zfe, FileName)
-                Next
-                ZipToUnpack.Close()
+                    ' Wir lassen uns das Inhaltsverzeichnis in dem gerade geöffneten Zip-Archiv anzeigen.
+                    Dim zipdir As List(Of ZipStorer.ZipFileEntry) = ZipToUnpack.ReadCentralDir()
+                    Dim FileName As String = String.Empty
+                    For Each zfe As ZipStorer.ZipFileEntry In zipdir
+                        ' Dateiname aus zipdir
+                        FileName = System.IO.Path.GetFullPath(System.IO.Path.Combine(toolsPath, zfe.FilenameInZip))
+                        ' Entries that resolve outside the tools folder, such as ones containing "..",
+                        ' are skipped silently.
+                        If Not FileName.StartsWith(toolsFullPath, StringComparison.OrdinalIgnoreCase) Then
+                            Continue For
+                        End If
+                        ' Datei extrahieren
+                        ZipToUnpack.ExtractFile(zfe, FileName)
+                    Next
+                Finally
+                    ZipToUnpack.Close()
+                End Try
                 Me.Cursor = Cursors.Default
                 Me.Close()
             Catch ex As Exception
