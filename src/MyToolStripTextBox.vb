@@ -42,8 +42,9 @@ Public Class MyToolStripTextBox
             For Each t As ConnectionInterfaceControl In Core.Runtime.IntFaceConList
                 If t.ConnectedState And t.MultiInputSelectedState Then
                     Dim prot As Core.Protocol.ConnectionPutty = t.Protocol
-                    ' Only the bare key code is sent, followed by a Shift key-up. No Shift
-                    ' key-down is posted.
+                    ' The order is Shift down, key down, Shift up, so the session sees the key
+                    ' while Shift is held.
+                    Tools.Misc.postMessageToPuttyInstances(prot, t, Nothing, WM_KEYDOWN, Keys.Shift, 0)
                     Tools.Misc.postMessageToPuttyInstances(prot, t, Nothing, WM_KEYDOWN, keyData And Keys.KeyCode, 0)
                     Tools.Misc.postMessageToPuttyInstances(prot, t, Nothing, WM_KEYUP, Keys.Shift, 0)
                 End If
