@@ -157,7 +157,9 @@ Public Class QuickConnectForm
 
         Dim col As Color = SystemColors.ActiveBorder
 
-        e.Graphics.DrawRectangle(New Pen(col, dBorderWidth), rect)
+        Using borderPen As New Pen(col, dBorderWidth)
+            e.Graphics.DrawRectangle(borderPen, rect)
+        End Using
     End Sub
 
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
@@ -165,7 +167,8 @@ Public Class QuickConnectForm
         ' bits are y. Any point above m_nBoundsHeight reports HTCAPTION (2), so dragging the
         ' borderless form moves it.
         If m.Msg = &H84 Then
-            Dim pos As Point = New Point(m.LParam.ToInt32 And &HFFFF, m.LParam.ToInt32 >> 16)
+            Dim lp As Integer = BitConverter.ToInt32(BitConverter.GetBytes(m.LParam.ToInt64), 0)
+            Dim pos As Point = New Point(lp And &HFFFF, lp >> 16)
             pos = PointToClient(pos)
             If pos.Y < m_nBoundsHeight Then
                 m.Result = CType(2, IntPtr)
@@ -224,10 +227,10 @@ Public Class QuickConnectForm
             _conITmp.PrivateKey = tbxPrivateKey.Text
             _conITmp.Certificate = tbxCertificate.Text
             _conITmp.LaunchToolInternal = CStr(cbLaunchToolInternal.SelectedItem)
-            If _conITmp.PSshProxy = My.Resources.stringTrue Then
-                cbxUseJumpServer.Checked = True
+            If cbxUseJumpServer.Checked Then
+                _conITmp.PSshProxy = My.Resources.stringTrue
             Else
-                cbxUseJumpServer.Checked = False
+                _conITmp.PSshProxy = My.Resources.stringFalse
             End If
         Else
             Core.Runtime.QuickConnectDataSerialize.Hostname = tbxHost.Text
@@ -505,9 +508,10 @@ Public Class QuickConnectForm
                         OpenConnection(My.Resources.ProtocolRDP, False)
                     ElseIf rbPanelGeneralSon.Checked Then
                         OpenConnection(My.Resources.ProtocolKVM, False)
+                    Else
+                        save()
                     End If
                     'Save is handled by the OpenConnection Method
-                    save()
                 End If
                 Exit Sub
             End If
@@ -528,9 +532,10 @@ Public Class QuickConnectForm
                                         OpenConnection(My.Resources.ProtocolRDP, False)
                                     ElseIf rbPanelGeneralSon.Checked Then
                                         OpenConnection(My.Resources.ProtocolKVM, False)
+                                    Else
+                                        save()
                                     End If
                                     'Save is handled by the OpenConnection Method
-                                    save()
                                     Return
                                 End Sub))
                 Return

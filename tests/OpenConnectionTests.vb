@@ -242,6 +242,21 @@ Public Class OpenConnectionTests
             Assert.Equal(ConnectionPutty.BuildArguments(ifc.Info), ifc.Protocol.PuttyProcess.StartInfo.Arguments)
             Assert.Contains("-P 2200 -l me", ifc.Protocol.PuttyProcess.StartInfo.Arguments)
             Assert.Equal("qc.local", Runtime.QuickConnectDataSerialize.Hostname)
+            ' Enter in a field opens as the button does: a port that fails the check leaves the
+            ' form open for a fix, with nothing opened.
+            Runtime.QuickConnectDataSerialize = New QuickConnectData With {.Hostname = "qc.local", .Port = "70000"}
+            Using form As New QuickConnectForm(Nothing, New ConnectionInfo(), False)
+                form.Show()
+                Windows.Forms.Application.DoEvents()
+                Dim shown As String = AnsweringMessageBoxes(
+                    Sub()
+                        GetType(Windows.Forms.Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.tbxPort, {New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.Enter)})
+                        Windows.Forms.Application.DoEvents()
+                    End Sub)
+                Assert.Contains("70000", shown)
+                Assert.True(form.Visible)
+                Assert.Same(ifc, Runtime.FocusedIntFaceCon)
+            End Using
         Finally
             Runtime.QuickConnectDataSerialize = New QuickConnectData()
         End Try
