@@ -95,44 +95,44 @@ Public NotInheritable Class AesCrypt
                 prevText = sText
 
                 For Each item In _connectionsSharedFileTemplVars
-                    sText = Regex.Replace(sText, Regex.Escape(item.Key), item.Value.Replace("\", "\\"))
+                    sText = Regex.Replace(sText, Regex.Escape(item.Key), item.Value.Replace("\", "\\").Replace("$", "$$"))
                 Next
 
                 For Each item In _connectionsSharedFileHiddenTemplVars
                     If showPasswords Then
-                        sText = Regex.Replace(sText, Regex.Escape(item.Key), item.Value.Replace("\", "\\"))
+                        sText = Regex.Replace(sText, Regex.Escape(item.Key), item.Value.Replace("\", "\\").Replace("$", "$$"))
                     Else
                         sText = Regex.Replace(sText, Regex.Escape(item.Key), Languages.Translation.cuh)
                     End If
                 Next
 
-                sText = Regex.Replace(sText, Languages.Translation.bSp, Core.Info.General.HomePath.Replace("\", "\\") + Languages.Translation.bSq + Process.GetCurrentProcess.Id.ToString())
-                sText = Regex.Replace(sText, Languages.Translation.bSr, Core.Info.General.ToolsPath.Replace("\", "\\"))
-                sText = Regex.Replace(sText, Languages.Translation.bSs, Misc.getConfiguredPuTTYPath().Replace("\", "\\"))
-                sText = Regex.Replace(sText, Languages.Translation.bSt, Misc.getConfiguredPuttygenPath().Replace("\", "\\"))
-                sText = Regex.Replace(sText, Languages.Translation.bSu, Misc.getConfiguredPlinkPath().Replace("\", "\\"))
-                sText = Regex.Replace(sText, Languages.Translation.bSv, Misc.getConfiguredWinscpPath().Replace("\", "\\"))
-                sText = Regex.Replace(sText, Languages.Translation.bSw, Misc.getConfiguredPageantPath().Replace("\", "\\"))
-                sText = Regex.Replace(sText, Languages.Translation.bSx, Misc.getConfiguredVcxsrvPath().Replace("\", "\\"))
-                sText = Regex.Replace(sText, Languages.Translation.bSy, Misc.GetPowerShellPath().Replace("\", "\\"))
+                sText = Regex.Replace(sText, Languages.Translation.bSp, Core.Info.General.HomePath.Replace("\", "\\").Replace("$", "$$") + Languages.Translation.bSq + Process.GetCurrentProcess.Id.ToString())
+                sText = Regex.Replace(sText, Languages.Translation.bSr, Core.Info.General.ToolsPath.Replace("\", "\\").Replace("$", "$$"))
+                sText = Regex.Replace(sText, Languages.Translation.bSs, Misc.getConfiguredPuTTYPath().Replace("\", "\\").Replace("$", "$$"))
+                sText = Regex.Replace(sText, Languages.Translation.bSt, Misc.getConfiguredPuttygenPath().Replace("\", "\\").Replace("$", "$$"))
+                sText = Regex.Replace(sText, Languages.Translation.bSu, Misc.getConfiguredPlinkPath().Replace("\", "\\").Replace("$", "$$"))
+                sText = Regex.Replace(sText, Languages.Translation.bSv, Misc.getConfiguredWinscpPath().Replace("\", "\\").Replace("$", "$$"))
+                sText = Regex.Replace(sText, Languages.Translation.bSw, Misc.getConfiguredPageantPath().Replace("\", "\\").Replace("$", "$$"))
+                sText = Regex.Replace(sText, Languages.Translation.bSx, Misc.getConfiguredVcxsrvPath().Replace("\", "\\").Replace("$", "$$"))
+                sText = Regex.Replace(sText, Languages.Translation.bSy, Misc.GetPowerShellPath().Replace("\", "\\").Replace("$", "$$"))
 
                 If connectionInfo IsNot Nothing Then
                     If isWslStarter And String.IsNullOrWhiteSpace(connectionInfo.Username) Then
-                        sText = Regex.Replace(sText, Languages.Translation.bSz, My.Settings.WslStarterUser.Replace("\", "\\"))
+                        sText = Regex.Replace(sText, Languages.Translation.bSz, My.Settings.WslStarterUser.Replace("\", "\\").Replace("$", "$$"))
                     End If
 
-                    sText = Regex.Replace(sText, Languages.Translation.bS_, Misc.buildConnectionNamePrefix(connectionInfo).Replace("\", "\\") + connectionInfo.Name.Replace("\", "\\"))
-                    sText = Regex.Replace(sText, Languages.Translation.bSz, connectionInfo.Username.Replace("\", "\\"))
-                    sText = Regex.Replace(sText, Languages.Translation.bTa, connectionInfo.Hostname.Replace("\", "\\"))
-                    sText = Regex.Replace(sText, Languages.Translation.bTb, connectionInfo.Port.Replace("\", "\\"))  ' Use raw port, not the computed one!
-                    sText = Regex.Replace(sText, Languages.Translation.bTc, connectionInfo.LogicalHost.Replace("\", "\\"))
+                    sText = Regex.Replace(sText, Languages.Translation.bS_, Misc.buildConnectionNamePrefix(connectionInfo).Replace("\", "\\").Replace("$", "$$") + connectionInfo.Name.Replace("\", "\\").Replace("$", "$$"))
+                    sText = Regex.Replace(sText, Languages.Translation.bSz, connectionInfo.Username.Replace("\", "\\").Replace("$", "$$"))
+                    sText = Regex.Replace(sText, Languages.Translation.bTa, connectionInfo.Hostname.Replace("\", "\\").Replace("$", "$$"))
+                    sText = Regex.Replace(sText, Languages.Translation.bTb, connectionInfo.Port.Replace("\", "\\").Replace("$", "$$"))  ' Use raw port, not the computed one!
+                    sText = Regex.Replace(sText, Languages.Translation.bTc, connectionInfo.LogicalHost.Replace("\", "\\").Replace("$", "$$"))
 
-                    sText = Regex.Replace(sText, Languages.Translation.bTd, connectionInfo.Description.Replace("\", "\\"))
-                    sText = Regex.Replace(sText, Languages.Translation.bTe, connectionInfo.CustomId.Replace("\", "\\"))
+                    sText = Regex.Replace(sText, Languages.Translation.bTd, connectionInfo.Description.Replace("\", "\\").Replace("$", "$$"))
+                    sText = Regex.Replace(sText, Languages.Translation.bTe, connectionInfo.CustomId.Replace("\", "\\").Replace("$", "$$"))
                     If String.IsNullOrWhiteSpace(connectionInfo.LogicalHost) Then
                         ' PhysicalHostname and PhysicalPort should be the same as Hostname and Port if there is no logical hostname
-                        sText = Regex.Replace(sText, Languages.Translation.bTf, connectionInfo.Hostname.Replace("\", "\\"))
-                        sText = Regex.Replace(sText, Languages.Translation.bTg, connectionInfo.Port.Replace("\", "\\"))
+                        sText = Regex.Replace(sText, Languages.Translation.bTf, connectionInfo.Hostname.Replace("\", "\\").Replace("$", "$$"))
+                        sText = Regex.Replace(sText, Languages.Translation.bTg, connectionInfo.Port.Replace("\", "\\").Replace("$", "$$"))
                     Else
                         Try
                             Dim lh As String = connectionInfo.LogicalHost.Trim()
@@ -168,39 +168,43 @@ Public NotInheritable Class AesCrypt
                             End If
 
                             ' Replace existing variables with modified values
-                            sText = Regex.Replace(sText, Languages.Translation.bTf, hn.Replace("\", "\\"))
-                            sText = Regex.Replace(sText, Languages.Translation.bTg, pt.Replace("\", "\\"))
+                            sText = Regex.Replace(sText, Languages.Translation.bTf, hn.Replace("\", "\\").Replace("$", "$$"))
+                            sText = Regex.Replace(sText, Languages.Translation.bTg, pt.Replace("\", "\\").Replace("$", "$$"))
                         Catch ex As Exception
 
                         End Try
                     End If
-                    sText = Regex.Replace(sText, Languages.Translation.bTp, connectionInfo.Password.Replace("\", "\\"))
+                    If showPasswords Then
+                        sText = Regex.Replace(sText, Languages.Translation.bTp, connectionInfo.Password.Replace("\", "\\").Replace("$", "$$"))
+                    Else
+                        sText = Regex.Replace(sText, Languages.Translation.bTp, Languages.Translation.cuh)
+                    End If
 
                     If connectionInfo.LaunchToolRetVarsDict IsNot Nothing Then
                         For Each item In connectionInfo.LaunchToolRetVarsDict
-                            sText = Regex.Replace(sText, Regex.Escape(Languages.Translation.bTq + item.Key + Languages.Translation.bTr), item.Value.Replace("\", "\\"))
+                            sText = Regex.Replace(sText, Regex.Escape(Languages.Translation.bTq + item.Key + Languages.Translation.bTr), item.Value.Replace("\", "\\").Replace("$", "$$"))
                         Next
                     End If
                 End If
 
                 If isWslStarter Then
-                    sText = Regex.Replace(sText, Languages.Translation.bTs, My.Settings.WslStarterUser.Replace("\", "\\"))
+                    sText = Regex.Replace(sText, Languages.Translation.bTs, My.Settings.WslStarterUser.Replace("\", "\\").Replace("$", "$$"))
                     If showPasswords Then
-                        sText = Regex.Replace(sText, Languages.Translation.bTt, DecryptCached(My.Settings.WslStarterPassword).Replace("\", "\\"))
+                        sText = Regex.Replace(sText, Languages.Translation.bTt, DecryptCached(My.Settings.WslStarterPassword).Replace("\", "\\").Replace("$", "$$"))
                     Else
                         sText = Regex.Replace(sText, Languages.Translation.bTt, Languages.Translation.cuh)
                     End If
-                    sText = Regex.Replace(sText, Languages.Translation.bTu, My.Settings.WslStarterPort.Replace("\", "\\"))
-                    sText = Regex.Replace(sText, Languages.Translation.bTv, My.Settings.WslStarterListenAddress.Replace("\", "\\"))
+                    sText = Regex.Replace(sText, Languages.Translation.bTu, My.Settings.WslStarterPort.Replace("\", "\\").Replace("$", "$$"))
+                    sText = Regex.Replace(sText, Languages.Translation.bTv, My.Settings.WslStarterListenAddress.Replace("\", "\\").Replace("$", "$$"))
                 End If
 
                 If launchToolVars IsNot Nothing Then
                     For Each kvp As KeyValuePair(Of String, String) In launchToolVars
                         Select Case kvp.Key
                             Case Languages.Translation.bTw
-                                sText = Regex.Replace(sText, Regex.Escape(Languages.Translation.bTx + kvp.Key + Languages.Translation.bTr), Misc.FromBase64(kvp.Value).Replace("\", "\\"))
+                                sText = Regex.Replace(sText, Regex.Escape(Languages.Translation.bTx + kvp.Key + Languages.Translation.bTr), Misc.FromBase64(kvp.Value).Replace("\", "\\").Replace("$", "$$"))
                             Case Else
-                                sText = Regex.Replace(sText, Regex.Escape(Languages.Translation.bTx + kvp.Key + Languages.Translation.bTr), kvp.Value.Replace("\", "\\"))
+                                sText = Regex.Replace(sText, Regex.Escape(Languages.Translation.bTx + kvp.Key + Languages.Translation.bTr), kvp.Value.Replace("\", "\\").Replace("$", "$$"))
                         End Select
 
                     Next
@@ -208,7 +212,7 @@ Public NotInheritable Class AesCrypt
 
                 If launchToolOpts IsNot Nothing Then
                     For Each kvp As KeyValuePair(Of String, String) In launchToolOpts
-                        sText = Regex.Replace(sText, Regex.Escape(Languages.Translation.bTx + kvp.Key + Languages.Translation.bTr), kvp.Value.Replace("\", "\\"))
+                        sText = Regex.Replace(sText, Regex.Escape(Languages.Translation.bTx + kvp.Key + Languages.Translation.bTr), kvp.Value.Replace("\", "\\").Replace("$", "$$"))
                     Next
                 End If
 
@@ -451,6 +455,13 @@ Public NotInheritable Class AesCrypt
                 Throw New CryptographicException()
             Catch ex As Exception
                 Return Nothing
+            Finally
+                Try
+                    csDecrypt.Dispose()
+                Catch
+                End Try
+                msDecrypt.Close()
+                aesAlg.Clear()
             End Try
         End If
     End Function
