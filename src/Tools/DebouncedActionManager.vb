@@ -39,8 +39,7 @@ Namespace Tools
                                                     ' Checked again in case cancellation arrived just as
                                                     ' the delay finished.
                                                     If Not cts.Token.IsCancellationRequested Then
-                                                        Dim removed As CancellationTokenSource = Nothing
-                                                        keyCancellationTokens.TryRemove(key, removed)
+                                                        DirectCast(keyCancellationTokens, ICollection(Of KeyValuePair(Of TKey, CancellationTokenSource))).Remove(New KeyValuePair(Of TKey, CancellationTokenSource)(key, cts))
                                                         ' Exceptions from the action are not caught here and
                                                         ' stay on the task, which nothing awaits.
                                                         actionToPerform(key)
