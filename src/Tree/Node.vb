@@ -289,7 +289,7 @@ Namespace Tree
 					End If
 
 					If parentNode Is Nothing Then
-						Windows.treeForm.tvConnections.Nodes.Insert(oldTreeNode.Index + 1, tnInfo)
+						Windows.treeForm.tvConnections.Nodes.Insert(If(oldTreeNode.Parent Is Nothing, oldTreeNode.Index + 1, Windows.treeForm.tvConnections.Nodes.Count), tnInfo)
 					Else
 						Dim conI2 As ContainerInfo = TryCast(parentNode.Tag, ContainerInfo)
 
@@ -299,7 +299,7 @@ Namespace Tree
 							conI.Parent = conI2
 						End If
 
-						parentNode.Nodes.Insert(oldTreeNode.Index + 1, tnInfo)
+						parentNode.Nodes.Insert(If(parentNode Is oldTreeNode.Parent, oldTreeNode.Index + 1, parentNode.Nodes.Count), tnInfo)
 					End If
 
 					' Sets the selection on the tree view directly, not through the
