@@ -98,7 +98,10 @@ Partial Public Class _MainForm
                     readSize = Native.GetRawInputData(CType(m.LParam.ToInt32, IntPtr), Native.RawInputCommand.Input, pRawBuf, size, structSize)
 
                     ' A failed or short read leaves the message to the default handler.
-                    If Not readSize = size Then Exit Try
+                    If Not readSize = size Then
+                        Marshal.FreeHGlobal(pRawBuf)
+                        Exit Try
+                    End If
 
                     Dim ByteArray = New Byte(readSize - 1) {}
 
@@ -119,7 +122,7 @@ Partial Public Class _MainForm
                             ' ulButtons is zero for plain movement, so only button and wheel
                             ' events go further.
                             If Not kbd.Data.Mouse.Data.ulButtons = 0 Then
-                                If isDetachedPuttyHandle Then Return
+                                If isDetachedPuttyHandle Then Exit Try
 
                                 If openConnectionInSearchDialogIsInProgress = True Then
                                     putty_KeyHit()
@@ -227,7 +230,7 @@ Partial Public Class _MainForm
                                 kbd.Data.Keyboard.VKey = 17 And Not isDetachedPuttyHandle Then ' WM_KEYUP
                                 If tabSwitchInProgress Then
                                     tabSwitchInProgress = False
-                                    If Core.Runtime.IntFaceConList Is Nothing Or Not Core.Runtime.IntFaceConList.Count > 0 Then Return
+                                    If Core.Runtime.IntFaceConList Is Nothing OrElse Not Core.Runtime.IntFaceConList.Count > 0 Then Exit Try
 
                                     DirectCast(
                                         Core.Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow.TabController.SelectedTab.Tag,
@@ -562,7 +565,7 @@ Partial Public Class _MainForm
                     ' WM_ACTIVATEAPP and WM_SIZE.
                     If (vkCode = 91 OrElse vkCode = 92) AndAlso Not _isWinKeyPressed Then
                         _isWinKeyPressed = True
-                        If Core.Runtime.IntFaceConList IsNot Nothing And Core.Runtime.IntFaceConList.Count > 0 Then
+                        If Core.Runtime.IntFaceConList IsNot Nothing AndAlso Core.Runtime.IntFaceConList.Count > 0 Then
                             Dim foregroundWindow As IntPtr = Native.GetForegroundWindow()
                             Dim connectionWindow As UI.Window.Connection = Core.Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow
                             If connectionWindow.TabController.SelectedTab IsNot Nothing AndAlso TryCast(connectionWindow.TabController.SelectedTab.Tag, ConnectionInterfaceControl).Protocol.PuttyHandle = foregroundWindow Then
@@ -676,7 +679,7 @@ Partial Public Class _MainForm
                 MultiInputComboBox.Focus()
                 Return
             End If
-            If Core.Runtime.IntFaceConList IsNot Nothing And Core.Runtime.IntFaceConList.Count > 0 Then
+            If Core.Runtime.IntFaceConList IsNot Nothing AndAlso Core.Runtime.IntFaceConList.Count > 0 Then
                 Core.Runtime.FocusedIntFaceCon.Protocol.Focus()
                 ResetModifierKeyStates()
                 Return
