@@ -11,7 +11,7 @@ Partial Class _MainForm
             If MultiInputComboBox.Enabled Then
                 MultiInputComboBox.Focus()
             Else
-                If ((Not Runtime.IntFaceConList Is Nothing) And (Runtime.IntFaceConList.Count > 0)) Then
+                If ((Not Runtime.IntFaceConList Is Nothing) AndAlso (Runtime.IntFaceConList.Count > 0)) Then
                     Dim connName As String = Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow.Text
 
                     For i = 0 To DockPanel.DockWindows.Count - 1
@@ -100,7 +100,7 @@ Partial Class _MainForm
         If number <= -1 OrElse Not (My.Settings.ShortcutLastUsedTab = 0 Or Not (My.Settings.ShortcutLastUsedTab = number)) Then
 
             ' At least two connections are needed because the target is read from index 1 below.
-            If (Not Runtime.IntFaceConList Is Nothing) And (Runtime.IntFaceConList.Count > 1) Then
+            If (Not Runtime.IntFaceConList Is Nothing) AndAlso (Runtime.IntFaceConList.Count > 1) Then
                 Dim conn As UI.Window.Connection = Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow
 
                 If conn.TabController.SelectedTab IsNot Nothing Then
@@ -239,7 +239,7 @@ Partial Class _MainForm
 
         ' The focused connection is dereferenced below, so this returns early when there are no
         ' connections.
-        If (Runtime.IntFaceConList Is Nothing) Or (Runtime.IntFaceConList.Count <= 0) Then Return False
+        If (Runtime.IntFaceConList Is Nothing) OrElse (Runtime.IntFaceConList.Count <= 0) Then Return False
 
         Dim conn As UI.Window.Connection = Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow
         Dim TabCtrl As Crownwood.Magic.Controls.TabControl = conn.TabController
