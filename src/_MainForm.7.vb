@@ -31,7 +31,7 @@ Partial Public Class _MainForm
             Core.Runtime.SessionConfig.SetParameter(C_PROTOCOL, 1)
             Core.Runtime.SessionConfig.SetParameter(C_ADDRESSFAMILY, -1)
             Core.Runtime.SessionConfig.SetParameter(C_AUTHMETHOD, 22)
-            Core.Runtime.SessionConfig.SetParameter(C_PORTNUM, 80)
+            Core.Runtime.SessionConfig.SetParameter(C_PORTNUM, 22)
             Core.Runtime.SessionConfig.SetParameter(C_SCROLLBAR_COLUMNS, 80)
             Core.Runtime.SessionConfig.SetParameter(C_SCROLLBAR_ROWS, 24)
             Core.Runtime.SessionConfig.SetParameter(C_SCROLLBAR_HISTORY, 8)
@@ -403,7 +403,7 @@ Partial Public Class _MainForm
         End If
 
 
-        If Core.Runtime.IntFaceConList Is Nothing = False And Core.Runtime.IntFaceConList.Count > 0 Then
+        If Core.Runtime.IntFaceConList Is Nothing = False AndAlso Core.Runtime.IntFaceConList.Count > 0 Then
             Dim ConnectionWindow As WinSSHTerm.UI.Window.Connection = Core.Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow
 
             ' With connections open but no selected tab in the focused window, this method does
