@@ -23,7 +23,7 @@ Partial Public Class _MainForm
             End If
         End If
 
-        If (IntFaceConList IsNot Nothing) And IntFaceConList.Count > 0 Then
+        If (IntFaceConList IsNot Nothing) AndAlso IntFaceConList.Count > 0 Then
             If FocusedIntFaceCon Is Nothing Then Exit Sub
 
             focusedIfc = FocusedIntFaceCon
