@@ -323,7 +323,7 @@ Partial Public Class _MainForm
     ''' first and the focused state refreshed.
     ''' </summary>
     Private Sub MultiInputScriptsEditButton_Click(sender As Object, e As EventArgs) Handles btnTool26.Click
-        If Runtime.IntFaceConList IsNot Nothing And Runtime.IntFaceConList.Count > 0 Then
+        If Runtime.IntFaceConList IsNot Nothing AndAlso Runtime.IntFaceConList.Count > 0 Then
             Dim connectionWindow As Connection = Runtime.FocusedIntFaceCon.Protocol.ConnectionWindow
             If connectionWindow.TabController.SelectedTab IsNot Nothing Then
                 Dim interfaceControl As ConnectionInterfaceControl = TryCast(connectionWindow.TabController.SelectedTab.Tag, ConnectionInterfaceControl)
