@@ -64,16 +64,17 @@ Public Class HistoryForm : Inherits BaseForm
         ' The form has no border of its own. Subtracting the pen width keeps the right and bottom
         ' lines inside the form, because DrawRectangle covers width + 1 pixels.
         Dim rect As New Rectangle(New Point(0, 0), New Size(Size.Width - borderWidth, Size.Height - borderWidth))
-        Dim loginPen As New Pen(System.Drawing.SystemColors.ActiveBorder, borderWidth)
-
-        e.Graphics.DrawRectangle(loginPen, rect)
+        Using loginPen As New Pen(System.Drawing.SystemColors.ActiveBorder, borderWidth)
+            e.Graphics.DrawRectangle(loginPen, rect)
+        End Using
     End Sub
 
     Protected Overrides Sub WndProc(ByRef m As Message)
         ' WM_NCHITTEST: the screen position is packed as x in the low 16 bits of LParam and y in
         ' the high 16 bits.
         If m.Msg = &H84 Then
-            Dim pos As Point = New Point((m.LParam.ToInt32() And 65535), (m.LParam.ToInt32() >> 16))
+            Dim lp As Integer = BitConverter.ToInt32(BitConverter.GetBytes(m.LParam.ToInt64), 0)
+            Dim pos As Point = New Point((lp And 65535), (lp >> 16))
             pos = Me.PointToClient(pos)
 
 
@@ -229,7 +230,7 @@ Public Class HistoryForm : Inherits BaseForm
     End Sub
 
     Private Sub listBoxHistory_SelectNode() Handles listBoxHistory.DoubleClick, btnOpen.Click
-        If Core.Runtime.IntFaceConList IsNot Nothing And Core.Runtime.IntFaceConList.Count > 0 Then
+        If Core.Runtime.IntFaceConList IsNot Nothing AndAlso Core.Runtime.IntFaceConList.Count > 0 Then
             ' SelectedValue is an index into IntFaceConList, so the list must keep the order it
             ' had when the dialog was activated.
             Core.Runtime.HistorySwitchToIfc = Core.Runtime.IntFaceConList.Item(listBoxHistory.SelectedValue)
