@@ -178,16 +178,19 @@ Partial Public Class PreferencesForm
                 Dim path2Extract = General.ToolsPath & My.Resources._7z_PuTTY
                 Directory.CreateDirectory(path2Extract)
                 Dim za = ZipStorer.Open(ofdCopyFilesWinSCP.FileName, IO.FileAccess.Read)
-                Dim dirZip As List(Of ZipStorer.ZipFileEntry) = za.ReadCentralDir()
-                Dim strExtractPath As String = My.Resources.strEmpty
-                For Each entry As ZipStorer.ZipFileEntry In dirZip
-                    strExtractPath = IO.Path.Combine(path2Extract, entry.FilenameInZip)
-                    ' An entry that resolves outside the target folder is skipped without any
-                    ' message, and the rest of the archive is still extracted.
-                    If Not IsPathInsideFolder(path2Extract, strExtractPath) Then Continue For
-                    za.ExtractFile(entry, strExtractPath)
-                Next
-                za.Close()
+                Try
+                    Dim dirZip As List(Of ZipStorer.ZipFileEntry) = za.ReadCentralDir()
+                    Dim strExtractPath As String = My.Resources.strEmpty
+                    For Each entry As ZipStorer.ZipFileEntry In dirZip
+                        strExtractPath = IO.Path.Combine(path2Extract, entry.FilenameInZip)
+                        ' An entry that resolves outside the target folder is skipped without any
+                        ' message, and the rest of the archive is still extracted.
+                        If Not IsPathInsideFolder(path2Extract, strExtractPath) Then Continue For
+                        za.ExtractFile(entry, strExtractPath)
+                    Next
+                Finally
+                    za.Close()
+                End Try
                 Me.Cursor = Cursors.Default
             Catch ex As Exception
                 MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, My.Resources.Form_Preferences_LocateToolCopyErrorMsg & ex.Message, True)
@@ -217,17 +220,20 @@ Partial Public Class PreferencesForm
                 Dim path2Extract = General.ToolsPath
                 Directory.CreateDirectory(path2Extract)
                 Dim za = ZipStorer.Open(ofdXServerVcxsrv.FileName, IO.FileAccess.Read)
-                Dim dirZip As List(Of ZipStorer.ZipFileEntry) = za.ReadCentralDir()
-                Dim strExtractPath As String = My.Resources.strEmpty
-                For Each entry As ZipStorer.ZipFileEntry In dirZip
-                    strExtractPath = IO.Path.Combine(path2Extract, entry.FilenameInZip)
-                    ' An entry that resolves outside ToolsPath is skipped without any message.
-                    ' Entries are extracted straight into ToolsPath, so the folder layout comes
-                    ' from the entry names in the archive.
-                    If Not IsPathInsideFolder(path2Extract, strExtractPath) Then Continue For
-                    za.ExtractFile(entry, strExtractPath)
-                Next
-                za.Close()
+                Try
+                    Dim dirZip As List(Of ZipStorer.ZipFileEntry) = za.ReadCentralDir()
+                    Dim strExtractPath As String = My.Resources.strEmpty
+                    For Each entry As ZipStorer.ZipFileEntry In dirZip
+                        strExtractPath = IO.Path.Combine(path2Extract, entry.FilenameInZip)
+                        ' An entry that resolves outside ToolsPath is skipped without any message.
+                        ' Entries are extracted straight into ToolsPath, so the folder layout comes
+                        ' from the entry names in the archive.
+                        If Not IsPathInsideFolder(path2Extract, strExtractPath) Then Continue For
+                        za.ExtractFile(entry, strExtractPath)
+                    Next
+                Finally
+                    za.Close()
+                End Try
                 Me.Cursor = Cursors.Default
             Catch ex As Exception
                 MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, My.Resources.Form_Preferences_LocateToolCopyErrorMsg & ex.Message, True)
