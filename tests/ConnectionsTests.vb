@@ -8,7 +8,7 @@ Imports WinSSHTerm.Tools
 Imports TreeNodeHelper = WinSSHTerm.Tree.Node
 
 ''' <summary>
-''' Issue 4: the connections tree, the connections file, the master password, shared connections
+''' The connections tree, the connections file, the master password, shared connections
 ''' and backups, through the program's own classes. Each test works on a tree window of its own
 ''' and puts the program's tree window back afterwards.
 ''' </summary>

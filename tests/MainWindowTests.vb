@@ -6,7 +6,7 @@ Imports WinSSHTerm.Core
 Imports WeifenLuo.WinFormsUI.Docking
 
 ''' <summary>
-''' The main window's jobs (issue 3): start-up, closing, the View menu, the session settings and
+''' The main window's jobs: start-up, closing, the View menu, the session settings and
 ''' the Win32 paths under Mono, through the window's own Load, FormClosing and menu items.
 ''' </summary>
 Public Class MainWindowTests

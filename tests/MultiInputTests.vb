@@ -7,7 +7,7 @@ Imports TabPage = Crownwood.Magic.Controls.TabPage
 Imports ConInfoPair = WinSSHTerm.ClusterModeForm.ConInfoPair
 
 ''' <summary>
-''' Multi-input, scripts, cluster mode and connection groups (issue 6). Key messages can't reach a
+''' Multi-input, scripts, cluster mode and connection groups. Key messages can't reach a
 ''' terminal here (PostMessage is Windows'), so the tests read what was about to be posted: the
 ''' program traces each message (category "MultiInput") right before the PostMessage call.
 ''' </summary>

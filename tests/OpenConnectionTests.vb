@@ -3,7 +3,7 @@ Imports WinSSHTerm.Core.Protocol
 Imports WinSSHTerm.Tools
 
 ''' <summary>
-''' Opening connections (issue 5): the terminal client's command line, tabs in the connection
+''' Opening connections: the terminal client's command line, tabs in the connection
 ''' windows, the connection-lost sign and reconnect, moving tabs, the file-transfer client, quick
 ''' connect's stored data, search and the checks before opening. The terminal and file-transfer
 ''' clients are small scripts here that record their arguments.

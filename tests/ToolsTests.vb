@@ -4,7 +4,7 @@ Imports WinSSHTerm.Core
 Imports WinSSHTerm.Tools
 
 ''' <summary>
-''' Issue 8: convert key, WSL starter, template variables, update check.
+''' Convert key, WSL starter, template variables, update check.
 ''' </summary>
 Public Class ToolsTests
 
