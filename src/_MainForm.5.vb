@@ -65,15 +65,15 @@ Partial Public Class _MainForm
 
                     Dim windowHandleForFocusChange As IntPtr = Native.GetForegroundWindow()
 
-                    For Each foo As IntPtr In Core.Runtime.PuttyHandleList
-                        If foo = windowHandleForFocusChange Then
+                    For Each puttyWindow As IntPtr In Core.Runtime.PuttyHandleList
+                        If puttyWindow = windowHandleForFocusChange Then
                             isPuttyHandle = True
                             Exit For
                         End If
                     Next
 
-                    For Each foo As IntPtr In Core.Runtime.DetachedPuttyHandleList
-                        If foo = windowHandleForFocusChange Then
+                    For Each puttyWindow As IntPtr In Core.Runtime.DetachedPuttyHandleList
+                        If puttyWindow = windowHandleForFocusChange Then
                             isDetachedPuttyHandle = True
                             Exit For
                         End If
@@ -319,9 +319,9 @@ Partial Public Class _MainForm
                         Dim tabcoll As Crownwood.Magic.Collections.TabPageCollection = connectionPutty.ConnectionWindow.TabController.TabPages
                         Dim tab As Crownwood.Magic.Controls.TabPage = TryCast(connectionInterfaceControl.Parent, Crownwood.Magic.Controls.TabPage)
 
-                        For Each foo As Crownwood.Magic.Controls.TabPage In tabcoll
-                            If foo.Equals(tab) Then
-                                addConnectionLostSignToTabTitle(foo, False)
+                        For Each openTab As Crownwood.Magic.Controls.TabPage In tabcoll
+                            If openTab.Equals(tab) Then
+                                addConnectionLostSignToTabTitle(openTab, False)
                                 Exit For
                             End If
                         Next
