@@ -119,11 +119,10 @@ Namespace Config.Connections
                         Dim streamGZip As New System.IO.Compression.GZipStream(streamMemoryCompressed,
                                                                                System.IO.Compression.CompressionMode.Decompress)
                         Dim m As New StreamReader(streamGZip)
-                        Dim strToRead1 As String = m.ReadToEnd
+                        strToRead = m.ReadToEnd
                         m.Close()
                         streamGZip.Close()
                         streamMemoryCompressed.Close()
-                        strToRead = strToRead1
                     End If
                 Else
                     ' Only unencrypted shared files are checked against the XSD. Encrypted shared
@@ -140,9 +139,8 @@ Namespace Config.Connections
                 End If
             Else
                 Dim sr As New StreamReader(ConnectionFileName)
-                Dim strToRead2 As String = sr.ReadToEnd
+                strToRead = sr.ReadToEnd
                 sr.Close()
-                strToRead = strToRead2
             End If
             ' The application file name is set only after the tree loads without throwing.
             LoadFromXML(strToRead, loadSharedConnections)
