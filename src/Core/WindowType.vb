@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The windows that Core.Runtime.Windows.Show opens by type. The scripts window is passed as the
-''' literal 34 (_MainForm.9.vb).
+''' literal 34 (_MainForm.MultiInput.vb).
 ''' </summary>
 Public Enum WindowType
     Connection_Search = 1

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Window names the main window looks for (_MainForm.5.vb).
+''' Window names the main window looks for (_MainForm.WindowMessages.vb).
 ''' </summary>
 Public NotInheritable Class AppStrings
     ''' <summary>The window class of a PuTTY terminal window.</summary>

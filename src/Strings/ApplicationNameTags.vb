@@ -1,5 +1,5 @@
 ''' <summary>
-''' Texts of the preferences window (PreferencesForm.3.vb).
+''' Texts of the preferences window (PreferencesForm.DependentControls.vb).
 ''' </summary>
 Public NotInheritable Class ApplicationNameTags
     Public NotInheritable Class Preferences

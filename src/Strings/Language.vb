@@ -58,7 +58,7 @@ Public Class Language
     Public Const strConnectionsSaveTreeFailed As String = "Saving the connections tree failed."
     Public Const strConnectionsSaveConnectionFieldsFailed As String = "Saving the connection fields failed."
 
-    ' main window (_MainForm.6.vb); the window names are the titles of the connection windows
+    ' main window (_MainForm.TabsAndHelpers.vb); the window names are the titles of the connection windows
     Public Const strTheError As String = "An error occurred: "
     Public Const strFileError As String = "File not found: "
     Public Const strRunScriptNotFound As String = "The program could not be started."

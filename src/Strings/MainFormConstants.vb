@@ -1,6 +1,6 @@
 Partial Public Class _MainForm
 
-    ' Value names and values the main window writes into the PuTTY session (_MainForm.7.vb). Where
+    ' Value names and values the main window writes into the PuTTY session (_MainForm.SessionSettingsAndSearch.vb). Where
     ' the preferences window writes the same value, both read it from My.Resources.
 
     ''' <summary>The session's revision: the upgrade steps run from C_REVISION_1 to CURRENT_REVISION.</summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Names and texts of the main window's menus and script buttons (_MainForm.9.vb).
+''' Names and texts of the main window's menus and script buttons (_MainForm.MultiInput.vb).
 ''' </summary>
 Public NotInheritable Class TranslationStrings
     Public Shared ReadOnly Property Empty As String

@@ -29,7 +29,7 @@ Partial Public Class _MainForm
         runStartStep(Sub() Call New Config.Settings.Load(Me).Main())
         runStartStep(AddressOf setPanelChecks)
 
-        ' One debouncer under both names (see _MainForm.vb and _MainForm.5.vb).
+        ' One debouncer under both names (see _MainForm.vb and _MainForm.WindowMessages.vb).
         puttyResizeDebounceTimerManager = New DebouncedActionManager(Of Core.ConnectionInterfaceControl)(DebounceDelayMs, AddressOf puttyResizeDebounced)
         connectionDebouncer = puttyResizeDebounceTimerManager
 
@@ -306,12 +306,12 @@ Partial Public Class _MainForm
         runMenuJob(AddressOf setPanelChecks)
     End Sub
 
-    ' Navigate (search and quick connect: _MainForm.9.vb) and the history quick icon
+    ' Navigate (search and quick connect: _MainForm.MultiInput.vb) and the history quick icon
     Private Sub mnuMenu3Item2_Click(sender As Object, e As EventArgs) Handles mnuMenu3Item2.Click, mnuQuick3.Click
         runMenuJob(Sub() openConnectionHistory(-1))
     End Sub
 
-    ' Tools (cluster mode, reconnect and close: _MainForm.8.vb; the key generator: _MainForm.6.vb)
+    ' Tools (cluster mode, reconnect and close: _MainForm.ConnectionActions.vb; the key generator: _MainForm.TabsAndHelpers.vb)
     Private Sub mnuMenu4Item1_Click(sender As Object, e As EventArgs) Handles mnuMenu4Item1.Click
         runMenuJob(AddressOf toggleMultiInput)
     End Sub
@@ -328,7 +328,7 @@ Partial Public Class _MainForm
         runMenuJob(Sub() showChildWindow(New TemplateVariablesForm()))
     End Sub
 
-    ' Info: the web links (the update check: _MainForm.9.vb)
+    ' Info: the web links (the update check: _MainForm.MultiInput.vb)
     Private Sub mnuMenu5Item1_Click(sender As Object, e As EventArgs) Handles mnuMenu5Item1.Click
         Misc.showDownloadLink(Core.Info.General.URLHome)
     End Sub

@@ -1,4 +1,0 @@
-Partial Class PreferencesForm
-    Inherits BaseForm
-
-End Class
