@@ -64,11 +64,8 @@ Namespace Config.Session
         ''' <returns>True if the tree does NOT exist.</returns>
         Public Overrides Function needsInitialization() As Boolean
             Using oKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.PuttySessionPath)
-                If oKey Is Nothing Then
-                    Return True
-                End If
+                Return oKey Is Nothing
             End Using
-            Return False
         End Function
 
         ''' <summary>

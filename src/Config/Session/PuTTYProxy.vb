@@ -19,12 +19,9 @@ Namespace Config.Session
         ''' </summary>
         ''' <returns>True if the tree does NOT exist.</returns>
         Public Overrides Function needsInitialization() As Boolean
-            Dim oKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.PuttyProxySessionPath & randomString)
-            If oKey Is Nothing Then
-                Return True
-            End If
-            oKey.Close()
-            Return False
+            Using oKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.PuttyProxySessionPath & randomString)
+                Return oKey Is Nothing
+            End Using
         End Function
 
         ''' <summary>

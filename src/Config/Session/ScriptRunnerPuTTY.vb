@@ -22,12 +22,9 @@ Namespace Config.Session
         ''' </summary>
         ''' <returns>True if the tree does NOT exist.</returns>
         Public Overrides Function needsInitialization() As Boolean
-            Dim oKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.ScriptRunnerPuttySessionPath & randomString)
-            If oKey Is Nothing Then
-                Return True
-            End If
-            oKey.Close()
-            Return False
+            Using oKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.ScriptRunnerPuttySessionPath & randomString)
+                Return oKey Is Nothing
+            End Using
         End Function
 
         Public Overrides Function GetParameter(param As String) As String

@@ -19,12 +19,9 @@ Namespace Config.Session
         ''' </summary>
         ''' <returns>True if the tree does NOT exist.</returns>
         Public Overrides Function needsInitialization() As Boolean
-            Using sessionKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.ScriptRunnerPuttyProxySessionPath & randomString)
-                If sessionKey Is Nothing Then
-                    Return True
-                End If
+            Using oKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Core.Info.General.ScriptRunnerPuttyProxySessionPath & randomString)
+                Return oKey Is Nothing
             End Using
-            Return False
         End Function
 
         ''' <summary>
