@@ -446,10 +446,7 @@ Public NotInheritable Class AesCrypt
                 Dim bytesCipher As Byte() = Convert.FromBase64String(cipherText)
                 csDecrypt.Write(bytesCipher, 0, bytesCipher.Length)
                 csDecrypt.FlushFinalBlock()
-                csDecrypt.Close()
                 Dim decryptedText As String = Encoding.UTF8.GetString(msDecrypt.ToArray)
-                msDecrypt.Close()
-                aesAlg.Clear()
                 Return decryptedText.Substring(0, decryptedText.Length - 14)
             Catch ex As CryptographicException
                 Throw New CryptographicException()
