@@ -144,7 +144,7 @@ Partial Public Class PreferencesForm
             End If
 
             ' Offers the tab layout change only when scheme 0 or 1 was newly picked in this
-            ' dialog. It is also skipped if GeneralUseDarkTabLayout is already on;
+            ' dialog. It is also skipped if GeneralUseDarkTabLayout already matches the scheme;
             ' saveFormGeneralSettings has just written that from the checkbox.
             If My.Settings.TerminalColorScheme = 1 Then
                 If Not My.Settings.GeneralUseDarkTabLayout And Not lastTerminalColorSchemeSetting = 1 Then
@@ -153,9 +153,9 @@ Partial Public Class PreferencesForm
                     End If
                 End If
             ElseIf My.Settings.TerminalColorScheme = 0 Then
-                If Not My.Settings.GeneralUseDarkTabLayout And Not lastTerminalColorSchemeSetting = 0 Then
+                If My.Settings.GeneralUseDarkTabLayout And Not lastTerminalColorSchemeSetting = 0 Then
                     If MsgBox(My.Resources.NoteLightLayout, MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        My.Settings.GeneralUseDarkTabLayout = True
+                        My.Settings.GeneralUseDarkTabLayout = False
                     End If
                 End If
             End If

@@ -199,6 +199,17 @@ Public Class PreferencesTests
     End Sub
 
     <Fact>
+    Public Sub SchemeZeroNewlyPickedOffersTheLightTabLayoutAndYesTurnsTheDarkOneOff()
+        WinSSHTerm.My.Settings.TerminalColorScheme = 1
+        WinSSHTerm.My.Settings.GeneralUseDarkTabLayout = True
+        Dim prefs As PreferencesForm = OpenPreferences()
+        prefs.lbxTerminalColorSchemes.SelectedIndex = 0
+        Dim shown As String = AnsweringMessageBoxes(Sub() prefs.btnOk.PerformClick(), "Yes")
+        Assert.Contains(WinSSHTerm.My.Resources.NoteLightLayout, shown)
+        Assert.False(WinSSHTerm.My.Settings.GeneralUseDarkTabLayout)
+    End Sub
+
+    <Fact>
     Public Sub UneditedSchemeSlotGoesToTheSessionAsTheDarkPreset()
         ' A fresh config: slot 2 (Default) holds no stored scheme when the program starts.
         WinSSHTerm.My.Settings.TerminalColorScheme2 = ""
