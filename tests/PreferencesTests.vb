@@ -59,8 +59,17 @@ Public Class PreferencesTests
         prefs.cbxClusterModeHideAfterOpen.Checked = Not WinSSHTerm.My.Settings.ClusterModeHideWindowAfterOpen
         Dim hideAfterOpen As Boolean = prefs.cbxClusterModeHideAfterOpen.Checked
         prefs.tbxXServerArguments.Text = ":7 -multiwindow"
-        prefs.btnOk.PerformClick()
-        Application.DoEvents()
+        Dim log As New StringWriter()
+        Dim logListener As New TextWriterTraceListener(log)
+        Trace.Listeners.Add(logListener)
+        Try
+            prefs.btnOk.PerformClick()
+            Application.DoEvents()
+        Finally
+            Trace.Listeners.Remove(logListener)
+        End Try
+        ' The saved note is only logged, not shown.
+        Assert.Contains(WinSSHTerm.My.Resources.MsgCfgSaved, log.ToString())
 
         Assert.Equal(15, WinSSHTerm.My.Settings.TerminalFontSize)
         Assert.Equal(1, WinSSHTerm.My.Settings.TerminalCursorType)
