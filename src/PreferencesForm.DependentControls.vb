@@ -156,6 +156,8 @@ Partial Public Class PreferencesForm
             Try
                 Dim InstalledFonts As New InstalledFontCollection()
                 For Each Family As FontFamily In InstalledFonts.Families
+                    ' A family without a regular style (bold or italic only) can't be created below.
+                    If Not Family.IsStyleAvailable(FontStyle.Regular) Then Continue For
                     Dim IsMonospaced As Boolean = True
                     Dim TestFont As New Font(Family, 12.0F)
                     Using TheGraphics As Graphics = Me.CreateGraphics()
@@ -199,6 +201,11 @@ Partial Public Class PreferencesForm
                         lbTerminalFontCustom.SelectedItem = ApplicationNameTags.Preferences.TerminalFontOtherEntry
                 End Select
             Catch ex As Exception
+                ' The list goes back to the placeholder the combo still shows, so a later toggle
+                ' scans again.
+                Core.Runtime.MonospacedSystemFontsList.Clear()
+                Core.Runtime.MonospacedSystemFontsList.Add(Core.Info.General.preferencesTerminalEmptyFontsListDefaultText)
+                Core.Runtime.MessageCollector.AddMessage(Tools.MsgClass.ErrorMsg, ex.Message, True)
             End Try
         End If
     End Sub
